@@ -1,0 +1,54 @@
+Partial Class diaSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtW_DTC30 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC29 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC28 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC27 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC26 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC25 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC24 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC23 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC22 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC21 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC20 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC19 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC18 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC17 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC16 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC15 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC14 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC13 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC12 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC11 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC10 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC9 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC8 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_DTC1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC32 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC31 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC30 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC29 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC28 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC27 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC26 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC25 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC24 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC23 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC22 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC21 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC20 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC19 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC18 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC16 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC15 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC14 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC13 As System.Windows.Forms.TextBox
+    Friend WithEvents txtF_DTC12 As System.Windows.Forms.TextBox
+End Class

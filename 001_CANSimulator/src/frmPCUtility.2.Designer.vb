@@ -1,0 +1,57 @@
+Partial Class frmPCUtility
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents menuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimulaorSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExternalInputsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FaultInputsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WarningInputsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MonitorRegsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WindowsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuItemComOnline As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents statusMain As System.Windows.Forms.StatusStrip
+    Friend WithEvents SaveAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents timControl As System.Windows.Forms.Timer
+    Friend WithEvents ProjectNShape As Dataweb.NShape.Project
+    Friend WithEvents DiagramSetController1 As Dataweb.NShape.Controllers.DiagramSetController
+    Friend WithEvents CachedRepository1 As Dataweb.NShape.Advanced.CachedRepository
+    Friend WithEvents XmlStore1 As Dataweb.NShape.XmlStore
+    Friend WithEvents ToolSetController1 As Dataweb.NShape.Controllers.ToolSetController
+    Friend WithEvents ToolSetListViewPresenter1 As Dataweb.NShape.WinFormsUI.ToolSetListViewPresenter
+    Friend WithEvents CascadeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HorizontlTitleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerticalTitleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InitialStateLockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusToolEnable As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusCANTerminator As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusCANBaudRate As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ObjectDictionaryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalogInputsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusCOM_name As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusProtocol As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents OpenSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenStateMToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveSettingsAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveStateMToolStripMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveStateMAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CanCtrl1 As CANCtrl.CANCtrl
+    Friend WithEvents DebugToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusHardWareVersion As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents OpenStateMachineNoNameMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnableDisableVirtualSerialPortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort6ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort7ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirtualSerialPort8ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VrSerialPort1 As VirtualSerialPort.VRSerialPort
+End Class
