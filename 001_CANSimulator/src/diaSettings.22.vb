@@ -270,5 +270,137 @@ Partial Public Class diaSettings
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Function is the whole of name byte 6.
+    ''' </summary>
+    Private Sub txtFunction_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtFunction1.Validating, txtFunction2.Validating, txtFunction3.Validating, txtFunction4.Validating
+        Dim hex As UInt32
+
+        Try
+            hex = Convert.ToUInt32(sender.text)
+        Catch ex As Exception
+            MessageBox.Show("Function must be 0 to 255")
+            sender.backcolor = Color.Yellow
+            sender.selectall()
+            sender.focus()
+            e.Cancel = True
+            Exit Sub
+        End Try
+
+        If hex > 255 Then
+            MessageBox.Show("Function must be 0 to 255")
+            sender.backcolor = Color.Yellow
+            sender.selectall()
+            sender.focus()
+            e.Cancel = True
+        Else
+            sender.backcolor = SystemColors.Window
+        End If
+    End Sub
+    Private Sub txtFunction_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFunction1.Validated, txtFunction2.Validated, txtFunction3.Validated, txtFunction4.Validated
+        Select Case sender.name
+            Case "txtFunction1"
+                txtDeviceName6_1.Text = CUInt(sender.text).ToString("X2")
+            Case "txtFunction2"
+                txtDeviceName6_2.Text = CUInt(sender.text).ToString("X2")
+            Case "txtFunction3"
+                txtDeviceName6_3.Text = CUInt(sender.text).ToString("X2")
+            Case "txtFunction4"
+                txtDeviceName6_4.Text = CUInt(sender.text).ToString("X2")
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Vehicle System is the top 7 bits of name byte 7; bit 0 stays 0, as txtDeviceName_Validated
+    ''' masks it.
+    ''' </summary>
+    Private Sub txtVehicleSystem_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVehicleSystem1.Validating, txtVehicleSystem2.Validating, txtVehicleSystem3.Validating, txtVehicleSystem4.Validating
+        Dim hex As UInt32
+
+        Try
+            hex = Convert.ToUInt32(sender.text)
+        Catch ex As Exception
+            MessageBox.Show("Vehicle System must be 0 to 127")
+            sender.backcolor = Color.Yellow
+            sender.selectall()
+            sender.focus()
+            e.Cancel = True
+            Exit Sub
+        End Try
+
+        If hex > 127 Then
+            MessageBox.Show("Vehicle System must be 0 to 127")
+            sender.backcolor = Color.Yellow
+            sender.selectall()
+            sender.focus()
+            e.Cancel = True
+        Else
+            sender.backcolor = SystemColors.Window
+        End If
+    End Sub
+    Private Sub txtVehicleSystem_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVehicleSystem1.Validated, txtVehicleSystem2.Validated, txtVehicleSystem3.Validated, txtVehicleSystem4.Validated
+        Select Case sender.name
+            Case "txtVehicleSystem1"
+                txtDeviceName7_1.Text = (CUInt(sender.text) << 1).ToString("X2")
+            Case "txtVehicleSystem2"
+                txtDeviceName7_2.Text = (CUInt(sender.text) << 1).ToString("X2")
+            Case "txtVehicleSystem3"
+                txtDeviceName7_3.Text = (CUInt(sender.text) << 1).ToString("X2")
+            Case "txtVehicleSystem4"
+                txtDeviceName7_4.Text = (CUInt(sender.text) << 1).ToString("X2")
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Clears the vehicle system instance bits 0-3 of name byte 8 and puts the selected index there.
+    ''' </summary>
+    Private Sub cmbVehicleSystemInstance_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbVehicleSystemInstance1.SelectedIndexChanged, cmbVehicleSystemInstance2.SelectedIndexChanged, cmbVehicleSystemInstance3.SelectedIndexChanged, cmbVehicleSystemInstance4.SelectedIndexChanged
+        Select Case sender.name
+            Case "cmbVehicleSystemInstance1"
+                txtDeviceName8_1.Text = ((Convert.ToByte(txtDeviceName8_1.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+            Case "cmbVehicleSystemInstance2"
+                txtDeviceName8_2.Text = ((Convert.ToByte(txtDeviceName8_2.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+            Case "cmbVehicleSystemInstance3"
+                txtDeviceName8_3.Text = ((Convert.ToByte(txtDeviceName8_3.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+            Case "cmbVehicleSystemInstance4"
+                txtDeviceName8_4.Text = ((Convert.ToByte(txtDeviceName8_4.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Form2Param converts the address with Convert.ToByte(..., 16), so it must be one hex byte.
+    ''' </summary>
+    Private Sub txtJ1939Address_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtJ1939Address1.Validating, txtJ1939Address2.Validating, txtJ1939Address3.Validating, txtJ1939Address4.Validating
+        Dim hex As Byte
+
+        Try
+            hex = Convert.ToByte(sender.text, 16)
+        Catch ex As Exception
+            MessageBox.Show("J1939 Address must be hex byte")
+            sender.backcolor = Color.Yellow
+            sender.selectall()
+            sender.focus()
+            e.Cancel = True
+            Exit Sub
+        End Try
+
+        sender.backcolor = SystemColors.Window
+    End Sub
+
+    ''' <summary>
+    ''' The VIN is sent as 17 characters, one a byte.
+    ''' </summary>
+    Private Sub txtVIN_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVIN1.Validating, txtVIN2.Validating, txtVIN3.Validating, txtVIN4.Validating
+        If sender.text.length <> 17 Then
+            MessageBox.Show("VIN# must be 17 characters")
+            sender.backcolor = Color.Yellow
+            sender.selectall()
+            sender.focus()
+            e.Cancel = True
+        Else
+            sender.backcolor = SystemColors.Window
+        End If
+    End Sub
+
 #End Region
 End Class
