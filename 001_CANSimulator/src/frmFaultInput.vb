@@ -52,6 +52,36 @@ Public Class frmFaultInput
 
         Call Parameter_load()
     End Sub
+    ''' <summary>
+    ''' Builds one check box per configured fault and discrete input of each device, four to a row,
+    ''' named from the settings and checked from the parent's flags.
+    ''' </summary>
+    Private Sub Parameter_load()
+        Dim grpFault() As GroupBox = {grpDevice1Fault, grpDevice2Fault, grpDevice3Fault, grpDevice4Fault}
+        Dim grpDiscrete() As GroupBox = {grpDevice1Discrete, grpDevice2Discrete, grpDevice3Discrete, grpDevice4Discrete}
+        For Device As Integer = 0 To myParant.ConFigDevice.DeviceQty - 1
+            For i As Integer = 0 To myParant.ConFigDevice.FaultQty - 1
+                FaultIN(Device, i) = New CheckBox
+                FaultIN(Device, i).Text = myParant.ConFigDevice.FaultName(i)
+                FaultIN(Device, i).Tag = Device * 100 + i
+                FaultIN(Device, i).Size = New Size(135, 24)
+                FaultIN(Device, i).Location = New Point(6 + (i Mod 4) * 140, 16 + (i \ 4) * 25)
+                FaultIN(Device, i).Checked = myParant.FaultInput_g(Device, i)
+                AddHandler FaultIN(Device, i).CheckedChanged, AddressOf Fault_CheckedChanged
+                grpFault(Device).Controls.Add(FaultIN(Device, i))
+            Next
+            For i As Integer = 0 To myParant.ConFigDevice.DinQty - 1
+                DiscreteIN(Device, i) = New CheckBox
+                DiscreteIN(Device, i).Text = myParant.ConFigDevice.DinName(i)
+                DiscreteIN(Device, i).Tag = Device * 100 + i
+                DiscreteIN(Device, i).Size = New Size(135, 24)
+                DiscreteIN(Device, i).Location = New Point(6 + (i Mod 4) * 140, 16 + (i \ 4) * 25)
+                DiscreteIN(Device, i).Checked = myParant.DigitalInput_g(Device, i)
+                AddHandler DiscreteIN(Device, i).CheckedChanged, AddressOf Din_CheckedChanged
+                grpDiscrete(Device).Controls.Add(DiscreteIN(Device, i))
+            Next
+        Next
+    End Sub
     Private Sub Fault_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim buf As CheckBox = CType(sender, CheckBox)
         ' Tag packs device * 100 + input number, so tag 205 gives device 2, input 5.
