@@ -5,6 +5,11 @@ Partial Public Class diaSettings
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' How far diaSettings_Load has come, 0 to 100; diaDisplayConfigLoading shows it.
+    ''' </summary>
+    Public Shared progress4ConfigLoading As Integer
+
+    ''' <summary>
     ''' Builds every runtime-created control of the dialog from myParent.ConFigDevice and the
     ''' already loaded form controls. The order is: filter grid, combined discrete inputs, analog
     ''' rows, CDI tables, then the four supported-PGN tables. Progress goes from 3 to 100 along the

@@ -16,12 +16,10 @@ Partial Public Class frmPCUtility
     '31 Defint Array, the last binary bit will describe if this frame is active
     '45 Define Array, the last binary bit will describe if this frame is added into this frame group
     '29 Bit Array, at most 30 J1939PDU
-    Friend TxJ1939_g()()() As UInt16
     '29 Bit Array, at most 30 CANOpenPDU
 
     '--------------------------------------------------------------------------------
     'Control Message Wheter Delay or Not
-    Private Const PRE_OPERATION_CANOPEN = &H7F
 
     ''' <summary>
     ''' For each device, collects the active TxCANFrame_g slots and splits payloads over 8 bytes

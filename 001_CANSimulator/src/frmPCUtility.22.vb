@@ -1,67 +1,11 @@
 Imports System.IO.Ports
 
-
 #Const _init_debugCAP = 1
 Partial Public Class frmPCUtility
     Inherits System.Windows.Forms.Form
 
-    Public ConFigDevice As ConFigDeviceStru
-
-    ''' <summary>
-    ''' Tables of device by input: the first index is the device, the second is the input number.
-    ''' </summary>
-    Public DigitalInput_g(,) As Boolean 'for  visual
-    Public AnalogInput_g(,) As Single
-    Public FaultInput_g(,) As Boolean
-    Public WarningInput_g(,) As Boolean
-
 #If _init_debugCAP Then
-    Public Debug() As UInt16
-    Public DebugSng() As Single
 #End If
-
-    ''' <summary>
-    ''' Each FrmExternalApp value is written by DataReceived and read by the timer under a lock. The
-    ''' matching _old value holds what the tick last applied, and a difference between them is what
-    ''' triggers work.
-    ''' </summary>
-    Private AnalogFrmExternalApp() As AnalogInforStru
-    Private AnalogFrmExternalApp_old() As AnalogInforStru
-
-    Private DinFrmExternalApp() As DinInforStru
-    Private DinFrmExternalApp_old() As DinInforStru
-
-    Private FaultFrmExternalApp() As FaultInInforStru
-    Private FaultFrmExternalApp_old() As FaultInInforStru
-
-    Private WarnFrmExternalApp() As WarnInInforStru
-    Private WarnFrmExternalApp_old() As WarnInInforStru
-
-
-    Private CMDFrmExternalApp As InputCMDStru
-    Private CMDFrmExternalApp_old As InputCMDStru
-
-    ''' <summary>
-    ''' Outgoing values. The tick sends a frame only when one of them differs from its _old copy.
-    ''' </summary>
-    Private DataToExternalApp() As OutputDataInforStru
-    Private DataToExternalApp_old() As OutputDataInforStru
-
-    Private DebugToExternalApp As OutputDebugInforStru
-    Private DebugToExternalApp_old As OutputDebugInforStru
-
-
-    Private RxCMDExternalAppSyncLock As String
-    Private RxDataExternalAppSyncLock As String
-
-    ''' <summary>
-    ''' &amp;H7F is the CANopen NMT state code for pre-operational.
-    ''' </summary>
-    Private Const PRE_OPERATION_CANOPEN As Integer = &H7FI
-
-    Friend WithEvents menuItemComOnline As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents VrSerialPort1 As VirtualSerialPort.VRSerialPort
-    Friend WithEvents timExternalApp As System.Windows.Forms.Timer
 
     ''' <summary>
     ''' Decodes frames from the outside program one byte at a time. The first byte picks the frame

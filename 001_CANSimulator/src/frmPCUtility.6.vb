@@ -139,7 +139,7 @@ Partial Public Class frmPCUtility
                 Exit Do
             End If
             'Start1 is the position of RxCANFrame
-            If Protocol <> 0 Then
+            If ConFigDevice.Protocol <> 0 Then
                 MsgBox("RxCANFrame is only for CAN BUS Protocol, Not for J1939 or CANOpen", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -208,8 +208,8 @@ Partial Public Class frmPCUtility
 
                     ' The first matching entry wins. With RxCANIDQty at 0 the loop makes no
                     ' pass, and the ID is reported as not configured.
-                    For Tx_index = 0 To RxCANIDQty(DeviceNo) - 1
-                        If TxCANIdHexaTEMP = RxCANID(DeviceNo, Tx_index) Then
+                    For Tx_index = 0 To ConFigDevice.RxCANIDQty(DeviceNo) - 1
+                        If TxCANIdHexaTEMP = ConFigDevice.RxCANID(DeviceNo, Tx_index) Then
                             i = True
                             TxCANIdHexaTEMP = Tx_index
                             Exit For
@@ -236,7 +236,7 @@ Partial Public Class frmPCUtility
                         Return ""
                     End Try
                     ' Positions run from 0 to RxCANIDQty - 1.
-                    If TxCANIdHexaTEMP > RxCANIDQty(DeviceNo) - 1 Then
+                    If TxCANIdHexaTEMP > ConFigDevice.RxCANIDQty(DeviceNo) - 1 Then
                         MsgBox("First Index of array RxCANFrame " & TxCANIDNameTEMP & " is too big", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                         SyntaxError = True
                         Return ""
@@ -271,7 +271,7 @@ Partial Public Class frmPCUtility
             ' definition lines use it.
             KeywordStart = Start1 - 1
 
-            If Protocol <> 0 Then
+            If ConFigDevice.Protocol <> 0 Then
                 MsgBox("TxCANFrame is only for CAN BUS Protocol, Not for J1939 or CANOpen", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -580,7 +580,7 @@ Partial Public Class frmPCUtility
             End If
             KeywordStart = Start1 - 1
 
-            If Protocol <> 0 Then
+            If ConFigDevice.Protocol <> 0 Then
                 MsgBox("TxCANFrame is only for CAN BUS Protocol, Not for J1939 or CANOpen", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -732,7 +732,7 @@ Partial Public Class frmPCUtility
                 Exit Do
             End If
 
-            If Protocol <> 1 Then
+            If ConFigDevice.Protocol <> 1 Then
                 MsgBox("RxJ1939 is only for J1939, Not for CAN Bus or CANOpen", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -834,7 +834,7 @@ Partial Public Class frmPCUtility
                         ' and the data page bit while dropping the PS byte, extended data page
                         ' and priority. Example: 0x18EF0017 >> 8 is 0x18EF00, and the mask
                         ' leaves 0xEF00.
-                        If TxCANIdHexaTEMP = ((RxCANID4J1939(DeviceNo, Rx_index) >> 8) And &H1FF00UL) Then
+                        If TxCANIdHexaTEMP = ((ConFigDevice.RxCANID4J1939(DeviceNo, Rx_index) >> 8) And &H1FF00UL) Then
                             i = True
                             ' Configured entry 0 maps to slot 0 with the "n" suffix and to
                             ' slot 1 without it. Any other entry k maps to k with the "g"
@@ -891,18 +891,18 @@ Partial Public Class frmPCUtility
             Start1 = Start2 + 2
         Loop
         '----------------------------------
-        If Protocol = 1 Then
+        If ConFigDevice.Protocol = 1 Then
             TxCANID_Quantity = 0
             ' For J1939 every configured transmit PGN is preloaded into TxJ1939_g and
             ' TxCANID_m, with its list position as slot, so TxJ1939 can only name configured
             ' PGNs. PGNQty must not exceed 30, the row count of TxCANID_m, and each PGN must
             ' fit in 16 bits for CUShort.
-            For Rx_index As Integer = 0 To PGNQty(DeviceNo) - 1
-                TxJ1939_g(DeviceNo)(Rx_index)(0) = CUShort(PGN(DeviceNo, Rx_index))
-                TxJ1939_g(DeviceNo)(Rx_index)(1) = PGNPrio(DeviceNo, Rx_index)
+            For Rx_index As Integer = 0 To ConFigDevice.PGNQty(DeviceNo) - 1
+                TxJ1939_g(DeviceNo)(Rx_index)(0) = CUShort(ConFigDevice.PGN(DeviceNo, Rx_index))
+                TxJ1939_g(DeviceNo)(Rx_index)(1) = ConFigDevice.PGNPrio(DeviceNo, Rx_index)
                 ' Element 3 holds the DLC with bit 7 set; element 2 is not written here.
-                TxJ1939_g(DeviceNo)(Rx_index)(3) = CUShort(PGNDLC(DeviceNo, Rx_index) Or &H80)
-                TxCANID_m(TxCANID_Quantity, 0) = CInt(PGN(DeviceNo, Rx_index))
+                TxJ1939_g(DeviceNo)(Rx_index)(3) = CUShort(ConFigDevice.PGNDLC(DeviceNo, Rx_index) Or &H80)
+                TxCANID_m(TxCANID_Quantity, 0) = CInt(ConFigDevice.PGN(DeviceNo, Rx_index))
                 TxCANID_m(TxCANID_Quantity, 1) = Rx_index
                 TxCANID_Quantity = TxCANID_Quantity + 1
             Next
@@ -920,7 +920,7 @@ Partial Public Class frmPCUtility
 
             KeywordStart = Start1 - 1
 
-            If Protocol <> 1 Then
+            If ConFigDevice.Protocol <> 1 Then
                 MsgBox("TxJ1939 is only for J1939 Protocol, Not for CAN Bus or CANOpen", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -1057,7 +1057,7 @@ Partial Public Class frmPCUtility
                 Exit Do
             End If
 
-            If Protocol <> 2 Then
+            If ConFigDevice.Protocol <> 2 Then
                 MsgBox("RxCANOpen is only for CANOpen protocol, Not for CAN Bus or J1939", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -1115,13 +1115,13 @@ Partial Public Class frmPCUtility
                         Try
                             TxCANIdDecimalTEMP1 = Convert.ToInt32(TxCANIDNameTEMP.Substring(4))
                         Catch ex As Exception
-                            MsgBox("First Index RPDOx: """ & TxCANIDNameTEMP & """ of array RxCANOpen must be RPDO1 to RPDO" & CStr(RPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
+                            MsgBox("First Index RPDOx: """ & TxCANIDNameTEMP & """ of array RxCANOpen must be RPDO1 to RPDO" & CStr(ConFigDevice.RPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                             SyntaxError = True
                             Return ""
                         End Try
                         ' n must run from 1 to this device's RPDOQty.
-                        If TxCANIdDecimalTEMP1 <= 0 OrElse TxCANIdDecimalTEMP1 > RPDOQty(DeviceNo) Then
-                            MsgBox("First Index RPDOx: """ & TxCANIDNameTEMP & """ of array RxCANOpen must be RPDO1 to RPDO" & CStr(RPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
+                        If TxCANIdDecimalTEMP1 <= 0 OrElse TxCANIdDecimalTEMP1 > ConFigDevice.RPDOQty(DeviceNo) Then
+                            MsgBox("First Index RPDOx: """ & TxCANIDNameTEMP & """ of array RxCANOpen must be RPDO1 to RPDO" & CStr(ConFigDevice.RPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                             SyntaxError = True
                             Return ""
                         End If
@@ -1143,8 +1143,8 @@ Partial Public Class frmPCUtility
                     End Try
                     ' Numeric indexes must be below 4 + RPDOQty, meaning four fixed entries
                     ' plus one per RPDO.
-                    If TxCANIdHexaTEMP >= (4 + RPDOQty(DeviceNo)) Then
-                        MsgBox("First Index: " & TxCANIDNameTEMP & " of array RxCANOpen is too big, It must be <" & CStr(4 + RPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
+                    If TxCANIdHexaTEMP >= (4 + ConFigDevice.RPDOQty(DeviceNo)) Then
+                        MsgBox("First Index: " & TxCANIDNameTEMP & " of array RxCANOpen is too big, It must be <" & CStr(4 + ConFigDevice.RPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                         SyntaxError = True
                         Return ""
                     End If
@@ -1167,7 +1167,7 @@ Partial Public Class frmPCUtility
             End If
             KeywordStart = Start1 - 1
 
-            If Protocol <> 2 Then
+            If ConFigDevice.Protocol <> 2 Then
                 MsgBox("TxCANOpen is only for CANOpen Protocol, Not for CAN bus or J1939", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -1563,7 +1563,7 @@ Partial Public Class frmPCUtility
             End If
             KeywordStart = Start1 - 1
 
-            If Protocol <> 2 Then
+            If ConFigDevice.Protocol <> 2 Then
                 MsgBox("TxCANOpen is only for CANOpn Protocol, Not for CAN Bus or J1939", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                 SyntaxError = True
                 Return ""
@@ -1606,26 +1606,26 @@ Partial Public Class frmPCUtility
                     ' function code base plus the device's node ID. Example: TSDO with NodeID
                     ' 5 gives 0x585.
                     If TxCANIDNameTEMP.Equals("Emergency", StringComparison.OrdinalIgnoreCase) Then
-                        TxCANIdHexaTEMP = &H80 + NodeID(DeviceNo)
+                        TxCANIdHexaTEMP = &H80 + ConFigDevice.NodeID(DeviceNo)
                     ElseIf TxCANIDNameTEMP.Equals("TSDO", StringComparison.OrdinalIgnoreCase) Then
-                        TxCANIdHexaTEMP = &H580 + NodeID(DeviceNo)
+                        TxCANIdHexaTEMP = &H580 + ConFigDevice.NodeID(DeviceNo)
                     ElseIf TxCANIDNameTEMP.Equals("HeartBeat", StringComparison.OrdinalIgnoreCase) Then
-                        TxCANIdHexaTEMP = &H700 + NodeID(DeviceNo)
+                        TxCANIdHexaTEMP = &H700 + ConFigDevice.NodeID(DeviceNo)
                     ElseIf TxCANIDNameTEMP.StartsWith("TPDO", StringComparison.OrdinalIgnoreCase) Then
                         Try
                             TxCANIdHexaTEMP2 = Convert.ToInt32(TxCANIDNameTEMP.Substring(4))
                         Catch ex As Exception
-                            MsgBox("First Index TPDOx: """ & TxCANIDNameTEMP & """ of array TxCANOpen must be TPDO1 to TPDO" & CStr(TPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
+                            MsgBox("First Index TPDOx: """ & TxCANIDNameTEMP & """ of array TxCANOpen must be TPDO1 to TPDO" & CStr(ConFigDevice.TPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                             SyntaxError = True
                             Return ""
                         End Try
-                        If TxCANIdHexaTEMP2 <= 0 OrElse TxCANIdHexaTEMP2 > TPDOQty(DeviceNo) Then
-                            MsgBox("First Index TPDOx: """ & TxCANIDNameTEMP & """ of array TxCANOpen must be TPDO1 to TPDO" & CStr(TPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
+                        If TxCANIdHexaTEMP2 <= 0 OrElse TxCANIdHexaTEMP2 > ConFigDevice.TPDOQty(DeviceNo) Then
+                            MsgBox("First Index TPDOx: """ & TxCANIDNameTEMP & """ of array TxCANOpen must be TPDO1 to TPDO" & CStr(ConFigDevice.TPDOQty(DeviceNo)), MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                             SyntaxError = True
                             Return ""
                         End If
                         ' TPDOn takes the configured ID of entry n - 1.
-                        TxCANIdHexaTEMP = TPDO(DeviceNo, TxCANIdHexaTEMP2 - 1)
+                        TxCANIdHexaTEMP = ConFigDevice.TPDO(DeviceNo, TxCANIdHexaTEMP2 - 1)
                     Else
                         MsgBox("First Index String: """ & TxCANIDNameTEMP & """ of array RxCANOpen is invalid", MsgBoxStyle.Critical, "Device " & CStr(DeviceNo + 1))
                         SyntaxError = True

@@ -13,7 +13,6 @@ Imports Dataweb.NShape.Advanced
 Partial Public Class frmPCUtility
     Inherits System.Windows.Forms.Form
 
-    Private TimeOut()() As UInt16
 
     ''' <summary>
     ''' Compiles one script job per scripted shape of every modified device. Returns False if a

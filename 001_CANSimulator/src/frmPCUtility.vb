@@ -52,14 +52,6 @@ Partial Public Class frmPCUtility
     Private FileName4DeviceConfig As String
     Private FileName4StateMachine As String
     Public ConFigDevice As ConFigDeviceStru
-    ''' <summary>
-    ''' Shared fields have one copy for the whole class. Every frmPCUtility instance, and any class
-    ''' that names them through the type, reads and writes the same arrays and flags.
-    ''' </summary>
-    Public Shared MyAllFixedTraceDataCANID_order()(,) As ULong
-    Public Shared MyFixedTraceDataNoProtocol()(,) As UInteger
-    Public Shared MyFixedTraceDataJ1939()(,) As UInteger
-    Public Shared MyFixedTraceDataCANOpen()(,) As UInteger
     Private OpenSoftwareFirstEnter As Boolean
     '****************************************************************************************************************************************************************
     '
@@ -73,36 +65,15 @@ Partial Public Class frmPCUtility
     '                                       Program-Related variables
     '
     '****************************************************************************************************************************************************************
-    Private TxRxDisplaySyncLock$
-    ''' <summary>
-    ''' None of these arrays is given a size here. They are Nothing until ReDim or assignment, and
-    ''' indexing them before that throws NullReferenceException.
-    ''' </summary>
-    Friend RxCANID_order()() As Byte
-    Friend RxCANFrame_g()()() As UInteger
-    Friend RxJ1939_g()()() As Byte
-    Friend RxCANOpen_g()()() As Byte
-    Friend TxCANFrame_g()()() As UInteger
-    Friend TxJ1939_g()()() As UShort
-    Friend TxCANOpen_g()()() As Byte
-    Friend TxCANOpen_g_old()()() As Byte
     '****************************************************************************************************************************************************************
     '
     '                                       State-machine script
     '
     '****************************************************************************************************************************************************************
-    Private NextSeq()() As Integer
-    Private NextSeq_Fail()() As Integer
-    Public script()() As ISCript
-    Private TimeOut()() As UShort
-    Public dirty()() As Boolean
     Public EntireStateMachine_Modified As Boolean
     Private FirstTimeEnterState As Boolean
     Private Const DISPALYTIME4TEMPORAL_STATE As Integer = 0 'mini second
-    Friend TxMap_g()()() As Boolean
     Private FrmDebugView As Debug
-
-    Private RawAnalogInput()() As Byte
 
     Private CMDFrmExternalApp As InputCMDStru
     Private CMDFrmExternalApp_old As InputCMDStru
