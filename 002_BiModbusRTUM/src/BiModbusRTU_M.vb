@@ -302,6 +302,7 @@ Public Class BiModbusRTU_M
         If Opened Then
             If Not IsOpen Then Exit Sub
             Do While MyBase.BytesToRead > 0
+                sumofact = 0
                 ' The count argument keeps the read inside the 512000 bytes after any bytes
                 ' already held.
                 ActualReadOut += MyBase.Read(ReadBuffer, ActualReadOut, 512000 - ActualReadOut)
@@ -1171,10 +1172,9 @@ Public Class BiModbusRTU_M
                         End If
 
                     End If
-                    ' The full frame length uses this call's quantity: for example, 10 registers
-                    ' give 25 bytes. The quantity must therefore stay the same on every call of
-                    ' one exchange.
-                    If MonitoringBuffer(1) = Function_code AndAlso ByteCounter_Reading = 2 * quantity + 5 Then
+                    ' The full frame length uses the expected quantity: for example, 10 registers
+                    ' give 25 bytes. A frame marked to be skipped ends at its own length.
+                    If MonitoringBuffer(1) = Function_code AndAlso ByteCounter_Reading = 2 * tempQuantity + 5 Then
 
 
                         If CanDetectReadLength Then
