@@ -44,7 +44,7 @@ Namespace Dataweb.NShape.WinFormsUI
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or
-                     ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
+                     ControlStyles.ResizeRedraw Or ControlStyles.Selectable Or ControlStyles.StandardClick Or ControlStyles.StandardDoubleClick, True)
             BackColor = Color.White
         End Sub
 
@@ -229,7 +229,7 @@ Namespace Dataweb.NShape.WinFormsUI
         End Sub
     End Class
 
-    ''' <summary>Lists the templates in a ListView; a click on one picks it as the active tool.</summary>
+    ''' <summary>Lists the templates in a ListView; selecting one picks it as the active tool.</summary>
     Public Class ToolSetListViewPresenter
         Inherits Component
 
@@ -250,9 +250,9 @@ Namespace Dataweb.NShape.WinFormsUI
                 Return list
             End Get
             Set(ByVal value As ListView)
-                If list IsNot Nothing Then RemoveHandler list.MouseClick, AddressOf ListClick
+                If list IsNot Nothing Then RemoveHandler list.SelectedIndexChanged, AddressOf Picked
                 list = value
-                If list IsNot Nothing Then AddHandler list.MouseClick, AddressOf ListClick
+                If list IsNot Nothing Then AddHandler list.SelectedIndexChanged, AddressOf Picked
                 Fill()
             End Set
         End Property
@@ -277,12 +277,12 @@ Namespace Dataweb.NShape.WinFormsUI
             AddHandler tools.DiagramSetController.ActiveToolChanged, AddressOf ToolChanged
         End Sub
 
-        Private Sub ListClick(ByVal sender As Object, ByVal e As MouseEventArgs)
-            Dim item = list.GetItemAt(e.X, e.Y)
-            If tools IsNot Nothing Then tools.DiagramSetController.ActiveTool = If(item Is Nothing, Nothing, DirectCast(item.Tag, Template))
+        Private Sub Picked(ByVal sender As Object, ByVal e As EventArgs)
+            If tools Is Nothing Then Return
+            tools.DiagramSetController.ActiveTool = If(list.SelectedItems.Count = 0, Nothing, DirectCast(list.SelectedItems(0).Tag, Template))
         End Sub
 
-        ''' <summary>Clears the pick once the display has used the tool.</summary>
+        ''' <summary>Clears the pick once the display has used the tool, so the same template can be picked again.</summary>
         Private Sub ToolChanged(ByVal sender As Object, ByVal e As EventArgs)
             If DirectCast(sender, DiagramSetController).ActiveTool Is Nothing Then list.SelectedItems.Clear()
         End Sub
