@@ -157,7 +157,7 @@ Partial Public Class frmPCUtility
     ''' <summary>
     ''' Returns the window to the disconnected state, then uncolours each device's active state
     ''' shape. Verify and Delay shapes get back the caption saved in Text4ResumeDisplay.
-    ''' ActivateState(i) must be a valid shape index in that device's diagram.
+    ''' ActivateState(i) must be a valid shape index in that device's diagram; empty diagrams are skipped.
     ''' </summary>
     Private Sub returnOffLine()
 
@@ -170,6 +170,7 @@ Partial Public Class frmPCUtility
         DeviceComPort_Is_open = False
 
         For i = 0 To ConFigDevice.DeviceQty - 1
+            If frmDevice(i).DisplayNshape.Diagram.Shapes.Count = 0 Then Continue For
             Ashape = frmDevice(i).DisplayNshape.Diagram.Shapes.ElementAt(ActivateState(i))
             changeShapeColor(Ashape, False)
             With DirectCast(Ashape, Dataweb.NShape.Advanced.ICaptionedShape)
