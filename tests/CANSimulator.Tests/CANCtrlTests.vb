@@ -14,7 +14,7 @@ Public Class CANCtrlTests
         Return d
     End Function
 
-    ''' <summary>A CANCtrl on the started box, raising its events directly on its receive thread.</summary>
+    ' A CANCtrl on the started box, raising its events directly on its receive thread.
     Private Shared Function OpenBox(frames As List(Of String), setUp As Action(Of Global.CANCtrl.CANCtrl)) As Global.CANCtrl.CANCtrl
         Process.Start("sh", Path.Combine(Repo(), "stubs", "start-box.sh")).WaitForExit()
         Dim c As New Global.CANCtrl.CANCtrl()
@@ -102,10 +102,8 @@ Public Class CANCtrlTests
         Assert.False(c.CANtransmit_Sync(&H123UI, 1, {1}))
     End Sub
 
-    ''' <summary>
-    ''' Asks a BiModbusRTU_M for 4 registers by FC13 while this test plays the slave, which answers
-    ''' the request with the given reply frames (their CRC appended unless bad).
-    ''' </summary>
+    ' FC13 read of 4 registers by a BiModbusRTU_M; the slave played here answers with the given
+    ' replies, their CRC filled in (spoilt when badCrc).
     Private Shared Function ReadAgainst(regs As Short(), badCrc As Boolean, ParamArray replies As Byte()()) As Global.BiModbusRTU_M.Result
         Dim link As String = "/tmp/cansim-test-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim socat = Process.Start("socat", "pty,raw,echo=0,link=" & link & "m pty,raw,echo=0,link=" & link & "s")
@@ -143,6 +141,8 @@ Public Class CANCtrlTests
             End Using
         Finally
             socat.Kill()
+            File.Delete(link & "m")
+            File.Delete(link & "s")
         End Try
     End Function
 
