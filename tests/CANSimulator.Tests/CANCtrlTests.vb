@@ -7,7 +7,7 @@ Public Class CANCtrlTests
     Private Const BoxPort As String = "/dev/ttyUSBcansim0"
 
     Private Shared Function Repo() As String
-        Dim d As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim d As String = TestFolder
         Do Until File.Exists(Path.Combine(d, "stubs", "start-box.sh"))
             d = Path.GetDirectoryName(d.TrimEnd("/"c))
         Loop

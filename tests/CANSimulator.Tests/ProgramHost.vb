@@ -5,6 +5,8 @@
 ''' </summary>
 Public Module ProgramHost
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The folder of the built tests, where the program's shipped files lie too.</summary>
+    Public ReadOnly TestFolder As String = Path.GetDirectoryName(GetType(ProgramHost).Assembly.Location)
     Private ui As Form
 
     Public Sub OnUI(action As Action)
@@ -42,7 +44,7 @@ Public Module ProgramHost
     Public Function StartProgram() As frmPCUtility
         Dim dir As String = Path.Combine(Path.GetTempPath(), "cansim-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
-        Dim home As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim home As String = TestFolder
         For Each f In {"Garneza_Empty.nspj", "Garneza_Empty.scr", "CANBUS_Simulator.chm"}
             If File.Exists(Path.Combine(home, f)) Then File.Copy(Path.Combine(home, f), Path.Combine(dir, f))
         Next
