@@ -357,13 +357,13 @@ Partial Public Class diaSettings
     Private Sub cmbVehicleSystemInstance_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbVehicleSystemInstance1.SelectedIndexChanged, cmbVehicleSystemInstance2.SelectedIndexChanged, cmbVehicleSystemInstance3.SelectedIndexChanged, cmbVehicleSystemInstance4.SelectedIndexChanged
         Select Case sender.name
             Case "cmbVehicleSystemInstance1"
-                txtDeviceName8_1.Text = ((Convert.ToByte(txtDeviceName8_1.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+                txtDeviceName8_1.Text = ((Convert.ToByte(txtDeviceName8_1.Text, 16) And &HF0) + CByte(sender.SelectedIndex)).ToString("X2")
             Case "cmbVehicleSystemInstance2"
-                txtDeviceName8_2.Text = ((Convert.ToByte(txtDeviceName8_2.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+                txtDeviceName8_2.Text = ((Convert.ToByte(txtDeviceName8_2.Text, 16) And &HF0) + CByte(sender.SelectedIndex)).ToString("X2")
             Case "cmbVehicleSystemInstance3"
-                txtDeviceName8_3.Text = ((Convert.ToByte(txtDeviceName8_3.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+                txtDeviceName8_3.Text = ((Convert.ToByte(txtDeviceName8_3.Text, 16) And &HF0) + CByte(sender.SelectedIndex)).ToString("X2")
             Case "cmbVehicleSystemInstance4"
-                txtDeviceName8_4.Text = ((Convert.ToByte(txtDeviceName8_4.Text, 16) And &HF0) + sender.SelectedIndex).ToString("X2")
+                txtDeviceName8_4.Text = ((Convert.ToByte(txtDeviceName8_4.Text, 16) And &HF0) + CByte(sender.SelectedIndex)).ToString("X2")
         End Select
     End Sub
 
