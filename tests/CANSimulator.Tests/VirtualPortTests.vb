@@ -23,7 +23,7 @@ Public Class VirtualPortTests
         Dim menu = Function() Item(main.Controls.OfType(Of MenuStrip)().First().Items, "VirtualSerialPort3ToolStripMenuItem")
         Try
             OnUI(Sub()
-                     main.ConFigDevice.FaultQty = 8
+                     main.ConFigDevice.FaultQty = 16
                      menu().PerformClick()
                  End Sub)
             Assert.True(OnUI(Function() menu().Checked), "VCOM3 opens")
@@ -31,7 +31,7 @@ Public Class VirtualPortTests
             Dim before As Single = OnUI(Function() main.AnalogInput_g(0, 1))
             Using s As New FileStream("/tmp/vcom/VCOM3.S", FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
                 For Each bad In {True, False}
-                    Dim bytes = Frame(bad, 0, 0, 1, value(0), value(1), value(2), value(3)).Concat(Frame(bad, 0, 2, 5, 0, 0, 0)).ToArray()
+                    Dim bytes = Frame(bad, 0, 0, 1, value(0), value(1), value(2), value(3)).Concat(Frame(bad, 0, 2, 5, 1, 0, 0)).ToArray()
                     s.Write(bytes, 0, bytes.Length)
                     s.Flush()
                     Pump(1000)
@@ -42,7 +42,8 @@ Public Class VirtualPortTests
                 Next
             End Using
             Assert.Equal(12.5F, OnUI(Function() main.AnalogInput_g(0, 1)))
-            Assert.Equal({True, False, True}, OnUI(Function() {main.FaultInput_g(0, 0), main.FaultInput_g(0, 1), main.FaultInput_g(0, 2)}))
+            ' Payload bytes are little-endian: byte 1 holds inputs 8 to 15.
+            Assert.Equal({True, False, True, True, False}, OnUI(Function() {main.FaultInput_g(0, 0), main.FaultInput_g(0, 1), main.FaultInput_g(0, 2), main.FaultInput_g(0, 8), main.FaultInput_g(0, 9)}))
         Finally
             OnUI(Sub() If menu().Checked Then menu().PerformClick())
             CloseProgram(main)
