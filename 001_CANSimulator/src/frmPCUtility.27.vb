@@ -39,6 +39,10 @@ Partial Public Class frmPCUtility
                 MsgBox("Device " & -i & " has a transition that does not join two states", MsgBoxStyle.Critical, "Cannot connect")
                 Exit Sub
             End If
+            ' Five bytes per analog input, which Analog2Raw fills before each script runs.
+            For k = 0 To 31
+                If RawAnalogInput(k) Is Nothing Then ReDim RawAnalogInput(k)(4)
+            Next
             FirstTimeEnterState = True
             initializeState()
             clearAllGlobalReg()
@@ -54,8 +58,8 @@ Partial Public Class frmPCUtility
                     ' Watchdog n belongs to device n.
                     For i = 0 To 7
                         Dim used As Boolean = i < ConFigDevice.DeviceQty
-                        CanCtrl1.TxWatchdogCANID(i) = WatchdogCANID(IIf(used, ConFigDevice.TxWatchdogCANID(i), 0), Not ConFigDevice.Use11BitsCANID)
-                        CanCtrl1.RxWatchdogCANID(i) = WatchdogCANID(IIf(used, ConFigDevice.RxWatchdogCANID(i), 0), Not ConFigDevice.Use11BitsCANID)
+                        CanCtrl1.TxWatchdogCANID(i) = WatchdogCANID(If(used, ConFigDevice.TxWatchdogCANID(i), 0UI), Not ConFigDevice.Use11BitsCANID)
+                        CanCtrl1.RxWatchdogCANID(i) = WatchdogCANID(If(used, ConFigDevice.RxWatchdogCANID(i), 0UI), Not ConFigDevice.Use11BitsCANID)
                         SetTxWatchdogEnable(i, used AndAlso ConFigDevice.TxWatchdogEnable(i))
                         CallByName(CanCtrl1, "RxWatchdog" & i & "Enable", CallType.Set, used AndAlso ConFigDevice.RxWatchdogEnable(i))
                         CanCtrl1.SetRxSync(i, used AndAlso ConFigDevice.RxWatchdogSyncEnable AndAlso ConFigDevice.RxWatchdogAsSync(i))
@@ -73,6 +77,9 @@ Partial Public Class frmPCUtility
             EnableDisableVirtualSerialPortToolStripMenuItem.Enabled = False
             setSecurity()
             ToolStripStatusToolEnable.Text = "Connected with Simulator    "
+            ' Sent frames are stamped from here until the first received frame sets the clock.
+            times27bit_tick = 0
+            timeStart = Now
             timControl.Start()
         Else
             timControl.Stop()
