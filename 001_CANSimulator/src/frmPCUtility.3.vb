@@ -117,7 +117,7 @@ Partial Public Class frmPCUtility
         End If
     End Sub
 
-    Private Sub frmPCUtility_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmPCUtility_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         IamCloseingApp = True
         closed_App()
     End Sub
