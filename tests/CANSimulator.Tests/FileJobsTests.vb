@@ -145,6 +145,17 @@ Public Class FileJobsTests
                      Assert.Equal(0, CInt(main.ConFigDevice.Protocol))
                      Assert.Contains("Protocol: CAN Bus", Status(main))
                      Assert.Contains("CAN Baud Rate: 500000 bps", Status(main))
+                     Item(main, "SimulaorSettingsToolStripMenuItem").PerformClick()
+                     CType(main.diaDeviceConfig.Controls.Find("cmbDeviceQty", True)(0), ComboBox).SelectedIndex = 0
+                     CType(main.diaDeviceConfig.Controls.Find("Cancel_Button", True)(0), Button).PerformClick()
+                     Assert.Equal(3, CInt(main.ConFigDevice.DeviceQty))
+                     main.ConFigDevice.CANBUS_BaudRate = 125000
+                     Item(main, "SaveAllToolStripMenuItem").PerformClick()
+                 End Sub)
+            Answer(dcfg)
+            OnUI(Sub()
+                     Item(main, "OpenSettingsToolStripMenuItem").PerformClick()
+                     Assert.Equal(125000, main.ConFigDevice.CANBUS_BaudRate)
                  End Sub)
         Finally
             CloseProgram(main)
