@@ -1,0 +1,162 @@
+Imports System.ComponentModel
+Imports System.Reflection
+
+''' <summary>
+''' The Simulator Settings wizard from the main menu: the checks its device pages rest on, the
+''' CANopen error register dialog, and what OK stores carried on through the settings and OD files.
+''' </summary>
+Public Class SettingsChecksTests
+    ' Raises Validating and, when it is not cancelled, Validated, as leaving the box does.
+    Private Shared Function Leave(box As Control, text As String) As Boolean
+        box.Text = text
+        Dim args As New CancelEventArgs
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {args})
+        If Not args.Cancel Then GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
+        Return Not args.Cancel
+    End Function
+
+    ' Opens Simulator Settings, picks protocol and device count and presses Next up to the page.
+    Private Shared Function Wizard(main As frmPCUtility, protocol As Integer, devices As Integer, page As Integer) As diaSettings
+        main.SimulaorSettingsToolStripMenuItem.PerformClick()
+        Dim dia = main.diaDeviceConfig
+        dia.cmbProtocol.SelectedIndex = protocol
+        dia.cmbDeviceQty.SelectedIndex = devices - 1
+        For i As Integer = 1 To 16
+            If dia.TabControl1.SelectedIndex = page Then Exit For
+            dia.OK_Button.PerformClick()
+        Next
+        Assert.Equal(page, dia.TabControl1.SelectedIndex)
+        Return dia
+    End Function
+
+    ' Answers the coming file dialogs in turn, as a person types each path and presses Save / Open.
+    Private Shared Sub Answer(ParamArray paths As String())
+        Dim todo As New Queue(Of String)(paths.Select(Function(p) Path.GetFullPath(p)))
+        Dim last As Form = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f IsNot last AndAlso f.Visible)
+                               If dlg Is Nothing Then Return
+                               last = dlg
+                               Dim owner = dlg.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
+                               Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+                               CType(field("fileNameComboBox"), ComboBox).Text = todo.Dequeue()
+                               If todo.Count = 0 Then t.Stop()
+                               CType(field("openSaveButton"), Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Sub Run(job As Action(Of frmPCUtility))
+        Dim main As frmPCUtility = StartProgram()
+        Try
+            OnUI(Sub() job(main))
+        Finally
+            CloseProgram(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RxWatchdogMustBeOneOfTheDevicesRxIdsAndPreviousGoesBack()
+        Run(Sub(main)
+                Dim dia = Wizard(main, 0, 1, 4)
+                dia.numReceivedCANID_Qty1.Value = 1
+                dia.txtReceiveCANID1_1.Text = "123"
+                dia.chkRxWatchdogEnable1.Checked = True
+                Leave(dia.txtRxWatchdogCANID1, "124")
+                Assert.Contains("Rx Watchdog CAN ID must belong to ""Rx CAN ID 1""", Messages)
+                dia.OK_Button.PerformClick()
+                Assert.Contains("Rx Watchdog CAN ID must be one of Rx CAN IDs", Messages)
+                Assert.Equal(4, dia.TabControl1.SelectedIndex)
+                dia.btnPrevious.PerformClick()
+                Assert.Equal("3 Next", dia.TabControl1.SelectedIndex & " " & dia.OK_Button.Text)
+                dia.OK_Button.PerformClick()
+                Leave(dia.txtRxWatchdogCANID1, "0123")
+                Assert.Equal(SystemColors.Window, dia.txtRxWatchdogCANID1.BackColor)
+                dia.OK_Button.PerformClick()
+                Assert.True(dia.IsDisposed AndAlso main.ConFigDevice.RxWatchdogEnable(0))
+                Assert.Equal(&H123UI, main.ConFigDevice.RxWatchdogCANID(0))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CANopenNodeIdsAreInRangeAndUniqueAndSaveAllWritesTheODFile()
+        Run(Sub(main)
+                Dim dia = Wizard(main, 2, 2, 12)
+                dia.btnPrevious.PerformClick()
+                Assert.Equal(2, dia.TabControl1.SelectedIndex)
+                dia.OK_Button.PerformClick()
+                Assert.Equal(12, dia.TabControl1.SelectedIndex)
+                Assert.False(Leave(dia.txtNodeID1, "80"))
+                Assert.False(Leave(dia.txtNodeID1, "0"))
+                Assert.Contains("Node ID must be hex in Range 0x1 to 0x7F", Messages)
+                Assert.True(Leave(dia.txtNodeID1, "7F"))
+                dia.OK_Button.PerformClick()
+                Assert.False(Leave(dia.txtNodeID2, "7f"))
+                Assert.Contains("Node ID must be unique", Messages)
+                Messages.Clear()
+                dia.OK_Button.PerformClick()
+                Assert.Equal({"Node ID must be unique"}, Messages)
+                Assert.True(Leave(dia.txtNodeID2, "5"))
+                dia.OK_Button.PerformClick()
+                Assert.True(dia.IsDisposed)
+                Assert.Equal({CByte(&H7F), CByte(5)}, {main.ConFigDevice.NodeID(0), main.ConFigDevice.NodeID(1)})
+                Answer("bench.dcfg", "bench.od")
+                main.SaveAllToolStripMenuItem.PerformClick()
+                Assert.True(File.Exists("bench.dcfg") AndAlso New FileInfo("bench.od").Length > 0)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ErrorRegisterDialogsBoxesGiveTheRegisterTheFaultStores()
+        Run(Sub(main)
+                Dim dia = Wizard(main, 2, 1, 2)
+                dia.cmbFaultQty.SelectedIndex = 1
+                dia.txtFault1.Text = "Overheat"
+                dia.lblFault1ErrorRegister.Text = "4C"
+                Dim shown As String = Nothing
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       Dim reg = Application.OpenForms.OfType(Of diaErrorRegister)().FirstOrDefault(Function(f) f.Visible)
+                                       If reg Is Nothing Then Return
+                                       t.Stop()
+                                       Dim boxes = {reg.chkGen, reg.chkCurrent, reg.chkVoltage, reg.chkTemperature, reg.chkComm, reg.chkDevice, reg.chkReserved, reg.chkMfg}
+                                       shown = String.Concat(boxes.Select(Function(c) If(c.Checked, "1", "0")))
+                                       reg.chkVoltage.Checked = False
+                                       reg.chkComm.Checked = True
+                                       reg.chkMfg.Checked = True
+                                       reg.OK_Button.PerformClick()
+                                   End Sub
+                t.Start()
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dia.lblFault1ErrorRegister, New Object() {EventArgs.Empty})
+                ' 4C: generic is always set, the reserved bit 6 never.
+                Assert.Equal("10110000", shown)
+                Assert.Equal("99", dia.lblFault1ErrorRegister.Text)
+                dia.OK_Button.PerformClick()
+                dia.OK_Button.PerformClick()
+                Assert.True(dia.IsDisposed)
+                Assert.Equal(CByte(&H99), main.ConFigDevice.FaultRegister(0))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J1939FunctionAndVehicleSystemGoIntoTheNameAndComeBackFromTheSettingsFile()
+        Run(Sub(main)
+                Dim dia = Wizard(main, 1, 1, 8)
+                Assert.True(Leave(dia.txtFunction1, "171"))
+                Assert.True(Leave(dia.txtVehicleSystem1, "85"))
+                dia.OK_Button.PerformClick()
+                Assert.True(dia.IsDisposed)
+                Assert.Equal({CByte(&HAB), CByte(&HAA)}, {main.ConFigDevice.DeviceName(0, 5), main.ConFigDevice.DeviceName(0, 6)})
+                Answer("name.dcfg")
+                main.SaveSettingsAsToolStripMenuItem.PerformClick()
+                main.ConFigDevice.DeviceName(0, 5) = 0 : main.ConFigDevice.DeviceName(0, 6) = 0
+                Answer("name.dcfg")
+                main.OpenSettingsToolStripMenuItem.PerformClick()
+                Assert.Equal({CByte(&HAB), CByte(&HAA)}, {main.ConFigDevice.DeviceName(0, 5), main.ConFigDevice.DeviceName(0, 6)})
+                main.SimulaorSettingsToolStripMenuItem.PerformClick()
+                Assert.Equal({"171", "85"}, {main.diaDeviceConfig.txtFunction1.Text, main.diaDeviceConfig.txtVehicleSystem1.Text})
+                main.diaDeviceConfig.Cancel_Button.PerformClick()
+            End Sub)
+    End Sub
+End Class
