@@ -1,29 +1,8 @@
-Imports System.ComponentModel
-Imports System.Reflection
-
 ''' <summary>
 ''' External Inputs > Analog Inputs: a value typed into an input's box reaches AnalogInput_g when
 ''' it is a number within the input's limits, and is refused with the window's message otherwise.
 ''' </summary>
 Public Class AnalogInputTests
-    Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T AndAlso c.Name = name Then Return DirectCast(c, T)
-            Dim found = Find(Of T)(c, name)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
-
-    ' Leaving the box: Validating, then Validated unless it was cancelled. Returns whether accepted.
-    Private Shared Function Leave(box As TextBox, text As String) As Boolean
-        box.Text = text
-        Dim e As New CancelEventArgs()
-        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {e})
-        If Not e.Cancel Then GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-        Return Not e.Cancel
-    End Function
-
     <Fact>
     Public Sub TypedValuesReachTheInputOnlyWhenNumericAndWithinLimits()
         Dim main As frmPCUtility = StartProgram()

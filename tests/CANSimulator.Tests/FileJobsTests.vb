@@ -6,42 +6,18 @@ Imports Dataweb.NShape.WinFormsUI
 ''' (.dcfg) and state machines (.nspj with its .scr) saved and opened again through the menus.
 ''' </summary>
 Public Class FileJobsTests
-    Private Shared Function Item(main As frmPCUtility, name As String) As ToolStripMenuItem
-        Dim all = main.Controls.OfType(Of MenuStrip)().First().Items.OfType(Of ToolStripMenuItem).ToList()
-        all.AddRange(all.SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)).ToList())
-        Return all.First(Function(m) m.Name = name)
-    End Function
-
     Private Shared Function Status(main As frmPCUtility) As String
         Return String.Join("|", main.Controls.OfType(Of StatusStrip)().First().Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
     End Function
 
     Private Shared Function Display(main As frmPCUtility, device As Integer) As Display
-        Return CType(main.frmDevice(device).Controls.Find("DisplayNshape", True)(0), Display)
+        Return Find(Of Display)(main.frmDevice(device), "DisplayNshape")
     End Function
-
-    ' Answers the next file dialog with the path, as a person types it and presses Save / Open.
-    Private Shared Sub Answer(path As String)
-        OnUI(Sub()
-                 Dim t As New Timer With {.Interval = 100}
-                 AddHandler t.Tick, Sub()
-                                        Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
-                                        If dlg Is Nothing Then Return
-                                        t.Stop()
-                                        Dim owner = dlg.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
-                                        Dim field = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner)
-                                        CType(field("fileNameComboBox"), ComboBox).Text = path
-                                        CType(field("openSaveButton"), Button).PerformClick()
-                                    End Sub
-                 t.Start()
-             End Sub)
-    End Sub
 
     ' A press and release of the left button on the display, as a person draws.
     Private Shared Sub Press(d As Display, x As Integer, y As Integer, Optional toX As Integer = -1)
         For Each ev In {"OnMouseDown", "OnMouseUp"}
-            GetType(Control).GetMethod(ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d,
-                New Object() {New MouseEventArgs(MouseButtons.Left, 1, If(ev = "OnMouseUp" AndAlso toX >= 0, toX, x), y, 0)})
+            Raise(d, ev, New MouseEventArgs(MouseButtons.Left, 1, If(ev = "OnMouseUp" AndAlso toX >= 0, toX, x), y, 0))
         Next
     End Sub
 
@@ -90,11 +66,7 @@ Public Class FileJobsTests
         For Each f In {"Garneza_Cur.dcfg", "Garneza_Cur.nspj", "Garneza_Cur.scr", "Garneza_Cur.od"}
             Assert.True(File.Exists(f), f)
         Next
-        main = OnUI(Function()
-                        Dim m As New frmPCUtility()
-                        m.Show()
-                        Return m
-                    End Function)
+        main = ShowProgram()
         Try
             OnUI(Sub()
                      Assert.Equal({"Device 1", "Device 2"}, main.MdiChildren.Where(Function(f) f.Visible).Select(Function(f) f.Text).OrderBy(Function(t) t))
@@ -113,13 +85,13 @@ Public Class FileJobsTests
         Dim dcfg As String = Path.GetFullPath("bench.dcfg")
         Try
             OnUI(Sub()
-                     Item(main, "SimulaorSettingsToolStripMenuItem").PerformClick()
+                     main.SimulaorSettingsToolStripMenuItem.PerformClick()
                      Dim dia = main.diaDeviceConfig
-                     Dim box = Function(n As String) dia.Controls.Find(n, True)(0)
+                     Dim box = Function(n As String) Find(Of Control)(dia, n)
                      CType(box("cmbDeviceQty"), ComboBox).SelectedIndex = 2
                      CType(box("cmbProtocol"), ComboBox).SelectedIndex = 0
                      box("txtCANBUSBaudRate").Text = "2M"
-                     GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box("txtCANBUSBaudRate"), New Object() {New ComponentModel.CancelEventArgs})
+                     Raise(box("txtCANBUSBaudRate"), "OnValidating", New ComponentModel.CancelEventArgs)
                      Assert.Contains("CAN bus Baud Rate must be in the range [25k, 1M] ", Messages)
                      box("txtCANBUSBaudRate").Text = "500K"
                      Dim pages As New List(Of Integer)
@@ -131,30 +103,32 @@ Public Class FileJobsTests
                      Assert.Equal(3, CInt(main.ConFigDevice.DeviceQty))
                      Assert.Contains("CAN Baud Rate: 500000 bps", Status(main))
                  End Sub)
-            Answer(dcfg)
-            OnUI(Sub() Item(main, "SaveSettingsAsToolStripMenuItem").PerformClick())
+            OnUI(Sub()
+                     Answer(dcfg)
+                     main.SaveSettingsAsToolStripMenuItem.PerformClick()
+                 End Sub)
             OnUI(Sub()
                      main.ConFigDevice.DeviceQty = 4
                      main.ConFigDevice.Protocol = 1
                      main.ConFigDevice.CANBUS_BaudRate = 250000
                  End Sub)
-            Answer(dcfg)
             OnUI(Sub()
-                     Item(main, "OpenSettingsToolStripMenuItem").PerformClick()
+                     Answer(dcfg)
+                     main.OpenSettingsToolStripMenuItem.PerformClick()
                      Assert.Equal(3, CInt(main.ConFigDevice.DeviceQty))
                      Assert.Equal(0, CInt(main.ConFigDevice.Protocol))
                      Assert.Contains("Protocol: CAN Bus", Status(main))
                      Assert.Contains("CAN Baud Rate: 500000 bps", Status(main))
-                     Item(main, "SimulaorSettingsToolStripMenuItem").PerformClick()
-                     CType(main.diaDeviceConfig.Controls.Find("cmbDeviceQty", True)(0), ComboBox).SelectedIndex = 0
-                     CType(main.diaDeviceConfig.Controls.Find("Cancel_Button", True)(0), Button).PerformClick()
+                     main.SimulaorSettingsToolStripMenuItem.PerformClick()
+                     Find(Of ComboBox)(main.diaDeviceConfig, "cmbDeviceQty").SelectedIndex = 0
+                     Find(Of Button)(main.diaDeviceConfig, "Cancel_Button").PerformClick()
                      Assert.Equal(3, CInt(main.ConFigDevice.DeviceQty))
                      main.ConFigDevice.CANBUS_BaudRate = 125000
-                     Item(main, "SaveAllToolStripMenuItem").PerformClick()
+                     main.SaveAllToolStripMenuItem.PerformClick()
                  End Sub)
-            Answer(dcfg)
             OnUI(Sub()
-                     Item(main, "OpenSettingsToolStripMenuItem").PerformClick()
+                     Answer(dcfg)
+                     main.OpenSettingsToolStripMenuItem.PerformClick()
                      Assert.Equal(125000, main.ConFigDevice.CANBUS_BaudRate)
                  End Sub)
         Finally
@@ -168,23 +142,27 @@ Public Class FileJobsTests
         Dim nspj As String = Path.GetFullPath("bench.nspj")
         Try
             Dim drawn As String = OnUI(Function()
-                                           Item(main, "NewToolStripMenuItem").PerformClick()
+                                           main.NewToolStripMenuItem.PerformClick()
                                            Return Draw(main)
                                        End Function)
-            Answer(nspj)
-            OnUI(Sub() Item(main, "SaveStateMAsToolStripMenuItem").PerformClick())
-            Assert.True(File.Exists("bench.scr"))
-            OnUI(Sub() Item(main, "NewToolStripMenuItem").PerformClick())
-            Assert.Empty(OnUI(Function() Display(main, 0).Diagram.Shapes.ToList()))
-            Answer(nspj)
             OnUI(Sub()
-                     Item(main, "OpenStateMToolStripMenuItem").PerformClick()
+                     Answer(nspj)
+                     main.SaveStateMAsToolStripMenuItem.PerformClick()
+                 End Sub)
+            Assert.True(File.Exists("bench.scr"))
+            OnUI(Sub() main.NewToolStripMenuItem.PerformClick())
+            Assert.Empty(OnUI(Function() Display(main, 0).Diagram.Shapes.ToList()))
+            OnUI(Sub()
+                     Answer(nspj)
+                     main.OpenStateMToolStripMenuItem.PerformClick()
                      AssertDrawn(main, drawn)
                  End Sub)
             Dim id As String = OnUI(Function() CType(Display(main, 0).Diagram.Shapes.First(), Advanced.IEntity).Id.ToString())
             File.WriteAllText("bench.scr", File.ReadAllText("bench.scr").Replace(id, Guid.NewGuid().ToString()))
-            Answer(nspj)
-            OnUI(Sub() Item(main, "OpenStateMToolStripMenuItem").PerformClick())
+            OnUI(Sub()
+                     Answer(nspj)
+                     main.OpenStateMToolStripMenuItem.PerformClick()
+                 End Sub)
             Pump(300)
             Assert.Contains("Script Files crashed!", Messages)
         Finally

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class InputFormsTests
     Private Shared Function Box(frm As Form, group As String, text As String) As CheckBox
-        Return frm.Controls.Find(group, True)(0).Controls.OfType(Of CheckBox)().First(Function(c) c.Text = text)
+        Return Find(Of Control)(frm, group).Controls.OfType(Of CheckBox)().First(Function(c) c.Text = text)
     End Function
 
     <Fact>
@@ -16,9 +16,8 @@ Public Class InputFormsTests
                      main.ConFigDevice.FaultName(2) = "F3"
                      main.ConFigDevice.WarningQty = 3
                      main.ConFigDevice.WarningName(2) = "W3"
-                     Dim inputs = CType(main.Controls.OfType(Of MenuStrip)().First().Items("ExternalInputsToolStripMenuItem"), ToolStripMenuItem)
-                     inputs.DropDownItems("FaultInputsToolStripMenuItem").PerformClick()
-                     inputs.DropDownItems("WarningInputsToolStripMenuItem").PerformClick()
+                     main.FaultInputsToolStripMenuItem.PerformClick()
+                     main.WarningInputsToolStripMenuItem.PerformClick()
                      Dim fault As Form = main.MdiChildren.OfType(Of frmFaultInput)().First()
                      Dim warning As Form = main.MdiChildren.OfType(Of frmWarning)().First()
 

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The outside program's side of Connect / Disconnect and of the virtual serial port: command
 ''' frames on a VCOM pair connect and disconnect the simulator, and while it runs, changed fault /
@@ -12,8 +10,9 @@ Public Class OutsideProgramTests
         Return body.Concat({CByte(sum And &HFF), CByte((sum >> 8) And &HFF)}).ToArray()
     End Function
 
-    Private Shared Function Member(o As Object, name As String) As Object
-        Return o.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
+    ' Help > Enable/Disable Virtual Serial Port's item of the given VCOM pair.
+    Private Shared Function PortItem(main As frmPCUtility, port As Integer) As ToolStripMenuItem
+        Return CType(main.EnableDisableVirtualSerialPortToolStripMenuItem.DropDownItems("VirtualSerialPort" & port & "ToolStripMenuItem"), ToolStripMenuItem)
     End Function
 
     ' Starts the program with one or two devices on the box and the given VCOM port open.
@@ -26,17 +25,17 @@ Public Class OutsideProgramTests
                  main.ConFigDevice.FaultQty = 16
                  main.ConFigDevice.WarningQty = 8
                  main.ConFigDevice.DeviceComPort = "/dev/ttyUSBcansim0"
-                 DirectCast(Member(main, "VirtualSerialPort" & port & "ToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+                 PortItem(main, port).PerformClick()
              End Sub)
-        Assert.True(OnUI(Function() DirectCast(Member(main, "VirtualSerialPort" & port & "ToolStripMenuItem"), ToolStripMenuItem).Checked), "VCOM" & port & " opens")
+        Assert.True(OnUI(Function() PortItem(main, port).Checked), "VCOM" & port & " opens")
         Return main
     End Function
 
     Private Shared Sub Finish(main As frmPCUtility, port As Integer)
-        Dim menu As ToolStripMenuItem = Member(main, "menuItemComOnline")
+        Dim menu As ToolStripMenuItem = main.menuItemComOnline
         OnUI(Sub()
                  If menu.Text <> "Connect" Then menu.PerformClick()
-                 Dim item As ToolStripMenuItem = Member(main, "VirtualSerialPort" & port & "ToolStripMenuItem")
+                 Dim item As ToolStripMenuItem = PortItem(main, port)
                  If item.Checked Then item.PerformClick()
              End Sub)
         CloseProgram(main)
@@ -45,8 +44,8 @@ Public Class OutsideProgramTests
     <Fact>
     Public Sub CommandFramesConnectAndDisconnectTheSimulator()
         Dim main As frmPCUtility = StartLinked(5, 1)
-        Dim ctrl As CANCtrl.CANCtrl = Member(main, "CanCtrl1")
-        Dim menu As ToolStripMenuItem = Member(main, "menuItemComOnline")
+        Dim ctrl As CANCtrl.CANCtrl = main.CanCtrl1
+        Dim menu As ToolStripMenuItem = main.menuItemComOnline
         Try
             Using s As New FileStream("/tmp/vcom/VCOM5.S", FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
                 Dim connect = Frame(&HFF, &HF0, 0)
@@ -90,7 +89,7 @@ Public Class OutsideProgramTests
                                       End Sub) With {.IsBackground = True}
         t.Start()
         Dim main As frmPCUtility = StartLinked(6, 2)
-        Dim menu As ToolStripMenuItem = Member(main, "menuItemComOnline")
+        Dim menu As ToolStripMenuItem = main.menuItemComOnline
         Try
             OnUI(Sub() menu.PerformClick())
             Assert.Equal("Disonnect", OnUI(Function() menu.Text))

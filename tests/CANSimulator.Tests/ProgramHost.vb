@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Test helper: runs the program's forms on one UI thread with a message loop, as the program
 ''' runs them, in a working folder of its own holding the files the program reads at its start.
-''' Message boxes are answered (OK) and their texts recorded in Messages.
+''' Message boxes are answered (OK) and their texts recorded in Messages. The helpers below find
+''' controls, leave boxes and answer dialogs as a person does, for all the test classes.
 ''' </summary>
 Public Module ProgramHost
     Public ReadOnly Messages As New List(Of String)
@@ -50,6 +51,11 @@ Public Module ProgramHost
         Next
         Environment.CurrentDirectory = dir
         Messages.Clear()
+        Return ShowProgram()
+    End Function
+
+    ''' <summary>The main window started in the current folder, as the program starts it.</summary>
+    Public Function ShowProgram() As frmPCUtility
         Return OnUI(Function()
                         Dim main As New frmPCUtility()
                         main.Show()
@@ -63,6 +69,61 @@ Public Module ProgramHost
                  main.Close()
                  main.Dispose()
              End Sub)
+    End Sub
+
+    ''' <summary>The control of type T with the given name among parent's controls, at any depth.</summary>
+    Public Function Find(Of T As Control)(parent As Control, name As String) As T
+        Return parent.Controls.Find(name, True).OfType(Of T)().First()
+    End Function
+
+    ''' <summary>Calls the control's protected On... method of an event, as Windows Forms does.</summary>
+    Public Sub Raise(ctl As Control, name As String, args As EventArgs)
+        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, New Object() {args})
+    End Sub
+
+    ''' <summary>
+    ''' Types the text into the box and leaves it: Validating, then Validated unless it was cancelled.
+    ''' True when the text is accepted.
+    ''' </summary>
+    Public Function Leave(box As Control, text As String) As Boolean
+        box.Text = text
+        Dim args As New ComponentModel.CancelEventArgs
+        Raise(box, "OnValidating", args)
+        If Not args.Cancel Then Raise(box, "OnValidated", EventArgs.Empty)
+        Return Not args.Cancel
+    End Function
+
+    ''' <summary>Once a form of type T shows (a modal dialog), hands it to answer. Called on the UI thread.</summary>
+    Public Sub WhenShown(Of T As Form)(answer As Action(Of T))
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                   If f Is Nothing Then Return
+                                   timer.Stop()
+                                   answer(f)
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the coming file dialogs (Mono's FileDialog.DialogForm) in turn, as a person types each
+    ''' path and presses Save / Open. Called on the UI thread.
+    ''' </summary>
+    Public Sub Answer(ParamArray paths As String())
+        Dim todo As New Queue(Of String)(paths.Select(Function(p) Path.GetFullPath(p)))
+        Dim last As Form = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f IsNot last AndAlso f.Visible)
+                               If dlg Is Nothing Then Return
+                               last = dlg
+                               Dim owner = dlg.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
+                               Dim field = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner)
+                               CType(field("fileNameComboBox"), ComboBox).Text = todo.Dequeue()
+                               If todo.Count = 0 Then t.Stop()
+                               CType(field("openSaveButton"), Button).PerformClick()
+                           End Sub
+        t.Start()
     End Sub
 
     Private Sub StartUI()

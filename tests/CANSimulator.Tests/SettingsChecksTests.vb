@@ -1,20 +1,8 @@
-Imports System.ComponentModel
-Imports System.Reflection
-
 ''' <summary>
 ''' The Simulator Settings wizard from the main menu: the checks its device pages rest on, the
 ''' CANopen error register dialog, and what OK stores carried on through the settings and OD files.
 ''' </summary>
 Public Class SettingsChecksTests
-    ' Raises Validating and, when it is not cancelled, Validated, as leaving the box does.
-    Private Shared Function Leave(box As Control, text As String) As Boolean
-        box.Text = text
-        Dim args As New CancelEventArgs
-        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {args})
-        If Not args.Cancel Then GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
-        Return Not args.Cancel
-    End Function
-
     ' Opens Simulator Settings, picks protocol and device count and presses Next up to the page.
     Private Shared Function Wizard(main As frmPCUtility, protocol As Integer, devices As Integer, page As Integer) As diaSettings
         main.SimulaorSettingsToolStripMenuItem.PerformClick()
@@ -28,24 +16,6 @@ Public Class SettingsChecksTests
         Assert.Equal(page, dia.TabControl1.SelectedIndex)
         Return dia
     End Function
-
-    ' Answers the coming file dialogs in turn, as a person types each path and presses Save / Open.
-    Private Shared Sub Answer(ParamArray paths As String())
-        Dim todo As New Queue(Of String)(paths.Select(Function(p) Path.GetFullPath(p)))
-        Dim last As Form = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f IsNot last AndAlso f.Visible)
-                               If dlg Is Nothing Then Return
-                               last = dlg
-                               Dim owner = dlg.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
-                               Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
-                               CType(field("fileNameComboBox"), ComboBox).Text = todo.Dequeue()
-                               If todo.Count = 0 Then t.Stop()
-                               CType(field("openSaveButton"), Button).PerformClick()
-                           End Sub
-        t.Start()
-    End Sub
 
     Private Shared Sub Run(job As Action(Of frmPCUtility))
         Dim main As frmPCUtility = StartProgram()
@@ -115,20 +85,15 @@ Public Class SettingsChecksTests
                 dia.txtFault1.Text = "Overheat"
                 dia.lblFault1ErrorRegister.Text = "4C"
                 Dim shown As String = Nothing
-                Dim t As New Timer With {.Interval = 100}
-                AddHandler t.Tick, Sub()
-                                       Dim reg = Application.OpenForms.OfType(Of diaErrorRegister)().FirstOrDefault(Function(f) f.Visible)
-                                       If reg Is Nothing Then Return
-                                       t.Stop()
-                                       Dim boxes = {reg.chkGen, reg.chkCurrent, reg.chkVoltage, reg.chkTemperature, reg.chkComm, reg.chkDevice, reg.chkReserved, reg.chkMfg}
-                                       shown = String.Concat(boxes.Select(Function(c) If(c.Checked, "1", "0")))
-                                       reg.chkVoltage.Checked = False
-                                       reg.chkComm.Checked = True
-                                       reg.chkMfg.Checked = True
-                                       reg.OK_Button.PerformClick()
-                                   End Sub
-                t.Start()
-                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dia.lblFault1ErrorRegister, New Object() {EventArgs.Empty})
+                WhenShown(Of diaErrorRegister)(Sub(reg)
+                                                   Dim boxes = {reg.chkGen, reg.chkCurrent, reg.chkVoltage, reg.chkTemperature, reg.chkComm, reg.chkDevice, reg.chkReserved, reg.chkMfg}
+                                                   shown = String.Concat(boxes.Select(Function(c) If(c.Checked, "1", "0")))
+                                                   reg.chkVoltage.Checked = False
+                                                   reg.chkComm.Checked = True
+                                                   reg.chkMfg.Checked = True
+                                                   reg.OK_Button.PerformClick()
+                                               End Sub)
+                Raise(dia.lblFault1ErrorRegister, "OnDoubleClick", EventArgs.Empty)
                 ' 4C: generic is always set, the reserved bit 6 never.
                 Assert.Equal("10110000", shown)
                 Assert.Equal("99", dia.lblFault1ErrorRegister.Text)

@@ -9,24 +9,16 @@ Public Class VirtualPortTests
         Return body.Concat({CByte(sum And &HFF), CByte(sum >> 8)}).ToArray()
     End Function
 
-    Private Shared Function Item(items As ToolStripItemCollection, name As String) As ToolStripMenuItem
-        For Each i In items.OfType(Of ToolStripMenuItem)()
-            Dim found = If(i.Name = name, i, Item(i.DropDownItems, name))
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
-
     <Fact>
     Public Sub AnalogAndFaultFramesReachTheInputsUnlessTheirSumIsBad()
         Dim main As frmPCUtility = StartProgram()
-        Dim menu = Function() Item(main.Controls.OfType(Of MenuStrip)().First().Items, "VirtualSerialPort3ToolStripMenuItem")
+        Dim menu As ToolStripMenuItem = main.VirtualSerialPort3ToolStripMenuItem
         Try
             OnUI(Sub()
                      main.ConFigDevice.FaultQty = 16
-                     menu().PerformClick()
+                     menu.PerformClick()
                  End Sub)
-            Assert.True(OnUI(Function() menu().Checked), "VCOM3 opens")
+            Assert.True(OnUI(Function() menu.Checked), "VCOM3 opens")
             Dim value = BitConverter.GetBytes(12.5F)
             Dim before As Single = OnUI(Function() main.AnalogInput_g(0, 1))
             Using s As New FileStream("/tmp/vcom/VCOM3.S", FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
@@ -45,7 +37,7 @@ Public Class VirtualPortTests
             ' Payload bytes are little-endian: byte 1 holds inputs 8 to 15.
             Assert.Equal({True, False, True, True, False}, OnUI(Function() {main.FaultInput_g(0, 0), main.FaultInput_g(0, 1), main.FaultInput_g(0, 2), main.FaultInput_g(0, 8), main.FaultInput_g(0, 9)}))
         Finally
-            OnUI(Sub() If menu().Checked Then menu().PerformClick())
+            OnUI(Sub() If menu.Checked Then menu.PerformClick())
             CloseProgram(main)
         End Try
     End Sub
