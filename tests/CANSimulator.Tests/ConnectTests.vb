@@ -1,21 +1,14 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Connect / Disconnect (menuItemComOnline) against the box stand-in (stubs/start-box.sh): Connect
 ''' compiles the initial state's script, opens the box and runs the state, whose frame the box loops
 ''' back; a script that does not compile leaves the program offline; Disconnect stops the traffic.
 ''' </summary>
 Public Class ConnectTests
-    ' The designer's Friend members (CanCtrl1, menuItemComOnline, ProjectNShape, DisplayNshape).
-    Private Shared Function Member(o As Object, name As String) As Object
-        Return o.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
-    End Function
-
     <Fact>
     Public Sub ConnectRunsTheInitialStateThroughTheBoxAndDisconnectStopsIt()
         Dim main As frmPCUtility = StartProgram()
-        Dim ctrl As CANCtrl.CANCtrl = Member(main, "CanCtrl1")
-        Dim menu As ToolStripMenuItem = Member(main, "menuItemComOnline")
+        Dim ctrl As CANCtrl.CANCtrl = main.CanCtrl1
+        Dim menu As ToolStripMenuItem = main.menuItemComOnline
         Dim received As New List(Of UInteger)
         AddHandler ctrl.Receive_CANBUS_Frames, Sub(qty, ids, remote, dlc, data, stamps)
                                                    SyncLock received
@@ -29,11 +22,11 @@ Public Class ConnectTests
                      main.ConFigDevice.DeviceQty = 1
                      main.ConFigDevice.Use11BitsCANID = True
                      main.ConFigDevice.DeviceComPort = "/dev/ttyUSBcansim0"
-                     Dim project As Dataweb.NShape.Project = Member(main, "ProjectNShape")
+                     Dim project As Dataweb.NShape.Project = main.ProjectNShape
                      state = project.Repository.GetTemplate("Action").CreateShape()
                      state.LineStyle = project.Design.LineStyles.Thick
                      state.Tag = "***TxCANFrame(0)(0) = 291" & vbLf & "TxCANFrame(0)(1) = 2 +" & vbLf
-                     DirectCast(Member(main.frmDevice(0), "DisplayNshape"), Dataweb.NShape.WinFormsUI.Display).InsertShape(state)
+                     main.frmDevice(0).DisplayNshape.InsertShape(state)
                      menu.PerformClick()
                  End Sub)
             Pump(500)
