@@ -2,19 +2,43 @@
 ''' Connect / Disconnect (menuItemComOnline) against the box stand-in (stubs/start-box.sh): Connect
 ''' compiles the initial state's script, opens the box and runs the state, whose frame the box loops
 ''' back; a script that does not compile leaves the program offline; Disconnect stops the traffic.
+''' The state machine moves along its arcs; J1939 and CANopen announce the device on the bus.
 ''' </summary>
 Public Class ConnectTests
+    ''' <summary>The ids of the frames the box sends to the program, as CanCtrl1 reports them.</summary>
+    Private Shared Function Listen(main As frmPCUtility) As List(Of UInteger)
+        Dim received As New List(Of UInteger)
+        AddHandler main.CanCtrl1.Receive_CANBUS_Frames, Sub(qty, ids, remote, dlc, data, stamps)
+                                                            SyncLock received
+                                                                received.AddRange(ids.Take(qty))
+                                                            End SyncLock
+                                                        End Sub
+        Return received
+    End Function
+
+    ''' <summary>Whether a frame of the id came, compared in the mask's bits (the 29-bit id by default).</summary>
+    Private Shared Function Got(received As List(Of UInteger), id As UInteger, Optional mask As UInteger = &H1FFFFFFFUI) As Boolean
+        SyncLock received
+            Return received.Any(Function(r) (r And mask) = id)
+        End SyncLock
+    End Function
+
+    ''' <summary>Pumps the UI until the condition holds or the time is up; True when it holds.</summary>
+    Private Shared Function Until(condition As Func(Of Boolean), ms As Integer) As Boolean
+        Dim limit As Date = Now.AddMilliseconds(ms)
+        Do Until condition()
+            If Now > limit Then Return False
+            Pump(50)
+        Loop
+        Return True
+    End Function
+
     <Fact>
     Public Sub ConnectRunsTheInitialStateThroughTheBoxAndDisconnectStopsIt()
         Dim main As frmPCUtility = StartProgram()
         Dim ctrl As CANCtrl.CANCtrl = main.CanCtrl1
         Dim menu As ToolStripMenuItem = main.menuItemComOnline
-        Dim received As New List(Of UInteger)
-        AddHandler ctrl.Receive_CANBUS_Frames, Sub(qty, ids, remote, dlc, data, stamps)
-                                                   SyncLock received
-                                                       received.AddRange(ids.Take(qty))
-                                                   End SyncLock
-                                               End Sub
+        Dim received As List(Of UInteger) = Listen(main)
         Dim state As Dataweb.NShape.Shape = Nothing
         Try
             OnUI(Sub()
@@ -40,10 +64,7 @@ Public Class ConnectTests
                  End Sub)
             Assert.Equal("Disonnect", OnUI(Function() menu.Text))
             Assert.True(main.DeviceComPort_Is_open)
-            Pump(1500)
-            SyncLock received
-                Assert.Contains(&H123UI, received)
-            End SyncLock
+            Assert.True(Until(Function() Got(received, &H123UI), 1500), "the state's frame comes back from the box")
 
             OnUI(Sub() menu.PerformClick())
             Assert.Equal("Connect", OnUI(Function() menu.Text))
@@ -54,5 +75,79 @@ Public Class ConnectTests
             OnUI(Sub() If menu.Text <> "Connect" Then menu.PerformClick())
             CloseProgram(main)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Device 1 under CAN Bus: Action (frame 0x378, the default Rx id, data 11), arc to a Delay of
+    ''' 600 ms, arc to a Verify that passes on data 22, arc to a last Action. The looped-back 11
+    ''' keeps the Verify; a frame 378x 22 (29-bit ids by default) from another ECU lets it pass.
+    ''' </summary>
+    <Fact>
+    Public Sub ConnectRunsActionDelayAndVerifyAlongTheirArcs()
+        Dim main As frmPCUtility = StartWith(0, 1)
+        Dim menu As ToolStripMenuItem = main.menuItemComOnline
+        Dim received As List(Of UInteger) = Listen(main)
+        Dim s As New List(Of Dataweb.NShape.Shape)
+        ' State n alone is coloured as running (the active state).
+        Dim at = Function(n As Integer) OnUI(Function() Enumerable.Range(0, 4).All(Function(k) (s(k).FillStyle Is main.ProjectNShape.Design.FillStyles.Green) = (k = n)))
+        Try
+            OnUI(Sub()
+                     main.ConFigDevice.DeviceComPort = "/dev/ttyUSBcansim0"
+                     Dim project As Dataweb.NShape.Project = main.ProjectNShape
+                     Dim d = main.frmDevice(0).DisplayNshape
+                     ' Drawn as a person draws: a press of the tool's template, or an arc pressed on one state and released on the next.
+                     Dim press = Sub(tool As String, x As Integer, toX As Integer)
+                                     d.DiagramSetController.ActiveTool = project.Repository.GetTemplate(tool)
+                                     Raise(d, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, 80, 0))
+                                     Raise(d, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, toX, 80, 0))
+                                 End Sub
+                     For Each t In {"Action|***TxCANFrame(0)(0) = 888" & vbLf & "TxCANFrame(0)(1) = 1" & vbLf & "TxCANFrame(0)(2) = &H11", "Delay|600",
+                                    "Verify|Verify = (RxCANFrame(0)(2) = &H22)### 0", "Action|Debug(0) = 7"}
+                         press(t.Split("|"c)(0), 80 + 180 * s.Count, 80 + 180 * s.Count)
+                         s.Add(d.Diagram.Shapes.First(Function(x) x.Template.ToString = t.Split("|"c)(0) AndAlso Not s.Contains(x)))
+                         s.Last().Tag = t.Split("|"c)(1)
+                     Next
+                     s(0).LineStyle = project.Design.LineStyles.Thick
+                     For n = 0 To 2 ' the Verify's arc leaves from its right (point 5: True)
+                         press("Arc", 80 + 180 * n + If(n = 2, 44, 0), 80 + 180 * (n + 1))
+                     Next
+                     menu.PerformClick()
+                     Assert.Equal("Disonnect", menu.Text)
+                 End Sub)
+            Assert.True(Until(Function() at(1), 1000), "the Delay follows the Action")
+            Assert.Matches("^[0-9]+$", OnUI(Function() CType(s(1), Dataweb.NShape.Advanced.ICaptionedShape).GetCaptionText(0)))
+            Assert.True(Until(Function() at(2), 1500), "the Verify follows the Delay")
+            Assert.True(Until(Function() Got(received, 888), 1000), "the Action's frame reached the box and came back")
+            Pump(600)
+            Assert.True(at(2), "data 11 does not pass the Verify")
+            Using box As New FileStream("/tmp/cansim-box.in", FileMode.Open, FileAccess.Write)
+                box.Write(Text.Encoding.ASCII.GetBytes("378x 22" & vbLf), 0, 8)
+            End Using
+            Assert.True(Until(Function() at(3), 1500), "data 22 passes the Verify")
+        Finally
+            OnUI(Sub() If menu.Text <> "Connect" Then menu.PerformClick())
+            CloseProgram(main)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' After Connect, J1939 claims its address (PGN EE00 to FF from the device's address; the
+    ''' priority aside, the program sends it as 0) and CANopen sends its heartbeat 0x700 + node id.
+    ''' </summary>
+    <Fact>
+    Public Sub ConnectUnderJ1939ClaimsTheAddressAndUnderCANopenBeatsTheHeart()
+        For Each protocol In {1, 2}
+            Dim main As frmPCUtility = StartWith(protocol, 1)
+            Dim received As List(Of UInteger) = Listen(main)
+            Try
+                OnUI(Sub() main.ConFigDevice.DeviceComPort = "/dev/ttyUSBcansim0")
+                OnUI(Sub() main.menuItemComOnline.PerformClick())
+                Dim id As UInteger = If(protocol = 1, &HEEFF00UI Or main.ConFigDevice.J1939Addr(0), &H700UI + main.ConFigDevice.NodeID(0))
+                Assert.True(Until(Function() Got(received, id, If(protocol = 1, &H3FFFFFFUI, &H1FFFFFFFUI)), 2500), "protocol " & protocol & ": frame " & Hex(id) & " from the box")
+            Finally
+                OnUI(Sub() If main.menuItemComOnline.Text <> "Connect" Then main.menuItemComOnline.PerformClick())
+                CloseProgram(main)
+            End Try
+        Next
     End Sub
 End Class

@@ -54,6 +54,23 @@ Public Module ProgramHost
         Return ShowProgram()
     End Function
 
+    ''' <summary>
+    ''' Starts the program with settings of the given protocol and device count: a first run saves
+    ''' them as Garneza_Cur.dcfg on closing, and the program is started again in the same folder.
+    ''' </summary>
+    Public Function StartWith(protocol As Integer, devices As Integer) As frmPCUtility
+        Dim first As frmPCUtility = StartProgram()
+        OnUI(Sub()
+                 first.ConFigDevice.Protocol = protocol
+                 first.ConFigDevice.DeviceQty = devices
+             End Sub)
+        CloseProgram(first)
+        ' That run began under another protocol, so its OD file holds no dictionary.
+        File.Delete("Garneza_Cur.od")
+        frmPCUtility.IamCloseingApp = False
+        Return ShowProgram()
+    End Function
+
     ''' <summary>The main window started in the current folder, as the program starts it.</summary>
     Public Function ShowProgram() As frmPCUtility
         Return OnUI(Function()

@@ -14,23 +14,6 @@ Public Class WindowJobsTests
         Raise(ctl, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
     End Sub
 
-    ''' <summary>
-    ''' Starts the program with settings of the given protocol and device count: a first run saves
-    ''' them as Garneza_Cur.dcfg on closing, and the program is started again in the same folder.
-    ''' </summary>
-    Private Shared Function StartWith(protocol As Integer, devices As Integer) As frmPCUtility
-        Dim first As frmPCUtility = StartProgram()
-        OnUI(Sub()
-                 first.ConFigDevice.Protocol = protocol
-                 first.ConFigDevice.DeviceQty = devices
-             End Sub)
-        CloseProgram(first)
-        ' That run began under another protocol, so its OD file holds no dictionary.
-        File.Delete("Garneza_Cur.od")
-        frmPCUtility.IamCloseingApp = False
-        Return ShowProgram()
-    End Function
-
     Private Shared Function Editor(main As frmPCUtility, menu As ToolStripMenuItem) As Form
         menu.PerformClick()
         Application.DoEvents()
