@@ -14,10 +14,12 @@ Public Class WindowJobsTests
         Raise(ctl, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
     End Sub
 
+    ' The window the menu item opens (Mono's ActiveMdiChild is not always set yet).
     Private Shared Function Editor(main As frmPCUtility, menu As ToolStripMenuItem) As Form
+        Dim before = main.MdiChildren
         menu.PerformClick()
         Application.DoEvents()
-        Return main.ActiveMdiChild
+        Return main.MdiChildren.Except(before).Last()
     End Function
 
     <Fact>
@@ -108,10 +110,11 @@ Public Class WindowJobsTests
         Try
             OnUI(Sub()
                      ' Row 67 of the manufacturer profile is TPDO1's cycle period.
-                     Assert.True(Leave(Cell(Editor(main, main.ManufacturerSpecificProfileToolStripMenuItem), 4, 67), "0x0100"))
+                     Dim mfg = Editor(main, main.ManufacturerSpecificProfileToolStripMenuItem)
+                     Assert.True(Leave(Cell(mfg, 4, 67), "0x0100"))
                      Answer(saved)
                      main.SaveODFileAToolStripMenuItem.PerformClick()
-                     Assert.True(Leave(Cell(main.ActiveMdiChild, 4, 67), "0x0200"))
+                     Assert.True(Leave(Cell(mfg, 4, 67), "0x0200"))
                      Answer(saved)
                      main.UseODFileToolStripMenuItem.PerformClick()
                      Application.DoEvents()
@@ -141,9 +144,7 @@ Public Class WindowJobsTests
         Try
             OnUI(Sub()
                      main.MonitorRegsToolStripMenuItem.PerformClick()
-                     Application.DoEvents()
-                     Dim monitor = main.ActiveMdiChild
-                     Dim tabs = Find(Of TabControl)(monitor, "tabMonitor")
+                     Dim tabs = main.MdiChildren.OfType(Of frmMonitorReg)().Single().tabMonitor
                      Assert.Equal(2, tabs.TabCount)
                      Dim labels = Function(page As Integer, table As Integer) tabs.TabPages(page).Controls.OfType(Of TableLayoutPanel)().ElementAt(table).Controls.OfType(Of Label)().Select(Function(l) l.Text).ToList()
                      Assert.Equal({"TR", "PGN", "Pri"}, labels(1, 0).Take(3))
@@ -170,9 +171,7 @@ Public Class WindowJobsTests
         Try
             OnUI(Sub()
                      main.Debug(5) = 300
-                     main.DebugToolStripMenuItem.PerformClick()
-                     Application.DoEvents()
-                     Dim dbg = main.ActiveMdiChild
+                     Dim dbg = Editor(main, main.DebugToolStripMenuItem)
                      Assert.Equal("Debug", dbg.GetType().Name)
                      Assert.Contains("Debug(5):    Hex:  012C", dbg.Controls(0).Text)
                      Dim shown = main.MdiChildren.Where(Function(f) f.Visible).ToList()
