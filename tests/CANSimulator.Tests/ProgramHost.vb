@@ -67,12 +67,21 @@ Public Module ProgramHost
         CloseProgram(first)
         ' That run began under another protocol, so its OD file holds no dictionary.
         File.Delete("Garneza_Cur.od")
-        frmPCUtility.IamCloseingApp = False
         Return ShowProgram()
     End Function
 
     ''' <summary>The main window started in the current folder, as the program starts it.</summary>
     Public Function ShowProgram() As frmPCUtility
+        ' Shared members outlive a main window; a new process starts them anew, so each start here does too.
+        frmPCUtility.IamCloseingApp = False
+        frmPCUtility.online = False
+        For Each index In {frmPCUtility.index4MyFixedTraceDataNoProtocol, frmPCUtility.index4MyFixedTraceDataJ1939, frmPCUtility.index4MyFixedTraceDataCANOpen}
+            Array.Clear(index, 0, index.Length)
+        Next
+        Array.Clear(frmPCUtility.MyAllFixedTraceDataCANID_order, 0, 4)
+        Array.Clear(frmPCUtility.MyFixedTraceDataNoProtocol, 0, 4)
+        Array.Clear(frmPCUtility.MyFixedTraceDataJ1939, 0, 4)
+        Array.Clear(frmPCUtility.MyFixedTraceDataCANOpen, 0, 4)
         Return OnUI(Function()
                         Dim main As New frmPCUtility()
                         main.Show()
@@ -162,7 +171,15 @@ Public Module ProgramHost
 
     Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" Then
+            If TypeOf f Is ThreadExceptionDialog Then
+                ' An exception the program did not catch: recorded and continued, so a test fails
+                ' instead of waiting on the dialog.
+                SyncLock Messages
+                    Messages.Add("Unhandled: " & f.Controls.OfType(Of Control)().Select(Function(c) c.Text).FirstOrDefault(Function(t) t.Contains("Exception")))
+                End SyncLock
+                f.DialogResult = DialogResult.Cancel
+                f.Close()
+            ElseIf f.GetType().Name = "MessageBoxForm" Then
                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 SyncLock Messages
                     Messages.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
