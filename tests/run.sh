@@ -11,7 +11,7 @@ export MONO_IOMAP=all PATH="$root/stubs:$PATH" LD_PRELOAD="$root/stubs/ptyshim/p
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 cd tests/CANSimulator.Tests/bin/Debug/net48
 # The test assembly is the only argument: the program reads its own command line at start.
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" CANSimulator.Tests.dll 2>&1 | tee /tmp/cansim-tests.log
+timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" CANSimulator.Tests.dll 2>&1 | tee /tmp/cansim-tests.log
 status=${PIPESTATUS[0]}
 line=$(grep -E "^\s*=== TEST EXECUTION SUMMARY|Total: [0-9]+" /tmp/cansim-tests.log | grep -oE "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" | tail -1)
 total=$(echo "$line" | sed -E 's/Total: ([0-9]+).*/\1/')
