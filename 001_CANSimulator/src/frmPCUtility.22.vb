@@ -4,9 +4,6 @@ Imports System.IO.Ports
 Partial Public Class frmPCUtility
     Inherits System.Windows.Forms.Form
 
-#If _init_debugCAP Then
-#End If
-
     ''' <summary>
     ''' Decodes frames from the outside program one byte at a time. The first byte picks the frame
     ''' kind: 0 to 3 is a device number followed by a type byte, and &amp;HFF is a command. Any
@@ -536,8 +533,7 @@ Partial Public Class frmPCUtility
 
         Next
 
-        ' Debug and DebugSng exist only while _init_debugCAP is set, and each needs at least 32
-        ' entries.
+        ' Debug and DebugSng (frmPCUtility.12.vb) hold 32 entries each.
         For i = 0 To 31
             DebugToExternalApp.Debug(i) = Debug(i)
             DebugToExternalApp.DebugSng(i) = DebugSng(i)
