@@ -2309,7 +2309,14 @@ Partial Public Class diaSettings
                 myParent.SaveODFileToolStripMenuItem.Enabled = True
                 myParent.SaveODFileAToolStripMenuItem.Visible = True
                 myParent.SaveODFileAToolStripMenuItem.Enabled = True
+                ' Started under another protocol, the program has no dictionary yet: it gets the
+                ' defaults of a start without OD file, and the settings are taken again for its sync id.
+                If ProtocolChanged = True Then
+                    myParent.SetDefaultOD()
+                    Form2Param()
+                End If
                 myParent.OverWrieOD_By_DeviceConfig()
+                If ProtocolChanged = True Then myParent.SetPDOEnabledByTransmitType()
 
             Else
                 ' For other protocols the OD menus are hidden, but their Enabled flags are left as

@@ -71,6 +71,13 @@ Partial Public Class diaSettings
 
         End If
     End Sub
+    ''' <summary>
+    ''' Closing validates no box: Mono's Close validates every box of every page, where .NET checks
+    ''' only the box being left, and that box was checked when the user left it for OK or Cancel.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
     Private Sub diaSettings_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         myHideForm()
         myParent.menuItemComOnline.Visible = True

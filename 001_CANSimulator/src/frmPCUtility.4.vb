@@ -351,1130 +351,7 @@ Partial Public Class frmPCUtility
                 TPDO_Sync = IIf(OD4TPDOCom(0, 2).Value4Integer < 253, True, False)
                 mstream.Close()
             Catch ex As Exception
-                For k = 0 To MAX_DEVICE_QTY - 1
-                    OD4CommunicationProfile(k, 0).Index = &H1000
-                    OD4CommunicationProfile(k, 0).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 0).Name = "Device Type"
-                    OD4CommunicationProfile(k, 0).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 0).RO = True
-                    OD4CommunicationProfile(k, 0).minIndex = &H1000
-                    OD4CommunicationProfile(k, 0).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 0).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 0).Value4Integer = &H4055
-                    OD4CommunicationProfile(k, 0).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 0).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 0).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 0).minValue = 0
-                    OD4CommunicationProfile(k, 0).MaxValue = &HFFFFFFFF
-
-                    OD4CommunicationProfile(k, 1).Index = &H1001
-                    OD4CommunicationProfile(k, 1).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 1).Name = "Error Register"
-                    OD4CommunicationProfile(k, 1).Type = DATATYPE.UnsignedType8
-                    OD4CommunicationProfile(k, 1).RO = True
-                    OD4CommunicationProfile(k, 1).minIndex = &H1000
-                    OD4CommunicationProfile(k, 1).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 1).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 1).Value4Integer = 0
-                    OD4CommunicationProfile(k, 1).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 1).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 1).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 1).minValue = 0
-                    OD4CommunicationProfile(k, 1).MaxValue = 255
-
-
-                    OD4CommunicationProfile(k, 2).Index = &H1003
-                    OD4CommunicationProfile(k, 2).SubIndex = 0
-                    OD4CommunicationProfile(k, 2).Name = "Error Qty"
-                    OD4CommunicationProfile(k, 2).Type = DATATYPE.UnsignedType8
-                    OD4CommunicationProfile(k, 2).RO = True
-                    OD4CommunicationProfile(k, 2).minIndex = &H1000
-                    OD4CommunicationProfile(k, 2).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 2).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 2).Value4Integer = 0
-                    OD4CommunicationProfile(k, 2).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 2).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 2).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 2).minValue = 0
-                    OD4CommunicationProfile(k, 2).MaxValue = 4
-
-
-                    OD4CommunicationProfile(k, 3).Index = &H1003
-                    OD4CommunicationProfile(k, 3).SubIndex = 1
-                    OD4CommunicationProfile(k, 3).Name = "Standard Error Field"
-                    OD4CommunicationProfile(k, 3).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 3).RO = True
-                    OD4CommunicationProfile(k, 3).minIndex = &H1000
-                    OD4CommunicationProfile(k, 3).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 3).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 3).Value4Integer = 0
-                    OD4CommunicationProfile(k, 3).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 3).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 3).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 3).minValue = 0
-                    OD4CommunicationProfile(k, 3).MaxValue = 65535
-
-                    OD4CommunicationProfile(k, 4).Index = &H1003
-                    OD4CommunicationProfile(k, 4).SubIndex = 2
-                    OD4CommunicationProfile(k, 4).Name = "Standard Error Field"
-                    OD4CommunicationProfile(k, 4).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 4).RO = True
-                    OD4CommunicationProfile(k, 4).minIndex = &H1000
-                    OD4CommunicationProfile(k, 4).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 4).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 4).Value4Integer = 0
-                    OD4CommunicationProfile(k, 4).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 4).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 4).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 4).minValue = 0
-                    OD4CommunicationProfile(k, 4).MaxValue = 65535
-
-                    OD4CommunicationProfile(k, 5).Index = &H1003
-                    OD4CommunicationProfile(k, 5).SubIndex = 3
-                    OD4CommunicationProfile(k, 5).Name = "Standard Error Field"
-                    OD4CommunicationProfile(k, 5).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 5).RO = True
-                    OD4CommunicationProfile(k, 5).minIndex = &H1000
-                    OD4CommunicationProfile(k, 5).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 5).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 5).Value4Integer = 0
-                    OD4CommunicationProfile(k, 5).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 5).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 5).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 5).minValue = 0
-                    OD4CommunicationProfile(k, 5).MaxValue = 65535
-
-                    OD4CommunicationProfile(k, 6).Index = &H1003
-                    OD4CommunicationProfile(k, 6).SubIndex = 4
-                    OD4CommunicationProfile(k, 6).Name = "Standard Error Field"
-                    OD4CommunicationProfile(k, 6).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 6).RO = True
-                    OD4CommunicationProfile(k, 6).minIndex = &H1000
-                    OD4CommunicationProfile(k, 6).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 6).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 6).Value4Integer = 0
-                    OD4CommunicationProfile(k, 6).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 6).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 6).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 6).minValue = 0
-                    OD4CommunicationProfile(k, 6).MaxValue = 65535
-
-                    OD4CommunicationProfile(k, 7).Index = &H1005
-                    OD4CommunicationProfile(k, 7).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 7).Name = "COB-ID Sync"
-                    OD4CommunicationProfile(k, 7).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 7).RO = False
-                    OD4CommunicationProfile(k, 7).minIndex = &H1000
-                    OD4CommunicationProfile(k, 7).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 7).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 7).Value4Integer = &H80
-                    OD4CommunicationProfile(k, 7).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 7).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 7).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 7).minValue = 0
-                    OD4CommunicationProfile(k, 7).MaxValue = 2 ^ 11 - 1
-                    CANOpen_SyncID = OD4CommunicationProfile(k, 7).Value4Integer
-
-                    OD4CommunicationProfile(k, 8).Index = &H1006
-                    OD4CommunicationProfile(k, 8).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 8).Name = "Com cycle Period in uS"
-                    OD4CommunicationProfile(k, 8).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 8).RO = False
-                    OD4CommunicationProfile(k, 8).minIndex = &H1000
-                    OD4CommunicationProfile(k, 8).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 8).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 8).Value4Integer = 100 * 100
-                    OD4CommunicationProfile(k, 8).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 8).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 8).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 8).minValue = 0
-                    OD4CommunicationProfile(k, 8).MaxValue = &HFFFFFFFF
-
-                    OD4CommunicationProfile(k, 9).Index = &H1008
-                    OD4CommunicationProfile(k, 9).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 9).Name = "Mfg Device Name"
-                    OD4CommunicationProfile(k, 9).Type = DATATYPE.Vstring8Double
-                    OD4CommunicationProfile(k, 9).RO = True
-                    OD4CommunicationProfile(k, 9).minIndex = &H1000
-                    OD4CommunicationProfile(k, 9).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 9).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 9).Value4String = "Garneza D" & k
-                    OD4CommunicationProfile(k, 9).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 9).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 9).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 9).minValue = 0
-                    OD4CommunicationProfile(k, 9).MaxValue = &HFFFFFFFF
-
-
-                    OD4CommunicationProfile(k, 10).Index = &H1009
-                    OD4CommunicationProfile(k, 10).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 10).Name = "Mfg HW Version"
-                    OD4CommunicationProfile(k, 10).Type = DATATYPE.Vstring8Double
-                    OD4CommunicationProfile(k, 10).RO = True
-                    OD4CommunicationProfile(k, 10).minIndex = &H1000
-                    OD4CommunicationProfile(k, 10).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 10).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 10).Value4String = "2.0"
-                    OD4CommunicationProfile(k, 10).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 10).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 10).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 10).minValue = 0
-                    OD4CommunicationProfile(k, 10).MaxValue = &HFFFFFFFF
-
-
-                    OD4CommunicationProfile(k, 11).Index = &H100A
-                    OD4CommunicationProfile(k, 11).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 11).Name = "Mfg SW Version"
-                    OD4CommunicationProfile(k, 11).Type = DATATYPE.Vstring8Double
-                    OD4CommunicationProfile(k, 11).RO = True
-                    OD4CommunicationProfile(k, 11).minIndex = &H1000
-                    OD4CommunicationProfile(k, 11).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 11).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 11).Value4String = "2.0"
-                    OD4CommunicationProfile(k, 11).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 11).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 11).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 11).minValue = 0
-                    OD4CommunicationProfile(k, 11).MaxValue = &HFFFFFFFF
-
-
-                    OD4CommunicationProfile(k, 12).Index = &H100C
-                    OD4CommunicationProfile(k, 12).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 12).Name = "Guard Time (j,ms) "
-                    OD4CommunicationProfile(k, 12).Type = DATATYPE.UnsignedType16
-                    OD4CommunicationProfile(k, 12).RO = True
-                    OD4CommunicationProfile(k, 12).minIndex = &H1000
-                    OD4CommunicationProfile(k, 12).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 12).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 12).Value4Integer = 0
-                    OD4CommunicationProfile(k, 12).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 12).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 12).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 12).minValue = 0
-                    OD4CommunicationProfile(k, 12).MaxValue = 2 ^ 16 - 1
-
-                    OD4CommunicationProfile(k, 13).Index = &H100D
-                    OD4CommunicationProfile(k, 13).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 13).Name = "Life Time Factor"
-                    OD4CommunicationProfile(k, 13).Type = DATATYPE.UnsignedType8
-                    OD4CommunicationProfile(k, 13).RO = True
-                    OD4CommunicationProfile(k, 13).minIndex = &H1000
-                    OD4CommunicationProfile(k, 13).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 13).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 13).Value4Integer = 0
-                    OD4CommunicationProfile(k, 13).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 13).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 13).CustomerCanEdit = False
-                    OD4CommunicationProfile(k, 13).minValue = 0
-                    OD4CommunicationProfile(k, 13).MaxValue = 2 ^ 8 - 1
-
-                    OD4CommunicationProfile(k, 14).Index = &H1017
-                    OD4CommunicationProfile(k, 14).SubIndex = &HFF
-                    OD4CommunicationProfile(k, 14).Name = "Producer Heartbeat Time"
-                    OD4CommunicationProfile(k, 14).Type = DATATYPE.UnsignedType16
-                    OD4CommunicationProfile(k, 14).RO = False
-                    OD4CommunicationProfile(k, 14).minIndex = &H1000
-                    OD4CommunicationProfile(k, 14).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 14).maxSubIndex = 0
-                    OD4CommunicationProfile(k, 14).Value4Integer = 500
-                    OD4CommunicationProfile(k, 14).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 14).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 14).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 14).minValue = 0
-                    OD4CommunicationProfile(k, 14).MaxValue = 2 ^ 16 - 1
-
-                    OD4CommunicationProfile(k, 15).Index = &H1018
-                    OD4CommunicationProfile(k, 15).SubIndex = &H0
-                    OD4CommunicationProfile(k, 15).Name = "Identity Qty"
-                    OD4CommunicationProfile(k, 15).Type = DATATYPE.UnsignedType8
-                    OD4CommunicationProfile(k, 15).RO = True
-                    OD4CommunicationProfile(k, 15).minIndex = &H1000
-                    OD4CommunicationProfile(k, 15).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 15).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 15).Value4Integer = 4
-                    OD4CommunicationProfile(k, 15).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 15).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 15).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 15).minValue = 0
-                    OD4CommunicationProfile(k, 15).MaxValue = 4
-
-                    OD4CommunicationProfile(k, 16).Index = &H1018
-                    OD4CommunicationProfile(k, 16).SubIndex = &H1
-                    OD4CommunicationProfile(k, 16).Name = "Vendor ID"
-                    OD4CommunicationProfile(k, 16).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 16).RO = True
-                    OD4CommunicationProfile(k, 16).minIndex = &H1000
-                    OD4CommunicationProfile(k, 16).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 16).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 16).Value4Integer = 0
-                    OD4CommunicationProfile(k, 16).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 16).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 16).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 16).minValue = 0
-                    OD4CommunicationProfile(k, 16).MaxValue = &HFFFFFFFF
-
-
-                    OD4CommunicationProfile(k, 17).Index = &H1018
-                    OD4CommunicationProfile(k, 17).SubIndex = &H2
-                    OD4CommunicationProfile(k, 17).Name = "Product ID"
-                    OD4CommunicationProfile(k, 17).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 17).RO = True
-                    OD4CommunicationProfile(k, 17).minIndex = &H1000
-                    OD4CommunicationProfile(k, 17).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 17).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 17).Value4Integer = 1
-                    OD4CommunicationProfile(k, 17).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 17).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 17).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 17).minValue = 0
-                    OD4CommunicationProfile(k, 17).MaxValue = &HFFFFFFFF
-
-                    OD4CommunicationProfile(k, 18).Index = &H1018
-                    OD4CommunicationProfile(k, 18).SubIndex = &H3
-                    OD4CommunicationProfile(k, 18).Name = "Revision Number"
-                    OD4CommunicationProfile(k, 18).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 18).RO = True
-                    OD4CommunicationProfile(k, 18).minIndex = &H1000
-                    OD4CommunicationProfile(k, 18).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 18).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 18).Value4Integer = 1
-                    OD4CommunicationProfile(k, 18).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 18).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 18).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 18).minValue = 0
-                    OD4CommunicationProfile(k, 18).MaxValue = &HFFFFFFFF
-
-                    OD4CommunicationProfile(k, 19).Index = &H1018
-                    OD4CommunicationProfile(k, 19).SubIndex = &H4
-                    OD4CommunicationProfile(k, 19).Name = "Serial Number"
-                    OD4CommunicationProfile(k, 19).Type = DATATYPE.UnsignedType32
-                    OD4CommunicationProfile(k, 19).RO = True
-                    OD4CommunicationProfile(k, 19).minIndex = &H1000
-                    OD4CommunicationProfile(k, 19).maxIndex = &H1FFF
-                    OD4CommunicationProfile(k, 19).maxSubIndex = 4
-                    OD4CommunicationProfile(k, 19).Value4Integer = k + 100
-                    OD4CommunicationProfile(k, 19).IsDigitalInput = False
-                    OD4CommunicationProfile(k, 19).HighSpeedTPDO = False
-                    OD4CommunicationProfile(k, 19).CustomerCanEdit = True
-                    OD4CommunicationProfile(k, 19).minValue = 0
-                    OD4CommunicationProfile(k, 19).MaxValue = &HFFFFFFFF
-
-                    Dim n As Integer
-                    '  <index/subIndex> defaultproperty name type RO minIndex maxIndex maxSubIndex CustomerCanEdit value4Integer Deleted IsDigitalInput HighSpeedTPDO
-                    '■ 1400 00 0004 largest sub-index supported UN8 RO 1000 1fff 02 - X - - -
-                    '■ 1400 01 80000180 COB-ID used by RPDO UN32 RW 1000 1fff 02 80000180 X - - -
-                    '■ 1400 02 05 Transmission type UN8 RW 1000 1fff 02 05 - - - -
-                    '■ 1401 00 0004
-                    n = 0
-                    For i = 0 To MAX_RPDO_Com_ID - 1
-                        If ConFigDevice.RPDOQty(k) <= i Then
-                            OD4RPDOCom(k, n).Deleted = True
-                        Else
-                            OD4RPDOCom(k, n).Deleted = False
-                        End If
-
-
-                        OD4RPDOCom(k, n).Index = &H1400 + i
-                        OD4RPDOCom(k, n).SubIndex = &H0
-                        OD4RPDOCom(k, n).Name = "largest sub-index supported"
-                        OD4RPDOCom(k, n).Type = DATATYPE.UnsignedType8
-                        OD4RPDOCom(k, n).RO = True
-                        OD4RPDOCom(k, n).minIndex = &H1400
-                        OD4RPDOCom(k, n).maxIndex = &H15FF
-                        OD4RPDOCom(k, n).maxSubIndex = &H2
-                        OD4RPDOCom(k, n).Value4Integer = 2
-                        OD4RPDOCom(k, n).IsDigitalInput = False
-                        OD4RPDOCom(k, n).HighSpeedTPDO = False
-                        OD4RPDOCom(k, n).CustomerCanEdit = False
-                        OD4RPDOCom(k, n).minValue = 0
-                        OD4RPDOCom(k, n).MaxValue = 2
-
-                        n = n + 1
-                        If ConFigDevice.RPDOQty(k) <= i Then
-                            OD4RPDOCom(k, n).Deleted = True
-                        Else
-                            OD4RPDOCom(k, n).Deleted = False
-                        End If
-
-                        OD4RPDOCom(k, n).Index = &H1400 + i
-                        OD4RPDOCom(k, n).SubIndex = &H1
-                        OD4RPDOCom(k, n).Name = "COB-ID used by RPDO"
-                        OD4RPDOCom(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOCom(k, n).RO = False
-                        OD4RPDOCom(k, n).minIndex = &H1400
-                        OD4RPDOCom(k, n).maxIndex = &H15FF
-                        OD4RPDOCom(k, n).maxSubIndex = 2
-                        OD4RPDOCom(k, n).Value4Integer = ConFigDevice.RPDO(k, i)
-                        OD4RPDOCom(k, n).IsDigitalInput = False
-                        OD4RPDOCom(k, n).HighSpeedTPDO = False
-                        OD4RPDOCom(k, n).CustomerCanEdit = False
-                        OD4RPDOCom(k, n).minValue = 0
-                        OD4RPDOCom(k, n).MaxValue = 2
-
-                        n = n + 1
-                        If ConFigDevice.RPDOQty(k) <= i Then
-                            OD4RPDOCom(k, n).Deleted = True
-                        Else
-                            OD4RPDOCom(k, n).Deleted = False
-                        End If
-                        OD4RPDOCom(k, n).Index = &H1400 + i
-                        OD4RPDOCom(k, n).SubIndex = &H2
-                        OD4RPDOCom(k, n).Name = "Transmission type"
-                        OD4RPDOCom(k, n).Type = DATATYPE.UnsignedType8
-                        OD4RPDOCom(k, n).RO = False
-                        OD4RPDOCom(k, n).minIndex = &H1400
-                        OD4RPDOCom(k, n).maxIndex = &H15FF
-                        OD4RPDOCom(k, n).maxSubIndex = 2
-                        OD4RPDOCom(k, n).Value4Integer = &HFF
-                        OD4RPDOCom(k, n).IsDigitalInput = False
-                        OD4RPDOCom(k, n).HighSpeedTPDO = False
-                        OD4RPDOCom(k, n).CustomerCanEdit = True
-                        OD4RPDOCom(k, n).minValue = 0
-                        OD4RPDOCom(k, n).MaxValue = 255
-
-                        n = n + 1
-                    Next
-
-                    'RPDO Sync Enable
-                    If ConFigDevice.RPDOQty(k) > 0 Then
-
-                        For j = 0 To ConFigDevice.RPDOQty(k) - 1
-                            If OD4RPDOCom(k, 3 * j + 2).Value4Integer <= 240 Then
-                                RPDO_Sync(k, j) = True
-                                RPDO_SyncQty(k, j) = OD4RPDOCom(k, 3 * j + 2).Value4Integer
-                            Else
-                                RPDO_Sync(k, j) = False
-                                RPDO_SyncQty(k, j) = 0
-                            End If
-
-                        Next
-                    End If
-
-                    '■ 1600 00 0002 Number of Mapped Objects UN8 RW 2000 5fff 0a 02 - - - -
-                    '■ 1600 01 20000110 1st application Object UN32 RW 2000 5fff 0a 20000110 - - - -
-                    '■ 1600 02 20000210 2nd application Object UN32 RW 2000 5fff 0a 20000210 - - - -
-                    '■ 1600 03 - - - UN32 RW 2000 5fff 0a - - - -
-                    '■ 1600 04 - - - UN32 RW 2000 5fff 0a - - - -
-                    '■ 1600 05 - - - UN32 RW 2000 5fff 0a - - - -
-                    '■ 1600 06 - - - UN32 RW 2000 5fff 0a - - - -
-                    '■ 1600 07 - - - UN32 RW 2000 5fff 0a - - - -
-                    '■ 1600 08 - - - UN32 RW 2000 5fff 0a - - - -
-                    '■ 1600 09 - - - UN32 RW 2000 5fff 0a - - - -
-                    '■ 1600 0A - - - UN32 RW 2000 5fff 0a - - - -
-
-                    n = 0
-                    For i = 0 To MAX_RPDO_MAP_ID - 1
-                        If ConFigDevice.RPDOQty(k) <= i Then
-                            OD4RPDOMapping(k, n).Deleted = True
-                        Else
-                            OD4RPDOMapping(k, n).Deleted = False
-                        End If
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H0
-                        OD4RPDOMapping(k, n).Name = "Number of Mapped Objects"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType8
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = 2
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = 0
-                        OD4RPDOMapping(k, n).MaxValue = &HA
-                        n = n + 1
-
-                        If ConFigDevice.RPDOQty(k) <= i Then
-                            OD4RPDOMapping(k, n).Deleted = True
-                        Else
-                            OD4RPDOMapping(k, n).Deleted = False
-                        End If
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H1
-                        OD4RPDOMapping(k, n).Name = "1st application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010110
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        If ConFigDevice.RPDOQty(k) <= i Then
-                            OD4RPDOMapping(k, n).Deleted = True
-                        Else
-                            OD4RPDOMapping(k, n).Deleted = False
-                        End If
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H2
-                        OD4RPDOMapping(k, n).Name = "2nd application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H3
-                        OD4RPDOMapping(k, n).Name = "3rd application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H4
-                        OD4RPDOMapping(k, n).Name = "4th application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H5
-                        OD4RPDOMapping(k, n).Name = "5th application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H6
-                        OD4RPDOMapping(k, n).Name = "6th application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H7
-                        OD4RPDOMapping(k, n).Name = "7th application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H8
-                        OD4RPDOMapping(k, n).Name = "8th application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &H9
-                        OD4RPDOMapping(k, n).Name = "9th application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-                        OD4RPDOMapping(k, n).Deleted = True
-                        OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
-                        OD4RPDOMapping(k, n).SubIndex = &HA
-                        OD4RPDOMapping(k, n).Name = "10th application Object"
-                        OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4RPDOMapping(k, n).RO = False
-                        OD4RPDOMapping(k, n).minIndex = &H1600
-                        OD4RPDOMapping(k, n).maxIndex = &H17FF
-                        OD4RPDOMapping(k, n).maxSubIndex = &HA
-                        OD4RPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4RPDOMapping(k, n).IsDigitalInput = False
-                        OD4RPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4RPDOMapping(k, n).CustomerCanEdit = True
-                        OD4RPDOMapping(k, n).minValue = &H20000001
-                        OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-                    Next
-
-                    n = 0
-
-                    '■ 1800 00 0004 largest sub-index supported UN8 RO 1800 1bff 02 - X - - -
-                    '■ 1800 01 80000280 COB-ID used by TPDO UN32 RW 1800 1bff 02 80000280 - - - -
-                    '■ 1800 02 00 Transmission type UN8 RW 1800 1bff 02 00 - - - -
-                    For i = 0 To MAX_TPDO_Com_ID - 1
-                        If ConFigDevice.TPDOQty(k) <= i Then
-                            OD4TPDOCom(k, n).Deleted = True
-                        Else
-                            OD4TPDOCom(k, n).Deleted = False
-                        End If
-
-                        OD4TPDOCom(k, n).Index = &H1800 + i 'small index
-                        OD4TPDOCom(k, n).SubIndex = &H0
-                        OD4TPDOCom(k, n).Name = "largest sub-index supported"
-                        OD4TPDOCom(k, n).Type = DATATYPE.UnsignedType8
-                        OD4TPDOCom(k, n).RO = True
-                        OD4TPDOCom(k, n).minIndex = &H1800
-                        OD4TPDOCom(k, n).maxIndex = &H19FF
-                        OD4TPDOCom(k, n).maxSubIndex = &H2
-                        OD4TPDOCom(k, n).Value4Integer = 2
-                        OD4TPDOCom(k, n).IsDigitalInput = False
-                        OD4TPDOCom(k, n).HighSpeedTPDO = False
-                        OD4TPDOCom(k, n).CustomerCanEdit = False
-                        OD4TPDOCom(k, n).minValue = 0
-                        OD4TPDOCom(k, n).MaxValue = 2
-                        n = n + 1
-
-                        If ConFigDevice.TPDOQty(k) <= i Then
-                            OD4TPDOCom(k, n).Deleted = True
-                        Else
-                            OD4TPDOCom(k, n).Deleted = False
-                        End If
-
-                        OD4TPDOCom(k, n).Index = &H1800 + i 'small index
-                        OD4TPDOCom(k, n).SubIndex = &H1
-                        OD4TPDOCom(k, n).Name = "COB-ID used by TPDO"
-                        OD4TPDOCom(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOCom(k, n).RO = False
-                        OD4TPDOCom(k, n).minIndex = &H1800
-                        OD4TPDOCom(k, n).maxIndex = &H19FF
-                        OD4TPDOCom(k, n).maxSubIndex = 2
-                        OD4TPDOCom(k, n).Value4Integer = ConFigDevice.TPDO(k, i)
-                        OD4TPDOCom(k, n).IsDigitalInput = False
-                        OD4TPDOCom(k, n).HighSpeedTPDO = False
-                        OD4TPDOCom(k, n).CustomerCanEdit = False
-                        OD4TPDOCom(k, n).minValue = 0
-                        OD4TPDOCom(k, n).MaxValue = 2
-
-                        n = n + 1
-                        If ConFigDevice.TPDOQty(k) <= i Then
-                            OD4TPDOCom(k, n).Deleted = True
-                        Else
-                            OD4TPDOCom(k, n).Deleted = False
-                        End If
-
-
-                        OD4TPDOCom(k, n).Index = &H1800 + i 'small index
-                        OD4TPDOCom(k, n).SubIndex = &H2
-                        OD4TPDOCom(k, n).Name = "Transmission type"
-                        OD4TPDOCom(k, n).Type = DATATYPE.UnsignedType8
-                        OD4TPDOCom(k, n).RO = False
-                        OD4TPDOCom(k, n).minIndex = &H1800
-                        OD4TPDOCom(k, n).maxIndex = &H19FF
-                        OD4TPDOCom(k, n).maxSubIndex = 2
-                        OD4TPDOCom(k, n).Value4Integer = &HFF 'PDO_Async_ManufactureSpecial
-                        OD4TPDOCom(k, n).IsDigitalInput = False
-                        OD4TPDOCom(k, n).HighSpeedTPDO = False
-                        OD4TPDOCom(k, n).CustomerCanEdit = True
-                        OD4TPDOCom(k, n).minValue = 0
-                        OD4TPDOCom(k, n).MaxValue = 255
-                        n = n + 1
-                    Next
-                    TPDO_Sync = IIf(OD4TPDOCom(0, 2).Value4Integer < 253, True, False)
-
-                    '■ 1A00 00 0004 Number of Mapped Objects UN8 RW 0000 1fff 0a 02 - - - -
-                    '■ 1A00 01 60000220 1st application Object UN32 RW 0000 1fff 0a 60000110 - - - -
-                    '■ 1A00 02 60010220 2nd application Object UN32 RW 0000 1fff 0a 60010120 - - - -
-                    '■ 1A00 03 - - - UN32 RW 0000 1fff 0a - - - -
-                    '■ 1A00 04 - - - UN32 RW 0000 1fff 0a - - - -
-                    '■ 1A00 05 - - - UN32 RW 0000 1fff 0a - - - -
-                    '■ 1A00 06 - - - UN32 RW 0000 1fff 0a - - - -
-                    '■ 1A00 07 - - - UN32 RW 0000 1fff 0a - - - -
-                    '■ 1A00 08 - - - UN32 RW 0000 1fff 0a - - - -
-                    '■ 1A00 09 - - - UN32 RW 0000 1fff 0a - - - -
-                    '■ 1A00 0A - - - UN32 RW 0000 1fff 0a - - - -
-                    n = 0
-                    For i = 0 To MAX_TPDO_MAP_ID - 1
-                        If ConFigDevice.TPDOQty(k) <= i Then
-                            OD4TPDOMapping(k, n).Deleted = True
-                        Else
-                            OD4TPDOMapping(k, n).Deleted = False
-                        End If
-
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H0
-                        OD4TPDOMapping(k, n).Name = "Number of Mapped Objects"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType8
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = 2
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = 0
-                        OD4TPDOMapping(k, n).MaxValue = &HA
-                        n = n + 1
-                        If ConFigDevice.TPDOQty(k) <= i Then
-                            OD4TPDOMapping(k, n).Deleted = True
-                        Else
-                            OD4TPDOMapping(k, n).Deleted = False
-                        End If
-
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H1
-                        OD4TPDOMapping(k, n).Name = "1st application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010110
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        If ConFigDevice.TPDOQty(k) <= i Then
-                            OD4TPDOMapping(k, n).Deleted = True
-                        Else
-                            OD4TPDOMapping(k, n).Deleted = False
-                        End If
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H2
-                        OD4TPDOMapping(k, n).Name = "2nd application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H3
-                        OD4TPDOMapping(k, n).Name = "3rd application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H4
-                        OD4TPDOMapping(k, n).Name = "4th application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H5
-                        OD4TPDOMapping(k, n).Name = "5th application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H6
-                        OD4TPDOMapping(k, n).Name = "6th application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H7
-                        OD4TPDOMapping(k, n).Name = "7th application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H8
-                        OD4TPDOMapping(k, n).Name = "8th application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &H9
-                        OD4TPDOMapping(k, n).Name = "9th application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-                        OD4TPDOMapping(k, n).Deleted = True
-                        OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
-                        OD4TPDOMapping(k, n).SubIndex = &HA
-                        OD4TPDOMapping(k, n).Name = "10th application Object"
-                        OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
-                        OD4TPDOMapping(k, n).RO = False
-                        OD4TPDOMapping(k, n).minIndex = &H1A00
-                        OD4TPDOMapping(k, n).maxIndex = &H1BFF
-                        OD4TPDOMapping(k, n).maxSubIndex = &HA
-                        OD4TPDOMapping(k, n).Value4Integer = &H30010210
-                        OD4TPDOMapping(k, n).IsDigitalInput = False
-                        OD4TPDOMapping(k, n).HighSpeedTPDO = False
-                        OD4TPDOMapping(k, n).CustomerCanEdit = True
-                        OD4TPDOMapping(k, n).minValue = &H20000001
-                        OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
-                        n = n + 1
-                    Next
-
-                    'Mfg Debug ID
-                    n = 0
-                    OD4Mfg(k, n).Deleted = False
-                    OD4Mfg(k, n).Index = &H2000
-                    OD4Mfg(k, n).SubIndex = &H0
-                    OD4Mfg(k, n).Name = "Number of Debug"
-                    OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
-                    OD4Mfg(k, n).RO = True
-                    OD4Mfg(k, n).minIndex = &H2000
-                    OD4Mfg(k, n).maxIndex = &H5FFF
-                    OD4Mfg(k, n).maxSubIndex = &H20
-                    OD4Mfg(k, n).Value4Integer = 32
-                    OD4Mfg(k, n).IsDigitalInput = False
-                    OD4Mfg(k, n).HighSpeedTPDO = False
-                    OD4Mfg(k, n).CustomerCanEdit = False
-                    OD4Mfg(k, n).minValue = 0
-                    OD4Mfg(k, n).MaxValue = 32
-                    n = n + 1
-                    For i = 0 To 31
-                        OD4Mfg(k, n).Deleted = False
-                        OD4Mfg(k, n).Index = &H2000
-                        OD4Mfg(k, n).SubIndex = i + 1
-                        OD4Mfg(k, n).Name = "Debug" & i
-                        OD4Mfg(k, n).Type = DATATYPE.UnsignedType16
-                        OD4Mfg(k, n).RO = False
-                        OD4Mfg(k, n).minIndex = &H2000
-                        OD4Mfg(k, n).maxIndex = &H5FFF
-                        OD4Mfg(k, n).maxSubIndex = &H20
-                        OD4Mfg(k, n).Value4Integer = 0
-                        OD4Mfg(k, n).IsDigitalInput = False
-                        OD4Mfg(k, n).HighSpeedTPDO = False
-                        OD4Mfg(k, n).CustomerCanEdit = False
-                        OD4Mfg(k, n).minValue = 0
-                        OD4Mfg(k, n).MaxValue = 2 ^ 16 - 1
-                        n = n + 1
-                    Next
-
-                    OD4Mfg(k, n).Deleted = False
-                    OD4Mfg(k, n).Index = 8192 + 1 'small index
-                    OD4Mfg(k, n).SubIndex = 0
-                    OD4Mfg(k, n).Name = "Number of DebugSng"
-                    OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
-                    OD4Mfg(k, n).RO = True
-                    OD4Mfg(k, n).minIndex = &H2000
-                    OD4Mfg(k, n).maxIndex = &H6000 - 1
-                    OD4Mfg(k, n).maxSubIndex = &H20
-                    OD4Mfg(k, n).Value4Integer = 32
-                    OD4Mfg(k, n).IsDigitalInput = False
-                    OD4Mfg(k, n).HighSpeedTPDO = False
-                    OD4Mfg(k, n).CustomerCanEdit = False
-                    OD4Mfg(k, n).minValue = 0
-                    OD4Mfg(k, n).MaxValue = 32
-                    n = n + 1
-                    For i = 0 To 31
-                        OD4Mfg(k, n).Deleted = False
-                        OD4Mfg(k, n).Index = 8192 + 1 'small index
-                        OD4Mfg(k, n).SubIndex = i + 1
-                        OD4Mfg(k, n).Name = "DebugSng" & i
-                        OD4Mfg(k, n).Type = DATATYPE.Float32
-                        OD4Mfg(k, n).RO = False
-                        OD4Mfg(k, n).minIndex = &H2000
-                        OD4Mfg(k, n).maxIndex = &H6000 - 1
-                        OD4Mfg(k, n).maxSubIndex = &H20
-                        OD4Mfg(k, n).Value4Integer = 0
-                        OD4Mfg(k, n).IsDigitalInput = False
-                        OD4Mfg(k, n).HighSpeedTPDO = False
-                        OD4Mfg(k, n).CustomerCanEdit = False
-                        OD4Mfg(k, n).minValue = 0
-                        OD4Mfg(k, n).MaxValue = 2 ^ 16 - 1
-                        n = n + 1
-                    Next
-
-                    OD4Mfg(k, n).Deleted = False
-                    OD4Mfg(k, n).Index = 8192 + 2 'small index
-                    OD4Mfg(k, n).SubIndex = 0
-                    OD4Mfg(k, n).Name = "Number of TPDO"
-                    OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
-                    OD4Mfg(k, n).RO = True
-                    OD4Mfg(k, n).minIndex = &H2000
-                    OD4Mfg(k, n).maxIndex = &H6000 - 1
-                    OD4Mfg(k, n).maxSubIndex = 16
-                    OD4Mfg(k, n).Value4Integer = ConFigDevice.TPDOQty(k)
-                    OD4Mfg(k, n).IsDigitalInput = False
-                    OD4Mfg(k, n).HighSpeedTPDO = False
-                    OD4Mfg(k, n).CustomerCanEdit = False
-                    OD4Mfg(k, n).minValue = 0
-                    OD4Mfg(k, n).MaxValue = 16
-                    n = n + 1
-
-                    For i = 0 To 15
-                        If ConFigDevice.TPDOQty(k) <= i Then
-                            OD4Mfg(k, n).Deleted = True
-                        Else
-                            OD4Mfg(k, n).Deleted = False
-                        End If
-
-                        OD4Mfg(k, n).Index = 8192 + 2 'small index
-                        OD4Mfg(k, n).SubIndex = i + 1
-                        OD4Mfg(k, n).Name = "TPDO" & i + 1 & " Cycle Period"
-                        OD4Mfg(k, n).Type = DATATYPE.UnsignedType16
-                        OD4Mfg(k, n).RO = False
-                        OD4Mfg(k, n).minIndex = &H2000
-                        OD4Mfg(k, n).maxIndex = &H6000 - 1
-                        OD4Mfg(k, n).maxSubIndex = ConFigDevice.TPDOQty(k)
-                        OD4Mfg(k, n).Value4Integer = 500
-                        OD4Mfg(k, n).IsDigitalInput = False
-                        OD4Mfg(k, n).HighSpeedTPDO = False
-                        OD4Mfg(k, n).CustomerCanEdit = True
-                        OD4Mfg(k, n).minValue = 0
-                        OD4Mfg(k, n).MaxValue = 2 ^ 16 - 1
-                        n = n + 1
-                    Next
-
-                    If ConFigDevice.DinQty = 0 Then
-                        OD4Mfg(k, n).Deleted = True
-                    Else
-                        OD4Mfg(k, n).Deleted = False
-                    End If
-
-
-                    OD4Mfg(k, n).Index = &H3000
-                    OD4Mfg(k, n).SubIndex = &H0
-                    OD4Mfg(k, n).Name = "largest sub-index for Din"
-                    OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
-                    OD4Mfg(k, n).RO = True
-                    OD4Mfg(k, n).minIndex = &H2000
-                    OD4Mfg(k, n).maxIndex = &H6000 - 1
-                    OD4Mfg(k, n).maxSubIndex = ConFigDevice.DinQty
-                    OD4Mfg(k, n).Value4Integer = ConFigDevice.DinQty
-                    OD4Mfg(k, n).IsDigitalInput = False
-                    OD4Mfg(k, n).HighSpeedTPDO = False
-                    OD4Mfg(k, n).CustomerCanEdit = True
-                    OD4Mfg(k, n).minValue = 1
-                    OD4Mfg(k, n).MaxValue = ConFigDevice.DinQty
-                    n = n + 1
-
-
-                    For i = 0 To MAX_DIGITAL_INPUT - 1
-
-                        If i > ConFigDevice.DinQty - 1 Then
-                            OD4Mfg(k, n).Deleted = True
-                        Else
-                            OD4Mfg(k, n).Deleted = False
-                        End If
-
-
-                        OD4Mfg(k, n).Index = &H3000 'small index
-                        OD4Mfg(k, n).SubIndex = i + 1
-                        OD4Mfg(k, n).Name = "Digital item" & i + 1
-                        OD4Mfg(k, n).Type = DATATYPE.BooleanType
-                        OD4Mfg(k, n).RO = True
-                        OD4Mfg(k, n).minIndex = &H2000
-                        OD4Mfg(k, n).maxIndex = &H6000 - 1
-                        OD4Mfg(k, n).maxSubIndex = ConFigDevice.DinQty
-                        OD4Mfg(k, n).Value4Integer = i
-                        If OD4Mfg(k, n).Value4Integer >= ConFigDevice.DinQty And ConFigDevice.DinQty > 0 Then
-                            OD4Mfg(k, n).Value4Integer = ConFigDevice.DinQty - 1
-                        End If
-                        OD4Mfg(k, n).IsDigitalInput = True
-                        OD4Mfg(k, n).HighSpeedTPDO = False
-                        OD4Mfg(k, n).CustomerCanEdit = True
-                        OD4Mfg(k, n).minValue = 0
-                        OD4Mfg(k, n).MaxValue = ConFigDevice.DinQty - 1
-                        n = n + 1
-
-
-                    Next
-                    If ConFigDevice.AnalogInputQty = 0 Then
-                        OD4Mfg(k, n).Deleted = True
-                    Else
-                        OD4Mfg(k, n).Deleted = False
-                    End If
-
-                    OD4Mfg(k, n).Index = &H3001
-                    OD4Mfg(k, n).SubIndex = &H0
-                    OD4Mfg(k, n).Name = "largest sub-index for Analog"
-                    OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
-                    OD4Mfg(k, n).RO = True
-                    OD4Mfg(k, n).minIndex = &H2000
-                    OD4Mfg(k, n).maxIndex = &H6000 - 1
-                    OD4Mfg(k, n).maxSubIndex = ConFigDevice.AnalogInputQty
-                    OD4Mfg(k, n).Value4Integer = ConFigDevice.AnalogInputQty
-                    OD4Mfg(k, n).IsDigitalInput = False
-                    OD4Mfg(k, n).HighSpeedTPDO = False
-                    OD4Mfg(k, n).CustomerCanEdit = True
-                    OD4Mfg(k, n).minValue = 1
-                    OD4Mfg(k, n).MaxValue = ConFigDevice.AnalogInputQty
-                    n = n + 1
-
-                    For i = 0 To MAX_ANALOG_INPUT - 1
-                        If i > ConFigDevice.AnalogInputQty - 1 Then
-                            OD4Mfg(k, n).Deleted = True
-                        Else
-                            OD4Mfg(k, n).Deleted = False
-                        End If
-
-
-                        OD4Mfg(k, n).Index = &H3001 'small index
-                        OD4Mfg(k, n).SubIndex = i + 1
-                        OD4Mfg(k, n).Name = "Analog item" & i + 1
-                        OD4Mfg(k, n).Type = DATATYPE.Float32 - ConFigDevice.AnalogInputType(i)
-                        OD4Mfg(k, n).RO = True
-                        OD4Mfg(k, n).minIndex = &H2000
-                        OD4Mfg(k, n).maxIndex = &H6000 - 1
-                        OD4Mfg(k, n).maxSubIndex = ConFigDevice.AnalogInputQty
-                        OD4Mfg(k, n).Value4Integer = i
-                        If OD4Mfg(k, n).Value4Integer >= ConFigDevice.AnalogInputQty And ConFigDevice.AnalogInputQty > 0 Then
-                            OD4Mfg(k, n).Value4Integer = ConFigDevice.AnalogInputQty - 1
-                        End If
-                        OD4Mfg(k, n).IsDigitalInput = False
-                        OD4Mfg(k, n).HighSpeedTPDO = True
-                        OD4Mfg(k, n).CustomerCanEdit = True
-                        OD4Mfg(k, n).minValue = 0
-                        OD4Mfg(k, n).MaxValue = ConFigDevice.AnalogInputQty - 1
-                        n = n + 1
-                    Next
-
-                Next
-
-
+                SetDefaultOD()
             End Try
 
 
@@ -1486,28 +363,7 @@ Partial Public Class frmPCUtility
             ConFigDevice.RxCANID4CANOpen(2, 2) = OD4CommunicationProfile(0, 7).Value4Integer
             ConFigDevice.RxCANID4CANOpen(3, 2) = OD4CommunicationProfile(0, 7).Value4Integer
 
-            For i = 0 To ConFigDevice.DeviceQty - 1
-                For j = 0 To ConFigDevice.TPDOQty(i) - 1
-                    ' TPDO Enable by Transmit Type
-                    If (OD4TPDOCom(i, j * 3 + 1).Value4Integer And &HFFFFFFFF80000000UL) = &H0 Then
-                        TPDO_Enabled_By_TransmitType(i, j) = True
-                        TPDO_Enabled_By_TransmitType_old(i, j) = True
-                    Else
-                        TPDO_Enabled_By_TransmitType(i, j) = False
-                        TPDO_Enabled_By_TransmitType_old(i, j) = False
-                    End If
-
-                Next
-
-                For j = 0 To ConFigDevice.RPDOQty(i) - 1
-                    ' RPDO Enable by Transmit Type
-                    If (OD4RPDOCom(i, j * 3 + 1).Value4Integer And &HFFFFFFFF80000000UL) = &H0 Then
-                        RPDO_Enabled_By_TransmitType(i, j) = True
-                    Else
-                        RPDO_Enabled_By_TransmitType(i, j) = False
-                    End If
-                Next
-            Next
+            SetPDOEnabledByTransmitType()
 
 
         End If
@@ -1844,6 +700,1161 @@ Partial Public Class frmPCUtility
         Else
             ToolStripStatusCANTerminator.Text = "Terminator Resistor OFF"
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The object dictionary's defaults, as a start under CANOpen without an OD file has them, with
+    ''' the sync id and the RPDO/TPDO sync flags that follow from them.
+    ''' </summary>
+    Friend Sub SetDefaultOD()
+        For k = 0 To MAX_DEVICE_QTY - 1
+            OD4CommunicationProfile(k, 0).Index = &H1000
+            OD4CommunicationProfile(k, 0).SubIndex = &HFF
+            OD4CommunicationProfile(k, 0).Name = "Device Type"
+            OD4CommunicationProfile(k, 0).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 0).RO = True
+            OD4CommunicationProfile(k, 0).minIndex = &H1000
+            OD4CommunicationProfile(k, 0).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 0).maxSubIndex = 0
+            OD4CommunicationProfile(k, 0).Value4Integer = &H4055
+            OD4CommunicationProfile(k, 0).IsDigitalInput = False
+            OD4CommunicationProfile(k, 0).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 0).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 0).minValue = 0
+            OD4CommunicationProfile(k, 0).MaxValue = &HFFFFFFFF
+
+            OD4CommunicationProfile(k, 1).Index = &H1001
+            OD4CommunicationProfile(k, 1).SubIndex = &HFF
+            OD4CommunicationProfile(k, 1).Name = "Error Register"
+            OD4CommunicationProfile(k, 1).Type = DATATYPE.UnsignedType8
+            OD4CommunicationProfile(k, 1).RO = True
+            OD4CommunicationProfile(k, 1).minIndex = &H1000
+            OD4CommunicationProfile(k, 1).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 1).maxSubIndex = 0
+            OD4CommunicationProfile(k, 1).Value4Integer = 0
+            OD4CommunicationProfile(k, 1).IsDigitalInput = False
+            OD4CommunicationProfile(k, 1).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 1).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 1).minValue = 0
+            OD4CommunicationProfile(k, 1).MaxValue = 255
+
+
+            OD4CommunicationProfile(k, 2).Index = &H1003
+            OD4CommunicationProfile(k, 2).SubIndex = 0
+            OD4CommunicationProfile(k, 2).Name = "Error Qty"
+            OD4CommunicationProfile(k, 2).Type = DATATYPE.UnsignedType8
+            OD4CommunicationProfile(k, 2).RO = True
+            OD4CommunicationProfile(k, 2).minIndex = &H1000
+            OD4CommunicationProfile(k, 2).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 2).maxSubIndex = 4
+            OD4CommunicationProfile(k, 2).Value4Integer = 0
+            OD4CommunicationProfile(k, 2).IsDigitalInput = False
+            OD4CommunicationProfile(k, 2).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 2).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 2).minValue = 0
+            OD4CommunicationProfile(k, 2).MaxValue = 4
+
+
+            OD4CommunicationProfile(k, 3).Index = &H1003
+            OD4CommunicationProfile(k, 3).SubIndex = 1
+            OD4CommunicationProfile(k, 3).Name = "Standard Error Field"
+            OD4CommunicationProfile(k, 3).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 3).RO = True
+            OD4CommunicationProfile(k, 3).minIndex = &H1000
+            OD4CommunicationProfile(k, 3).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 3).maxSubIndex = 4
+            OD4CommunicationProfile(k, 3).Value4Integer = 0
+            OD4CommunicationProfile(k, 3).IsDigitalInput = False
+            OD4CommunicationProfile(k, 3).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 3).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 3).minValue = 0
+            OD4CommunicationProfile(k, 3).MaxValue = 65535
+
+            OD4CommunicationProfile(k, 4).Index = &H1003
+            OD4CommunicationProfile(k, 4).SubIndex = 2
+            OD4CommunicationProfile(k, 4).Name = "Standard Error Field"
+            OD4CommunicationProfile(k, 4).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 4).RO = True
+            OD4CommunicationProfile(k, 4).minIndex = &H1000
+            OD4CommunicationProfile(k, 4).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 4).maxSubIndex = 4
+            OD4CommunicationProfile(k, 4).Value4Integer = 0
+            OD4CommunicationProfile(k, 4).IsDigitalInput = False
+            OD4CommunicationProfile(k, 4).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 4).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 4).minValue = 0
+            OD4CommunicationProfile(k, 4).MaxValue = 65535
+
+            OD4CommunicationProfile(k, 5).Index = &H1003
+            OD4CommunicationProfile(k, 5).SubIndex = 3
+            OD4CommunicationProfile(k, 5).Name = "Standard Error Field"
+            OD4CommunicationProfile(k, 5).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 5).RO = True
+            OD4CommunicationProfile(k, 5).minIndex = &H1000
+            OD4CommunicationProfile(k, 5).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 5).maxSubIndex = 4
+            OD4CommunicationProfile(k, 5).Value4Integer = 0
+            OD4CommunicationProfile(k, 5).IsDigitalInput = False
+            OD4CommunicationProfile(k, 5).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 5).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 5).minValue = 0
+            OD4CommunicationProfile(k, 5).MaxValue = 65535
+
+            OD4CommunicationProfile(k, 6).Index = &H1003
+            OD4CommunicationProfile(k, 6).SubIndex = 4
+            OD4CommunicationProfile(k, 6).Name = "Standard Error Field"
+            OD4CommunicationProfile(k, 6).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 6).RO = True
+            OD4CommunicationProfile(k, 6).minIndex = &H1000
+            OD4CommunicationProfile(k, 6).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 6).maxSubIndex = 4
+            OD4CommunicationProfile(k, 6).Value4Integer = 0
+            OD4CommunicationProfile(k, 6).IsDigitalInput = False
+            OD4CommunicationProfile(k, 6).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 6).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 6).minValue = 0
+            OD4CommunicationProfile(k, 6).MaxValue = 65535
+
+            OD4CommunicationProfile(k, 7).Index = &H1005
+            OD4CommunicationProfile(k, 7).SubIndex = &HFF
+            OD4CommunicationProfile(k, 7).Name = "COB-ID Sync"
+            OD4CommunicationProfile(k, 7).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 7).RO = False
+            OD4CommunicationProfile(k, 7).minIndex = &H1000
+            OD4CommunicationProfile(k, 7).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 7).maxSubIndex = 0
+            OD4CommunicationProfile(k, 7).Value4Integer = &H80
+            OD4CommunicationProfile(k, 7).IsDigitalInput = False
+            OD4CommunicationProfile(k, 7).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 7).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 7).minValue = 0
+            OD4CommunicationProfile(k, 7).MaxValue = 2 ^ 11 - 1
+            CANOpen_SyncID = OD4CommunicationProfile(k, 7).Value4Integer
+
+            OD4CommunicationProfile(k, 8).Index = &H1006
+            OD4CommunicationProfile(k, 8).SubIndex = &HFF
+            OD4CommunicationProfile(k, 8).Name = "Com cycle Period in uS"
+            OD4CommunicationProfile(k, 8).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 8).RO = False
+            OD4CommunicationProfile(k, 8).minIndex = &H1000
+            OD4CommunicationProfile(k, 8).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 8).maxSubIndex = 0
+            OD4CommunicationProfile(k, 8).Value4Integer = 100 * 100
+            OD4CommunicationProfile(k, 8).IsDigitalInput = False
+            OD4CommunicationProfile(k, 8).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 8).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 8).minValue = 0
+            OD4CommunicationProfile(k, 8).MaxValue = &HFFFFFFFF
+
+            OD4CommunicationProfile(k, 9).Index = &H1008
+            OD4CommunicationProfile(k, 9).SubIndex = &HFF
+            OD4CommunicationProfile(k, 9).Name = "Mfg Device Name"
+            OD4CommunicationProfile(k, 9).Type = DATATYPE.Vstring8Double
+            OD4CommunicationProfile(k, 9).RO = True
+            OD4CommunicationProfile(k, 9).minIndex = &H1000
+            OD4CommunicationProfile(k, 9).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 9).maxSubIndex = 0
+            OD4CommunicationProfile(k, 9).Value4String = "Garneza D" & k
+            OD4CommunicationProfile(k, 9).IsDigitalInput = False
+            OD4CommunicationProfile(k, 9).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 9).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 9).minValue = 0
+            OD4CommunicationProfile(k, 9).MaxValue = &HFFFFFFFF
+
+
+            OD4CommunicationProfile(k, 10).Index = &H1009
+            OD4CommunicationProfile(k, 10).SubIndex = &HFF
+            OD4CommunicationProfile(k, 10).Name = "Mfg HW Version"
+            OD4CommunicationProfile(k, 10).Type = DATATYPE.Vstring8Double
+            OD4CommunicationProfile(k, 10).RO = True
+            OD4CommunicationProfile(k, 10).minIndex = &H1000
+            OD4CommunicationProfile(k, 10).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 10).maxSubIndex = 0
+            OD4CommunicationProfile(k, 10).Value4String = "2.0"
+            OD4CommunicationProfile(k, 10).IsDigitalInput = False
+            OD4CommunicationProfile(k, 10).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 10).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 10).minValue = 0
+            OD4CommunicationProfile(k, 10).MaxValue = &HFFFFFFFF
+
+
+            OD4CommunicationProfile(k, 11).Index = &H100A
+            OD4CommunicationProfile(k, 11).SubIndex = &HFF
+            OD4CommunicationProfile(k, 11).Name = "Mfg SW Version"
+            OD4CommunicationProfile(k, 11).Type = DATATYPE.Vstring8Double
+            OD4CommunicationProfile(k, 11).RO = True
+            OD4CommunicationProfile(k, 11).minIndex = &H1000
+            OD4CommunicationProfile(k, 11).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 11).maxSubIndex = 0
+            OD4CommunicationProfile(k, 11).Value4String = "2.0"
+            OD4CommunicationProfile(k, 11).IsDigitalInput = False
+            OD4CommunicationProfile(k, 11).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 11).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 11).minValue = 0
+            OD4CommunicationProfile(k, 11).MaxValue = &HFFFFFFFF
+
+
+            OD4CommunicationProfile(k, 12).Index = &H100C
+            OD4CommunicationProfile(k, 12).SubIndex = &HFF
+            OD4CommunicationProfile(k, 12).Name = "Guard Time (j,ms) "
+            OD4CommunicationProfile(k, 12).Type = DATATYPE.UnsignedType16
+            OD4CommunicationProfile(k, 12).RO = True
+            OD4CommunicationProfile(k, 12).minIndex = &H1000
+            OD4CommunicationProfile(k, 12).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 12).maxSubIndex = 0
+            OD4CommunicationProfile(k, 12).Value4Integer = 0
+            OD4CommunicationProfile(k, 12).IsDigitalInput = False
+            OD4CommunicationProfile(k, 12).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 12).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 12).minValue = 0
+            OD4CommunicationProfile(k, 12).MaxValue = 2 ^ 16 - 1
+
+            OD4CommunicationProfile(k, 13).Index = &H100D
+            OD4CommunicationProfile(k, 13).SubIndex = &HFF
+            OD4CommunicationProfile(k, 13).Name = "Life Time Factor"
+            OD4CommunicationProfile(k, 13).Type = DATATYPE.UnsignedType8
+            OD4CommunicationProfile(k, 13).RO = True
+            OD4CommunicationProfile(k, 13).minIndex = &H1000
+            OD4CommunicationProfile(k, 13).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 13).maxSubIndex = 0
+            OD4CommunicationProfile(k, 13).Value4Integer = 0
+            OD4CommunicationProfile(k, 13).IsDigitalInput = False
+            OD4CommunicationProfile(k, 13).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 13).CustomerCanEdit = False
+            OD4CommunicationProfile(k, 13).minValue = 0
+            OD4CommunicationProfile(k, 13).MaxValue = 2 ^ 8 - 1
+
+            OD4CommunicationProfile(k, 14).Index = &H1017
+            OD4CommunicationProfile(k, 14).SubIndex = &HFF
+            OD4CommunicationProfile(k, 14).Name = "Producer Heartbeat Time"
+            OD4CommunicationProfile(k, 14).Type = DATATYPE.UnsignedType16
+            OD4CommunicationProfile(k, 14).RO = False
+            OD4CommunicationProfile(k, 14).minIndex = &H1000
+            OD4CommunicationProfile(k, 14).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 14).maxSubIndex = 0
+            OD4CommunicationProfile(k, 14).Value4Integer = 500
+            OD4CommunicationProfile(k, 14).IsDigitalInput = False
+            OD4CommunicationProfile(k, 14).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 14).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 14).minValue = 0
+            OD4CommunicationProfile(k, 14).MaxValue = 2 ^ 16 - 1
+
+            OD4CommunicationProfile(k, 15).Index = &H1018
+            OD4CommunicationProfile(k, 15).SubIndex = &H0
+            OD4CommunicationProfile(k, 15).Name = "Identity Qty"
+            OD4CommunicationProfile(k, 15).Type = DATATYPE.UnsignedType8
+            OD4CommunicationProfile(k, 15).RO = True
+            OD4CommunicationProfile(k, 15).minIndex = &H1000
+            OD4CommunicationProfile(k, 15).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 15).maxSubIndex = 4
+            OD4CommunicationProfile(k, 15).Value4Integer = 4
+            OD4CommunicationProfile(k, 15).IsDigitalInput = False
+            OD4CommunicationProfile(k, 15).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 15).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 15).minValue = 0
+            OD4CommunicationProfile(k, 15).MaxValue = 4
+
+            OD4CommunicationProfile(k, 16).Index = &H1018
+            OD4CommunicationProfile(k, 16).SubIndex = &H1
+            OD4CommunicationProfile(k, 16).Name = "Vendor ID"
+            OD4CommunicationProfile(k, 16).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 16).RO = True
+            OD4CommunicationProfile(k, 16).minIndex = &H1000
+            OD4CommunicationProfile(k, 16).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 16).maxSubIndex = 4
+            OD4CommunicationProfile(k, 16).Value4Integer = 0
+            OD4CommunicationProfile(k, 16).IsDigitalInput = False
+            OD4CommunicationProfile(k, 16).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 16).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 16).minValue = 0
+            OD4CommunicationProfile(k, 16).MaxValue = &HFFFFFFFF
+
+
+            OD4CommunicationProfile(k, 17).Index = &H1018
+            OD4CommunicationProfile(k, 17).SubIndex = &H2
+            OD4CommunicationProfile(k, 17).Name = "Product ID"
+            OD4CommunicationProfile(k, 17).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 17).RO = True
+            OD4CommunicationProfile(k, 17).minIndex = &H1000
+            OD4CommunicationProfile(k, 17).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 17).maxSubIndex = 4
+            OD4CommunicationProfile(k, 17).Value4Integer = 1
+            OD4CommunicationProfile(k, 17).IsDigitalInput = False
+            OD4CommunicationProfile(k, 17).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 17).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 17).minValue = 0
+            OD4CommunicationProfile(k, 17).MaxValue = &HFFFFFFFF
+
+            OD4CommunicationProfile(k, 18).Index = &H1018
+            OD4CommunicationProfile(k, 18).SubIndex = &H3
+            OD4CommunicationProfile(k, 18).Name = "Revision Number"
+            OD4CommunicationProfile(k, 18).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 18).RO = True
+            OD4CommunicationProfile(k, 18).minIndex = &H1000
+            OD4CommunicationProfile(k, 18).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 18).maxSubIndex = 4
+            OD4CommunicationProfile(k, 18).Value4Integer = 1
+            OD4CommunicationProfile(k, 18).IsDigitalInput = False
+            OD4CommunicationProfile(k, 18).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 18).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 18).minValue = 0
+            OD4CommunicationProfile(k, 18).MaxValue = &HFFFFFFFF
+
+            OD4CommunicationProfile(k, 19).Index = &H1018
+            OD4CommunicationProfile(k, 19).SubIndex = &H4
+            OD4CommunicationProfile(k, 19).Name = "Serial Number"
+            OD4CommunicationProfile(k, 19).Type = DATATYPE.UnsignedType32
+            OD4CommunicationProfile(k, 19).RO = True
+            OD4CommunicationProfile(k, 19).minIndex = &H1000
+            OD4CommunicationProfile(k, 19).maxIndex = &H1FFF
+            OD4CommunicationProfile(k, 19).maxSubIndex = 4
+            OD4CommunicationProfile(k, 19).Value4Integer = k + 100
+            OD4CommunicationProfile(k, 19).IsDigitalInput = False
+            OD4CommunicationProfile(k, 19).HighSpeedTPDO = False
+            OD4CommunicationProfile(k, 19).CustomerCanEdit = True
+            OD4CommunicationProfile(k, 19).minValue = 0
+            OD4CommunicationProfile(k, 19).MaxValue = &HFFFFFFFF
+
+            Dim n As Integer
+            '  <index/subIndex> defaultproperty name type RO minIndex maxIndex maxSubIndex CustomerCanEdit value4Integer Deleted IsDigitalInput HighSpeedTPDO
+            '■ 1400 00 0004 largest sub-index supported UN8 RO 1000 1fff 02 - X - - -
+            '■ 1400 01 80000180 COB-ID used by RPDO UN32 RW 1000 1fff 02 80000180 X - - -
+            '■ 1400 02 05 Transmission type UN8 RW 1000 1fff 02 05 - - - -
+            '■ 1401 00 0004
+            n = 0
+            For i = 0 To MAX_RPDO_Com_ID - 1
+                If ConFigDevice.RPDOQty(k) <= i Then
+                    OD4RPDOCom(k, n).Deleted = True
+                Else
+                    OD4RPDOCom(k, n).Deleted = False
+                End If
+
+
+                OD4RPDOCom(k, n).Index = &H1400 + i
+                OD4RPDOCom(k, n).SubIndex = &H0
+                OD4RPDOCom(k, n).Name = "largest sub-index supported"
+                OD4RPDOCom(k, n).Type = DATATYPE.UnsignedType8
+                OD4RPDOCom(k, n).RO = True
+                OD4RPDOCom(k, n).minIndex = &H1400
+                OD4RPDOCom(k, n).maxIndex = &H15FF
+                OD4RPDOCom(k, n).maxSubIndex = &H2
+                OD4RPDOCom(k, n).Value4Integer = 2
+                OD4RPDOCom(k, n).IsDigitalInput = False
+                OD4RPDOCom(k, n).HighSpeedTPDO = False
+                OD4RPDOCom(k, n).CustomerCanEdit = False
+                OD4RPDOCom(k, n).minValue = 0
+                OD4RPDOCom(k, n).MaxValue = 2
+
+                n = n + 1
+                If ConFigDevice.RPDOQty(k) <= i Then
+                    OD4RPDOCom(k, n).Deleted = True
+                Else
+                    OD4RPDOCom(k, n).Deleted = False
+                End If
+
+                OD4RPDOCom(k, n).Index = &H1400 + i
+                OD4RPDOCom(k, n).SubIndex = &H1
+                OD4RPDOCom(k, n).Name = "COB-ID used by RPDO"
+                OD4RPDOCom(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOCom(k, n).RO = False
+                OD4RPDOCom(k, n).minIndex = &H1400
+                OD4RPDOCom(k, n).maxIndex = &H15FF
+                OD4RPDOCom(k, n).maxSubIndex = 2
+                OD4RPDOCom(k, n).Value4Integer = ConFigDevice.RPDO(k, i)
+                OD4RPDOCom(k, n).IsDigitalInput = False
+                OD4RPDOCom(k, n).HighSpeedTPDO = False
+                OD4RPDOCom(k, n).CustomerCanEdit = False
+                OD4RPDOCom(k, n).minValue = 0
+                OD4RPDOCom(k, n).MaxValue = 2
+
+                n = n + 1
+                If ConFigDevice.RPDOQty(k) <= i Then
+                    OD4RPDOCom(k, n).Deleted = True
+                Else
+                    OD4RPDOCom(k, n).Deleted = False
+                End If
+                OD4RPDOCom(k, n).Index = &H1400 + i
+                OD4RPDOCom(k, n).SubIndex = &H2
+                OD4RPDOCom(k, n).Name = "Transmission type"
+                OD4RPDOCom(k, n).Type = DATATYPE.UnsignedType8
+                OD4RPDOCom(k, n).RO = False
+                OD4RPDOCom(k, n).minIndex = &H1400
+                OD4RPDOCom(k, n).maxIndex = &H15FF
+                OD4RPDOCom(k, n).maxSubIndex = 2
+                OD4RPDOCom(k, n).Value4Integer = &HFF
+                OD4RPDOCom(k, n).IsDigitalInput = False
+                OD4RPDOCom(k, n).HighSpeedTPDO = False
+                OD4RPDOCom(k, n).CustomerCanEdit = True
+                OD4RPDOCom(k, n).minValue = 0
+                OD4RPDOCom(k, n).MaxValue = 255
+
+                n = n + 1
+            Next
+
+            'RPDO Sync Enable
+            If ConFigDevice.RPDOQty(k) > 0 Then
+
+                For j = 0 To ConFigDevice.RPDOQty(k) - 1
+                    If OD4RPDOCom(k, 3 * j + 2).Value4Integer <= 240 Then
+                        RPDO_Sync(k, j) = True
+                        RPDO_SyncQty(k, j) = OD4RPDOCom(k, 3 * j + 2).Value4Integer
+                    Else
+                        RPDO_Sync(k, j) = False
+                        RPDO_SyncQty(k, j) = 0
+                    End If
+
+                Next
+            End If
+
+            '■ 1600 00 0002 Number of Mapped Objects UN8 RW 2000 5fff 0a 02 - - - -
+            '■ 1600 01 20000110 1st application Object UN32 RW 2000 5fff 0a 20000110 - - - -
+            '■ 1600 02 20000210 2nd application Object UN32 RW 2000 5fff 0a 20000210 - - - -
+            '■ 1600 03 - - - UN32 RW 2000 5fff 0a - - - -
+            '■ 1600 04 - - - UN32 RW 2000 5fff 0a - - - -
+            '■ 1600 05 - - - UN32 RW 2000 5fff 0a - - - -
+            '■ 1600 06 - - - UN32 RW 2000 5fff 0a - - - -
+            '■ 1600 07 - - - UN32 RW 2000 5fff 0a - - - -
+            '■ 1600 08 - - - UN32 RW 2000 5fff 0a - - - -
+            '■ 1600 09 - - - UN32 RW 2000 5fff 0a - - - -
+            '■ 1600 0A - - - UN32 RW 2000 5fff 0a - - - -
+
+            n = 0
+            For i = 0 To MAX_RPDO_MAP_ID - 1
+                If ConFigDevice.RPDOQty(k) <= i Then
+                    OD4RPDOMapping(k, n).Deleted = True
+                Else
+                    OD4RPDOMapping(k, n).Deleted = False
+                End If
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H0
+                OD4RPDOMapping(k, n).Name = "Number of Mapped Objects"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType8
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = 2
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = 0
+                OD4RPDOMapping(k, n).MaxValue = &HA
+                n = n + 1
+
+                If ConFigDevice.RPDOQty(k) <= i Then
+                    OD4RPDOMapping(k, n).Deleted = True
+                Else
+                    OD4RPDOMapping(k, n).Deleted = False
+                End If
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H1
+                OD4RPDOMapping(k, n).Name = "1st application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010110
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                If ConFigDevice.RPDOQty(k) <= i Then
+                    OD4RPDOMapping(k, n).Deleted = True
+                Else
+                    OD4RPDOMapping(k, n).Deleted = False
+                End If
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H2
+                OD4RPDOMapping(k, n).Name = "2nd application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H3
+                OD4RPDOMapping(k, n).Name = "3rd application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H4
+                OD4RPDOMapping(k, n).Name = "4th application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H5
+                OD4RPDOMapping(k, n).Name = "5th application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H6
+                OD4RPDOMapping(k, n).Name = "6th application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H7
+                OD4RPDOMapping(k, n).Name = "7th application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H8
+                OD4RPDOMapping(k, n).Name = "8th application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &H9
+                OD4RPDOMapping(k, n).Name = "9th application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+                OD4RPDOMapping(k, n).Deleted = True
+                OD4RPDOMapping(k, n).Index = &H1600 + i 'small index
+                OD4RPDOMapping(k, n).SubIndex = &HA
+                OD4RPDOMapping(k, n).Name = "10th application Object"
+                OD4RPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4RPDOMapping(k, n).RO = False
+                OD4RPDOMapping(k, n).minIndex = &H1600
+                OD4RPDOMapping(k, n).maxIndex = &H17FF
+                OD4RPDOMapping(k, n).maxSubIndex = &HA
+                OD4RPDOMapping(k, n).Value4Integer = &H30010210
+                OD4RPDOMapping(k, n).IsDigitalInput = False
+                OD4RPDOMapping(k, n).HighSpeedTPDO = False
+                OD4RPDOMapping(k, n).CustomerCanEdit = True
+                OD4RPDOMapping(k, n).minValue = &H20000001
+                OD4RPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+            Next
+
+            n = 0
+
+            '■ 1800 00 0004 largest sub-index supported UN8 RO 1800 1bff 02 - X - - -
+            '■ 1800 01 80000280 COB-ID used by TPDO UN32 RW 1800 1bff 02 80000280 - - - -
+            '■ 1800 02 00 Transmission type UN8 RW 1800 1bff 02 00 - - - -
+            For i = 0 To MAX_TPDO_Com_ID - 1
+                If ConFigDevice.TPDOQty(k) <= i Then
+                    OD4TPDOCom(k, n).Deleted = True
+                Else
+                    OD4TPDOCom(k, n).Deleted = False
+                End If
+
+                OD4TPDOCom(k, n).Index = &H1800 + i 'small index
+                OD4TPDOCom(k, n).SubIndex = &H0
+                OD4TPDOCom(k, n).Name = "largest sub-index supported"
+                OD4TPDOCom(k, n).Type = DATATYPE.UnsignedType8
+                OD4TPDOCom(k, n).RO = True
+                OD4TPDOCom(k, n).minIndex = &H1800
+                OD4TPDOCom(k, n).maxIndex = &H19FF
+                OD4TPDOCom(k, n).maxSubIndex = &H2
+                OD4TPDOCom(k, n).Value4Integer = 2
+                OD4TPDOCom(k, n).IsDigitalInput = False
+                OD4TPDOCom(k, n).HighSpeedTPDO = False
+                OD4TPDOCom(k, n).CustomerCanEdit = False
+                OD4TPDOCom(k, n).minValue = 0
+                OD4TPDOCom(k, n).MaxValue = 2
+                n = n + 1
+
+                If ConFigDevice.TPDOQty(k) <= i Then
+                    OD4TPDOCom(k, n).Deleted = True
+                Else
+                    OD4TPDOCom(k, n).Deleted = False
+                End If
+
+                OD4TPDOCom(k, n).Index = &H1800 + i 'small index
+                OD4TPDOCom(k, n).SubIndex = &H1
+                OD4TPDOCom(k, n).Name = "COB-ID used by TPDO"
+                OD4TPDOCom(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOCom(k, n).RO = False
+                OD4TPDOCom(k, n).minIndex = &H1800
+                OD4TPDOCom(k, n).maxIndex = &H19FF
+                OD4TPDOCom(k, n).maxSubIndex = 2
+                OD4TPDOCom(k, n).Value4Integer = ConFigDevice.TPDO(k, i)
+                OD4TPDOCom(k, n).IsDigitalInput = False
+                OD4TPDOCom(k, n).HighSpeedTPDO = False
+                OD4TPDOCom(k, n).CustomerCanEdit = False
+                OD4TPDOCom(k, n).minValue = 0
+                OD4TPDOCom(k, n).MaxValue = 2
+
+                n = n + 1
+                If ConFigDevice.TPDOQty(k) <= i Then
+                    OD4TPDOCom(k, n).Deleted = True
+                Else
+                    OD4TPDOCom(k, n).Deleted = False
+                End If
+
+
+                OD4TPDOCom(k, n).Index = &H1800 + i 'small index
+                OD4TPDOCom(k, n).SubIndex = &H2
+                OD4TPDOCom(k, n).Name = "Transmission type"
+                OD4TPDOCom(k, n).Type = DATATYPE.UnsignedType8
+                OD4TPDOCom(k, n).RO = False
+                OD4TPDOCom(k, n).minIndex = &H1800
+                OD4TPDOCom(k, n).maxIndex = &H19FF
+                OD4TPDOCom(k, n).maxSubIndex = 2
+                OD4TPDOCom(k, n).Value4Integer = &HFF 'PDO_Async_ManufactureSpecial
+                OD4TPDOCom(k, n).IsDigitalInput = False
+                OD4TPDOCom(k, n).HighSpeedTPDO = False
+                OD4TPDOCom(k, n).CustomerCanEdit = True
+                OD4TPDOCom(k, n).minValue = 0
+                OD4TPDOCom(k, n).MaxValue = 255
+                n = n + 1
+            Next
+            TPDO_Sync = IIf(OD4TPDOCom(0, 2).Value4Integer < 253, True, False)
+
+            '■ 1A00 00 0004 Number of Mapped Objects UN8 RW 0000 1fff 0a 02 - - - -
+            '■ 1A00 01 60000220 1st application Object UN32 RW 0000 1fff 0a 60000110 - - - -
+            '■ 1A00 02 60010220 2nd application Object UN32 RW 0000 1fff 0a 60010120 - - - -
+            '■ 1A00 03 - - - UN32 RW 0000 1fff 0a - - - -
+            '■ 1A00 04 - - - UN32 RW 0000 1fff 0a - - - -
+            '■ 1A00 05 - - - UN32 RW 0000 1fff 0a - - - -
+            '■ 1A00 06 - - - UN32 RW 0000 1fff 0a - - - -
+            '■ 1A00 07 - - - UN32 RW 0000 1fff 0a - - - -
+            '■ 1A00 08 - - - UN32 RW 0000 1fff 0a - - - -
+            '■ 1A00 09 - - - UN32 RW 0000 1fff 0a - - - -
+            '■ 1A00 0A - - - UN32 RW 0000 1fff 0a - - - -
+            n = 0
+            For i = 0 To MAX_TPDO_MAP_ID - 1
+                If ConFigDevice.TPDOQty(k) <= i Then
+                    OD4TPDOMapping(k, n).Deleted = True
+                Else
+                    OD4TPDOMapping(k, n).Deleted = False
+                End If
+
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H0
+                OD4TPDOMapping(k, n).Name = "Number of Mapped Objects"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType8
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = 2
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = 0
+                OD4TPDOMapping(k, n).MaxValue = &HA
+                n = n + 1
+                If ConFigDevice.TPDOQty(k) <= i Then
+                    OD4TPDOMapping(k, n).Deleted = True
+                Else
+                    OD4TPDOMapping(k, n).Deleted = False
+                End If
+
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H1
+                OD4TPDOMapping(k, n).Name = "1st application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010110
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                If ConFigDevice.TPDOQty(k) <= i Then
+                    OD4TPDOMapping(k, n).Deleted = True
+                Else
+                    OD4TPDOMapping(k, n).Deleted = False
+                End If
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H2
+                OD4TPDOMapping(k, n).Name = "2nd application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H3
+                OD4TPDOMapping(k, n).Name = "3rd application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H4
+                OD4TPDOMapping(k, n).Name = "4th application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H5
+                OD4TPDOMapping(k, n).Name = "5th application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H6
+                OD4TPDOMapping(k, n).Name = "6th application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H7
+                OD4TPDOMapping(k, n).Name = "7th application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H8
+                OD4TPDOMapping(k, n).Name = "8th application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &H9
+                OD4TPDOMapping(k, n).Name = "9th application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+                OD4TPDOMapping(k, n).Deleted = True
+                OD4TPDOMapping(k, n).Index = &H1A00 + i 'small index
+                OD4TPDOMapping(k, n).SubIndex = &HA
+                OD4TPDOMapping(k, n).Name = "10th application Object"
+                OD4TPDOMapping(k, n).Type = DATATYPE.UnsignedType32
+                OD4TPDOMapping(k, n).RO = False
+                OD4TPDOMapping(k, n).minIndex = &H1A00
+                OD4TPDOMapping(k, n).maxIndex = &H1BFF
+                OD4TPDOMapping(k, n).maxSubIndex = &HA
+                OD4TPDOMapping(k, n).Value4Integer = &H30010210
+                OD4TPDOMapping(k, n).IsDigitalInput = False
+                OD4TPDOMapping(k, n).HighSpeedTPDO = False
+                OD4TPDOMapping(k, n).CustomerCanEdit = True
+                OD4TPDOMapping(k, n).minValue = &H20000001
+                OD4TPDOMapping(k, n).MaxValue = &H5FFFFF40
+                n = n + 1
+            Next
+
+            'Mfg Debug ID
+            n = 0
+            OD4Mfg(k, n).Deleted = False
+            OD4Mfg(k, n).Index = &H2000
+            OD4Mfg(k, n).SubIndex = &H0
+            OD4Mfg(k, n).Name = "Number of Debug"
+            OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
+            OD4Mfg(k, n).RO = True
+            OD4Mfg(k, n).minIndex = &H2000
+            OD4Mfg(k, n).maxIndex = &H5FFF
+            OD4Mfg(k, n).maxSubIndex = &H20
+            OD4Mfg(k, n).Value4Integer = 32
+            OD4Mfg(k, n).IsDigitalInput = False
+            OD4Mfg(k, n).HighSpeedTPDO = False
+            OD4Mfg(k, n).CustomerCanEdit = False
+            OD4Mfg(k, n).minValue = 0
+            OD4Mfg(k, n).MaxValue = 32
+            n = n + 1
+            For i = 0 To 31
+                OD4Mfg(k, n).Deleted = False
+                OD4Mfg(k, n).Index = &H2000
+                OD4Mfg(k, n).SubIndex = i + 1
+                OD4Mfg(k, n).Name = "Debug" & i
+                OD4Mfg(k, n).Type = DATATYPE.UnsignedType16
+                OD4Mfg(k, n).RO = False
+                OD4Mfg(k, n).minIndex = &H2000
+                OD4Mfg(k, n).maxIndex = &H5FFF
+                OD4Mfg(k, n).maxSubIndex = &H20
+                OD4Mfg(k, n).Value4Integer = 0
+                OD4Mfg(k, n).IsDigitalInput = False
+                OD4Mfg(k, n).HighSpeedTPDO = False
+                OD4Mfg(k, n).CustomerCanEdit = False
+                OD4Mfg(k, n).minValue = 0
+                OD4Mfg(k, n).MaxValue = 2 ^ 16 - 1
+                n = n + 1
+            Next
+
+            OD4Mfg(k, n).Deleted = False
+            OD4Mfg(k, n).Index = 8192 + 1 'small index
+            OD4Mfg(k, n).SubIndex = 0
+            OD4Mfg(k, n).Name = "Number of DebugSng"
+            OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
+            OD4Mfg(k, n).RO = True
+            OD4Mfg(k, n).minIndex = &H2000
+            OD4Mfg(k, n).maxIndex = &H6000 - 1
+            OD4Mfg(k, n).maxSubIndex = &H20
+            OD4Mfg(k, n).Value4Integer = 32
+            OD4Mfg(k, n).IsDigitalInput = False
+            OD4Mfg(k, n).HighSpeedTPDO = False
+            OD4Mfg(k, n).CustomerCanEdit = False
+            OD4Mfg(k, n).minValue = 0
+            OD4Mfg(k, n).MaxValue = 32
+            n = n + 1
+            For i = 0 To 31
+                OD4Mfg(k, n).Deleted = False
+                OD4Mfg(k, n).Index = 8192 + 1 'small index
+                OD4Mfg(k, n).SubIndex = i + 1
+                OD4Mfg(k, n).Name = "DebugSng" & i
+                OD4Mfg(k, n).Type = DATATYPE.Float32
+                OD4Mfg(k, n).RO = False
+                OD4Mfg(k, n).minIndex = &H2000
+                OD4Mfg(k, n).maxIndex = &H6000 - 1
+                OD4Mfg(k, n).maxSubIndex = &H20
+                OD4Mfg(k, n).Value4Integer = 0
+                OD4Mfg(k, n).IsDigitalInput = False
+                OD4Mfg(k, n).HighSpeedTPDO = False
+                OD4Mfg(k, n).CustomerCanEdit = False
+                OD4Mfg(k, n).minValue = 0
+                OD4Mfg(k, n).MaxValue = 2 ^ 16 - 1
+                n = n + 1
+            Next
+
+            OD4Mfg(k, n).Deleted = False
+            OD4Mfg(k, n).Index = 8192 + 2 'small index
+            OD4Mfg(k, n).SubIndex = 0
+            OD4Mfg(k, n).Name = "Number of TPDO"
+            OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
+            OD4Mfg(k, n).RO = True
+            OD4Mfg(k, n).minIndex = &H2000
+            OD4Mfg(k, n).maxIndex = &H6000 - 1
+            OD4Mfg(k, n).maxSubIndex = 16
+            OD4Mfg(k, n).Value4Integer = ConFigDevice.TPDOQty(k)
+            OD4Mfg(k, n).IsDigitalInput = False
+            OD4Mfg(k, n).HighSpeedTPDO = False
+            OD4Mfg(k, n).CustomerCanEdit = False
+            OD4Mfg(k, n).minValue = 0
+            OD4Mfg(k, n).MaxValue = 16
+            n = n + 1
+
+            For i = 0 To 15
+                If ConFigDevice.TPDOQty(k) <= i Then
+                    OD4Mfg(k, n).Deleted = True
+                Else
+                    OD4Mfg(k, n).Deleted = False
+                End If
+
+                OD4Mfg(k, n).Index = 8192 + 2 'small index
+                OD4Mfg(k, n).SubIndex = i + 1
+                OD4Mfg(k, n).Name = "TPDO" & i + 1 & " Cycle Period"
+                OD4Mfg(k, n).Type = DATATYPE.UnsignedType16
+                OD4Mfg(k, n).RO = False
+                OD4Mfg(k, n).minIndex = &H2000
+                OD4Mfg(k, n).maxIndex = &H6000 - 1
+                OD4Mfg(k, n).maxSubIndex = ConFigDevice.TPDOQty(k)
+                OD4Mfg(k, n).Value4Integer = 500
+                OD4Mfg(k, n).IsDigitalInput = False
+                OD4Mfg(k, n).HighSpeedTPDO = False
+                OD4Mfg(k, n).CustomerCanEdit = True
+                OD4Mfg(k, n).minValue = 0
+                OD4Mfg(k, n).MaxValue = 2 ^ 16 - 1
+                n = n + 1
+            Next
+
+            If ConFigDevice.DinQty = 0 Then
+                OD4Mfg(k, n).Deleted = True
+            Else
+                OD4Mfg(k, n).Deleted = False
+            End If
+
+
+            OD4Mfg(k, n).Index = &H3000
+            OD4Mfg(k, n).SubIndex = &H0
+            OD4Mfg(k, n).Name = "largest sub-index for Din"
+            OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
+            OD4Mfg(k, n).RO = True
+            OD4Mfg(k, n).minIndex = &H2000
+            OD4Mfg(k, n).maxIndex = &H6000 - 1
+            OD4Mfg(k, n).maxSubIndex = ConFigDevice.DinQty
+            OD4Mfg(k, n).Value4Integer = ConFigDevice.DinQty
+            OD4Mfg(k, n).IsDigitalInput = False
+            OD4Mfg(k, n).HighSpeedTPDO = False
+            OD4Mfg(k, n).CustomerCanEdit = True
+            OD4Mfg(k, n).minValue = 1
+            OD4Mfg(k, n).MaxValue = ConFigDevice.DinQty
+            n = n + 1
+
+
+            For i = 0 To MAX_DIGITAL_INPUT - 1
+
+                If i > ConFigDevice.DinQty - 1 Then
+                    OD4Mfg(k, n).Deleted = True
+                Else
+                    OD4Mfg(k, n).Deleted = False
+                End If
+
+
+                OD4Mfg(k, n).Index = &H3000 'small index
+                OD4Mfg(k, n).SubIndex = i + 1
+                OD4Mfg(k, n).Name = "Digital item" & i + 1
+                OD4Mfg(k, n).Type = DATATYPE.BooleanType
+                OD4Mfg(k, n).RO = True
+                OD4Mfg(k, n).minIndex = &H2000
+                OD4Mfg(k, n).maxIndex = &H6000 - 1
+                OD4Mfg(k, n).maxSubIndex = ConFigDevice.DinQty
+                OD4Mfg(k, n).Value4Integer = i
+                If OD4Mfg(k, n).Value4Integer >= ConFigDevice.DinQty And ConFigDevice.DinQty > 0 Then
+                    OD4Mfg(k, n).Value4Integer = ConFigDevice.DinQty - 1
+                End If
+                OD4Mfg(k, n).IsDigitalInput = True
+                OD4Mfg(k, n).HighSpeedTPDO = False
+                OD4Mfg(k, n).CustomerCanEdit = True
+                OD4Mfg(k, n).minValue = 0
+                OD4Mfg(k, n).MaxValue = ConFigDevice.DinQty - 1
+                n = n + 1
+
+
+            Next
+            If ConFigDevice.AnalogInputQty = 0 Then
+                OD4Mfg(k, n).Deleted = True
+            Else
+                OD4Mfg(k, n).Deleted = False
+            End If
+
+            OD4Mfg(k, n).Index = &H3001
+            OD4Mfg(k, n).SubIndex = &H0
+            OD4Mfg(k, n).Name = "largest sub-index for Analog"
+            OD4Mfg(k, n).Type = DATATYPE.UnsignedType8
+            OD4Mfg(k, n).RO = True
+            OD4Mfg(k, n).minIndex = &H2000
+            OD4Mfg(k, n).maxIndex = &H6000 - 1
+            OD4Mfg(k, n).maxSubIndex = ConFigDevice.AnalogInputQty
+            OD4Mfg(k, n).Value4Integer = ConFigDevice.AnalogInputQty
+            OD4Mfg(k, n).IsDigitalInput = False
+            OD4Mfg(k, n).HighSpeedTPDO = False
+            OD4Mfg(k, n).CustomerCanEdit = True
+            OD4Mfg(k, n).minValue = 1
+            OD4Mfg(k, n).MaxValue = ConFigDevice.AnalogInputQty
+            n = n + 1
+
+            For i = 0 To MAX_ANALOG_INPUT - 1
+                If i > ConFigDevice.AnalogInputQty - 1 Then
+                    OD4Mfg(k, n).Deleted = True
+                Else
+                    OD4Mfg(k, n).Deleted = False
+                End If
+
+
+                OD4Mfg(k, n).Index = &H3001 'small index
+                OD4Mfg(k, n).SubIndex = i + 1
+                OD4Mfg(k, n).Name = "Analog item" & i + 1
+                OD4Mfg(k, n).Type = DATATYPE.Float32 - ConFigDevice.AnalogInputType(i)
+                OD4Mfg(k, n).RO = True
+                OD4Mfg(k, n).minIndex = &H2000
+                OD4Mfg(k, n).maxIndex = &H6000 - 1
+                OD4Mfg(k, n).maxSubIndex = ConFigDevice.AnalogInputQty
+                OD4Mfg(k, n).Value4Integer = i
+                If OD4Mfg(k, n).Value4Integer >= ConFigDevice.AnalogInputQty And ConFigDevice.AnalogInputQty > 0 Then
+                    OD4Mfg(k, n).Value4Integer = ConFigDevice.AnalogInputQty - 1
+                End If
+                OD4Mfg(k, n).IsDigitalInput = False
+                OD4Mfg(k, n).HighSpeedTPDO = True
+                OD4Mfg(k, n).CustomerCanEdit = True
+                OD4Mfg(k, n).minValue = 0
+                OD4Mfg(k, n).MaxValue = ConFigDevice.AnalogInputQty - 1
+                n = n + 1
+            Next
+
+        Next
+    End Sub
+
+    ''' <summary>Which TPDOs and RPDOs their COB-ID entries of the dictionary enable.</summary>
+    Friend Sub SetPDOEnabledByTransmitType()
+        For i = 0 To ConFigDevice.DeviceQty - 1
+            For j = 0 To ConFigDevice.TPDOQty(i) - 1
+                ' TPDO Enable by Transmit Type
+                If (OD4TPDOCom(i, j * 3 + 1).Value4Integer And &HFFFFFFFF80000000UL) = &H0 Then
+                    TPDO_Enabled_By_TransmitType(i, j) = True
+                    TPDO_Enabled_By_TransmitType_old(i, j) = True
+                Else
+                    TPDO_Enabled_By_TransmitType(i, j) = False
+                    TPDO_Enabled_By_TransmitType_old(i, j) = False
+                End If
+
+            Next
+
+            For j = 0 To ConFigDevice.RPDOQty(i) - 1
+                ' RPDO Enable by Transmit Type
+                If (OD4RPDOCom(i, j * 3 + 1).Value4Integer And &HFFFFFFFF80000000UL) = &H0 Then
+                    RPDO_Enabled_By_TransmitType(i, j) = True
+                Else
+                    RPDO_Enabled_By_TransmitType(i, j) = False
+                End If
+            Next
+        Next
     End Sub
 
 End Class

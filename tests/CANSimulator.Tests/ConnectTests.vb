@@ -133,13 +133,27 @@ Public Class ConnectTests
     ''' <summary>
     ''' After Connect, J1939 claims its address (PGN EE00 to FF from the device's address; the
     ''' priority aside, the program sends it as 0) and CANopen sends its heartbeat 0x700 + node id.
+    ''' CANopen is chosen as a user does: started under J1939, Simulator Settings > CANOpen > OK gives
+    ''' the default dictionary, which Exit saves and the next start reads.
     ''' </summary>
     <Fact>
     Public Sub ConnectUnderJ1939ClaimsTheAddressAndUnderCANopenBeatsTheHeart()
         For Each protocol In {1, 2}
-            Dim main As frmPCUtility = StartWith(protocol, 1)
+            Dim main As frmPCUtility = StartWith(1, 1)
             Dim received As List(Of UInteger) = Listen(main)
             Try
+                If protocol = 2 Then
+                    OnUI(Sub()
+                             Dim dia = Wizard(main, 2, 1, 12)
+                             dia.OK_Button.PerformClick()
+                             Assert.True(dia.IsDisposed)
+                         End Sub)
+                    Assert.Equal("Producer Heartbeat Time 500", main.OD4CommunicationProfile(0, 14).Name & " " & main.OD4CommunicationProfile(0, 14).Value4Integer)
+                    CloseProgram(main)
+                    main = ShowProgram()
+                    received = Listen(main)
+                    Assert.Equal("Producer Heartbeat Time 500", main.OD4CommunicationProfile(0, 14).Name & " " & main.OD4CommunicationProfile(0, 14).Value4Integer)
+                End If
                 OnUI(Sub() main.ConFigDevice.DeviceComPort = "/dev/ttyUSBcansim0")
                 OnUI(Sub() main.menuItemComOnline.PerformClick())
                 Dim id As UInteger = If(protocol = 1, &HEEFF00UI Or main.ConFigDevice.J1939Addr(0), &H700UI + main.ConFigDevice.NodeID(0))

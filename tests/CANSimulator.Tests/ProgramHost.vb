@@ -97,6 +97,20 @@ Public Module ProgramHost
              End Sub)
     End Sub
 
+    ''' <summary>Opens Simulator Settings, picks protocol and device count and presses Next up to the page.</summary>
+    Public Function Wizard(main As frmPCUtility, protocol As Integer, devices As Integer, page As Integer) As diaSettings
+        main.SimulaorSettingsToolStripMenuItem.PerformClick()
+        Dim dia = main.diaDeviceConfig
+        dia.cmbProtocol.SelectedIndex = protocol
+        dia.cmbDeviceQty.SelectedIndex = devices - 1
+        For i As Integer = 1 To 16
+            If dia.TabControl1.SelectedIndex = page Then Exit For
+            dia.OK_Button.PerformClick()
+        Next
+        Assert.Equal(page, dia.TabControl1.SelectedIndex)
+        Return dia
+    End Function
+
     ''' <summary>The control of type T with the given name among parent's controls, at any depth.</summary>
     Public Function Find(Of T As Control)(parent As Control, name As String) As T
         Return parent.Controls.Find(name, True).OfType(Of T)().First()

@@ -3,20 +3,6 @@
 ''' CANopen error register dialog, and what OK stores carried on through the settings and OD files.
 ''' </summary>
 Public Class SettingsChecksTests
-    ' Opens Simulator Settings, picks protocol and device count and presses Next up to the page.
-    Private Shared Function Wizard(main As frmPCUtility, protocol As Integer, devices As Integer, page As Integer) As diaSettings
-        main.SimulaorSettingsToolStripMenuItem.PerformClick()
-        Dim dia = main.diaDeviceConfig
-        dia.cmbProtocol.SelectedIndex = protocol
-        dia.cmbDeviceQty.SelectedIndex = devices - 1
-        For i As Integer = 1 To 16
-            If dia.TabControl1.SelectedIndex = page Then Exit For
-            dia.OK_Button.PerformClick()
-        Next
-        Assert.Equal(page, dia.TabControl1.SelectedIndex)
-        Return dia
-    End Function
-
     Private Shared Sub Run(job As Action(Of frmPCUtility))
         Dim main As frmPCUtility = StartProgram()
         Try
@@ -43,8 +29,10 @@ Public Class SettingsChecksTests
                 dia.OK_Button.PerformClick()
                 Leave(dia.txtRxWatchdogCANID1, "0123")
                 Assert.Equal(SystemColors.Window, dia.txtRxWatchdogCANID1.BackColor)
+                Messages.Clear()
                 dia.OK_Button.PerformClick()
                 Assert.True(dia.IsDisposed AndAlso main.ConFigDevice.RxWatchdogEnable(0))
+                Assert.Empty(Messages) ' closing checks no box again, such as the hidden devices' watchdog ids
                 Assert.Equal(&H123UI, main.ConFigDevice.RxWatchdogCANID(0))
             End Sub)
     End Sub
@@ -121,7 +109,10 @@ Public Class SettingsChecksTests
                 Assert.Equal({CByte(&HAB), CByte(&HAA)}, {main.ConFigDevice.DeviceName(0, 5), main.ConFigDevice.DeviceName(0, 6)})
                 main.SimulaorSettingsToolStripMenuItem.PerformClick()
                 Assert.Equal({"171", "85"}, {main.diaDeviceConfig.txtFunction1.Text, main.diaDeviceConfig.txtVehicleSystem1.Text})
+                Messages.Clear()
                 main.diaDeviceConfig.Cancel_Button.PerformClick()
+                Assert.True(main.diaDeviceConfig.IsDisposed)
+                Assert.Empty(Messages)
             End Sub)
     End Sub
 End Class
