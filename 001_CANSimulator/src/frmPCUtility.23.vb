@@ -88,29 +88,7 @@ Partial Public Class frmPCUtility
             stream.Close()
             OverWrieOD_By_DeviceConfig()
 
-            For i As Integer = 0 To ConFigDevice.DeviceQty - 1
-
-                For j As Integer = 0 To ConFigDevice.TPDOQty(i) - 1
-                    If (OD4TPDOCom(i, 3 * j + 1).Value4Integer And &HFFFFFFFF80000000UL) = 0 Then
-                        TPDO_Enabled_By_TransmitType(i, j) = True
-                        TPDO_Enabled_By_TransmitType_old(i, j) = True
-                    Else
-                        TPDO_Enabled_By_TransmitType(i, j) = False
-                        TPDO_Enabled_By_TransmitType_old(i, j) = False
-                    End If
-
-                Next
-
-                For j As Integer = 0 To ConFigDevice.RPDOQty(i) - 1
-                    If (OD4RPDOCom(i, 3 * j + 1).Value4Integer And &HFFFFFFFF80000000UL) = 0 Then
-                        RPDO_Enabled_By_TransmitType(i, j) = True
-                    Else
-                        RPDO_Enabled_By_TransmitType(i, j) = False
-                    End If
-
-                Next
-
-            Next
+            SetPDOEnabledByTransmitType()
 
             If FormArrayLength > 0 Then
 
