@@ -51,6 +51,8 @@ Partial Public Class frmPCUtility
             ElseIf start_i + 1 = end_i AndAlso ConFigDevice.RxCANID4CANOpen(DeviceNo, RxCANID_order(DeviceNo)(start_i + 1)) = CANID Then
                 Call put_RxCANFrame_g_fromRxCANID(DeviceNo, RxCANID_order(DeviceNo)(start_i + 1), CANID, DLC, DataArray, RTR)
                 Exit While
+            ElseIf start_i + 1 = end_i AndAlso ConFigDevice.RxCANID4CANOpen(DeviceNo, RxCANID_order(DeviceNo)(start_i)) <> CANID Then
+                Exit While ' neither neighbour holds the id: no slot gets the frame, it is still logged below
             End If
         End While
         SyncLock TxRxDisplaySyncLock 'writing synchronized by disable timer, and reading should be synchronized as well.... can not be synchronized by simple "SyncLock myArray.SyncRoot"

@@ -23,12 +23,12 @@ Public Class ConnectTests
         End SyncLock
     End Function
 
-    ''' <summary>Pumps the UI until the condition holds or the time is up; True when it holds.</summary>
+    ''' <summary>Waits, while the UI thread runs its own loop, until the condition holds or the time is up; True when it holds.</summary>
     Private Shared Function Until(condition As Func(Of Boolean), ms As Integer) As Boolean
         Dim limit As Date = Now.AddMilliseconds(ms)
         Do Until condition()
             If Now > limit Then Return False
-            Pump(50)
+            Threading.Thread.Sleep(50)
         Loop
         Return True
     End Function
@@ -134,7 +134,7 @@ Public Class ConnectTests
     ''' After Connect, J1939 claims its address (PGN EE00 to FF from the device's address; the
     ''' priority aside, the program sends it as 0) and CANopen sends its heartbeat 0x700 + node id.
     ''' CANopen is chosen as a user does: started under J1939, Simulator Settings > CANOpen > OK gives
-    ''' the default dictionary, which Exit saves and the next start reads.
+    ''' the default dictionary, which Exit saves and the next start reads; an NMT start then brings its TPDOs.
     ''' </summary>
     <Fact>
     Public Sub ConnectUnderJ1939ClaimsTheAddressAndUnderCANopenBeatsTheHeart()
@@ -158,6 +158,18 @@ Public Class ConnectTests
                 OnUI(Sub() main.menuItemComOnline.PerformClick())
                 Dim id As UInteger = If(protocol = 1, &HEEFF00UI Or main.ConFigDevice.J1939Addr(0), &H700UI + main.ConFigDevice.NodeID(0))
                 Assert.True(Until(Function() Got(received, id, If(protocol = 1, &H3FFFFFFUI, &H1FFFFFFFUI)), 2500), "protocol " & protocol & ": frame " & Hex(id) & " from the box")
+                If protocol = 2 Then
+                    ' Another ECU starts all nodes (NMT 000 01 00): the device sends its TPDO1, and Disconnect still works.
+                    Using box As New FileStream("/tmp/cansim-box.in", FileMode.Open, FileAccess.Write)
+                        box.Write(Text.Encoding.ASCII.GetBytes("000 01 00" & vbLf), 0, 10)
+                    End Using
+                    Dim tpdo As UInteger = &H180UI + main.ConFigDevice.NodeID(0)
+                    ' A receive search that never ends holds the UI thread: emptying its order ends it with an exception.
+                    If Not Until(Function() Got(received, tpdo), 2500) Then main.RxCANID_order(0) = New Byte() {}
+                    Assert.True(Got(received, tpdo), "TPDO1 after the NMT start")
+                    OnUI(Sub() main.menuItemComOnline.PerformClick())
+                    Assert.Equal("Connect", OnUI(Function() main.menuItemComOnline.Text))
+                End If
             Finally
                 OnUI(Sub() If main.menuItemComOnline.Text <> "Connect" Then main.menuItemComOnline.PerformClick())
                 CloseProgram(main)
