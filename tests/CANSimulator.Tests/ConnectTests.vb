@@ -23,6 +23,14 @@ Public Class ConnectTests
         End SyncLock
     End Function
 
+    ''' <summary>A frame from another ECU, written to the box stand-in's input (id in hex, x for 29 bits, data bytes).</summary>
+    Private Shared Sub Inject(frame As String)
+        Using box As New FileStream("/tmp/cansim-box.in", FileMode.Open, FileAccess.Write)
+            Dim line As Byte() = Text.Encoding.ASCII.GetBytes(frame & vbLf)
+            box.Write(line, 0, line.Length)
+        End Using
+    End Sub
+
     ''' <summary>Waits, while the UI thread runs its own loop, until the condition holds or the time is up; True when it holds.</summary>
     Private Shared Function Until(condition As Func(Of Boolean), ms As Integer) As Boolean
         Dim limit As Date = Now.AddMilliseconds(ms)
@@ -120,9 +128,7 @@ Public Class ConnectTests
             Assert.True(Until(Function() Got(received, 888), 1000), "the Action's frame reached the box and came back")
             Pump(600)
             Assert.True(at(2), "data 11 does not pass the Verify")
-            Using box As New FileStream("/tmp/cansim-box.in", FileMode.Open, FileAccess.Write)
-                box.Write(Text.Encoding.ASCII.GetBytes("378x 22" & vbLf), 0, 8)
-            End Using
+            Inject("378x 22")
             Assert.True(Until(Function() at(3), 1500), "data 22 passes the Verify")
         Finally
             OnUI(Sub() If menu.Text <> "Connect" Then menu.PerformClick())
@@ -160,9 +166,7 @@ Public Class ConnectTests
                 Assert.True(Until(Function() Got(received, id, If(protocol = 1, &H3FFFFFFUI, &H1FFFFFFFUI)), 2500), "protocol " & protocol & ": frame " & Hex(id) & " from the box")
                 If protocol = 2 Then
                     ' Another ECU starts all nodes (NMT 000 01 00): the device sends its TPDO1, and Disconnect still works.
-                    Using box As New FileStream("/tmp/cansim-box.in", FileMode.Open, FileAccess.Write)
-                        box.Write(Text.Encoding.ASCII.GetBytes("000 01 00" & vbLf), 0, 10)
-                    End Using
+                    Inject("000 01 00")
                     Dim tpdo As UInteger = &H180UI + main.ConFigDevice.NodeID(0)
                     ' A receive search that never ends holds the UI thread: emptying its order ends it with an exception.
                     If Not Until(Function() Got(received, tpdo), 2500) Then main.RxCANID_order(0) = New Byte() {}
