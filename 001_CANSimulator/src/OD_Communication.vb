@@ -83,7 +83,7 @@ Public Class OD_Communication
                         Continue For
                     End Try
 
-                    lblCell(i, 4).Text = myParent.DebugSng(iNum).ToString("F3")
+                    If lblCell(i, 4) IsNot Nothing Then lblCell(i, 4).Text = myParent.DebugSng(iNum).ToString("F3")
                 ElseIf InStr(myOD(TabControl1.SelectedIndex, i).Name, "Debug", CompareMethod.Text) = 1 Then
                     ' The digits after "Debug" select the slot, so "Debug12" reads Debug(12),
                     ' shown as 4 hex digits.
@@ -95,7 +95,7 @@ Public Class OD_Communication
                         Continue For
                     End Try
 
-                    lblCell(i, 4).Text = "0x" + myParent.Debug(iNum).ToString("X4")
+                    If lblCell(i, 4) IsNot Nothing Then lblCell(i, 4).Text = "0x" + myParent.Debug(iNum).ToString("X4")
 
                 End If
             Next
@@ -1116,20 +1116,20 @@ Public Class OD_Communication
                     tempUint32 = tempUint32 Or (CUInt(tempByte(3)) << 24)
                 Else
                     'We debug this function by BigEndian and little endian 16-bit integer in PC and CAN bus analyzer
-                    tempUint32 = tempByte(3)
-                    tempUint32 <<= 8
-                    tempUint32 = tempUint32 Or tempByte(2)
+                    tempUint32 = tempByte(0)
                     tempUint32 <<= 8
                     tempUint32 = tempUint32 Or tempByte(1)
                     tempUint32 <<= 8
-                    tempUint32 = tempUint32 Or tempByte(0)
+                    tempUint32 = tempUint32 Or tempByte(2)
+                    tempUint32 <<= 8
+                    tempUint32 = tempUint32 Or tempByte(3)
                 End If
 
 
             Case 1
                 ' The value is divided by the scale and rounded. With scale 0.1, an input of 12.34
-                ' gives 123.4 + 0.5 = 123.9, stored as 124.
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                ' gives 123.4, stored as 123.
+                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
 
                 If i32 < 0 Then
                     ' A negative value becomes its 32-bit two's complement by adding 2^32, so -5
@@ -1150,7 +1150,7 @@ Public Class OD_Communication
                 End If
 
             Case 2
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
 
                 If i32 < 0 Then
                     iTemp = CUInt(CLng(&H100000000) + i32)
@@ -1169,7 +1169,7 @@ Public Class OD_Communication
                 End If
 
             Case 3
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
 
                 If i32 < 0 Then
                     iTemp = CUInt(CLng(&H100000000) + i32)
@@ -1182,9 +1182,9 @@ Public Class OD_Communication
                 tempUint32 = iTemp And &HFF
 
             Case 4
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
                 ' The offset is added after scaling and rounding, so it is in raw counts. 12.34 at
-                ' scale 0.1 with offset 1000 gives 124 + 1000 = 1124.
+                ' scale 0.1 with offset 1000 gives 123 + 1000 = 1123.
                 i32 = i32 + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
 
                 If i32 < 0 Then
@@ -1203,7 +1203,7 @@ Public Class OD_Communication
                 End If
 
             Case 5
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
                 i32 = i32 + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
 
                 If i32 < 0 Then
@@ -1222,7 +1222,7 @@ Public Class OD_Communication
                 End If
 
             Case 6
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
                 i32 = i32 + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
 
                 If i32 < 0 Then
@@ -1533,7 +1533,7 @@ Public Class OD_Communication
                     myOD(TabControl1.SelectedIndex, rowNo).Value4String = sender.TEXT
                 ElseIf myOD(TabControl1.SelectedIndex, rowNo).Type = 3 Then
                     Try
-                        u32int = Convert.ToUInt32(sender.text, 16)
+                        u32int = Convert.ToUInt32(CType(sender, TextBox).Text.TrimEnd("H"c), 16)
                     Catch ex As Exception
                         MsgBox("Must be hex unsigned 32 bits of integer")
                         CType(sender, TextBox).BackColor = Color.Yellow
@@ -1608,11 +1608,11 @@ Public Class OD_Communication
                         Next
                     End If
 
-                    ' These two values apply to all devices. Every other open window receives the
-                    ' new text in the same row, whatever its section or selected device.
+                    ' These two values apply to all devices. Every other open window on this section
+                    ' receives the new text in the same row, whatever its selected device.
                     If myOD(TabControl1.SelectedIndex, rowNo).Name = "COB-ID Sync" OrElse myOD(TabControl1.SelectedIndex, rowNo).Name = "Com cycle Period in uS" Then
                         For Each frm As Form In myParent.MdiChildren
-                            If frm.GetType Is GetType(OD_Communication) AndAlso frm IsNot Me Then
+                            If frm.GetType Is GetType(OD_Communication) AndAlso frm IsNot Me AndAlso CType(frm, OD_Communication).OD_type = OD_type Then
                                 CType(frm, OD_Communication).txtCellValue(rowNo).Text = sender.text
                             End If
                         Next
@@ -2021,7 +2021,7 @@ Public Class OD_Communication
 
         ' Rows from 95 up take their data type from the chosen analog input, as 7 minus its
         ' conversion kind. Kind 0 gives 7 (REAL32) and kind 5 gives 2 (UINT16).
-        If rowNo >= 95 Then
+        If rowNo >= 95 AndAlso CType(sender, ComboBox).SelectedIndex <> -1 Then
             myParent.OD4Mfg(TabControl1.SelectedIndex, rowNo).Type = 7 - myParent.ConFigDevice.AnalogInputType(CType(sender, ComboBox).SelectedIndex)
             Select Case myParent.OD4Mfg(TabControl1.SelectedIndex, rowNo).Type
                 Case 1
@@ -2185,6 +2185,7 @@ Public Class OD_Communication
                 lblCell(rowNo, 2).Text = Din.ResultStr
                 lblCell(rowNo, 4).Text = "0x" + (getDigitalInput(TabControl1.SelectedIndex, myOD(TabControl1.SelectedIndex, rowNo).Value4String) And &HFF).ToString("X2")
             End If
+            Din.Dispose()
         ElseIf myOD(TabControl1.SelectedIndex, rowNo).Type = 2 Then
             Dim Din16 As DiaDinForUint16 = New DiaDinForUint16(myParent, myOD(TabControl1.SelectedIndex, rowNo).Value4String)
             If Din16.ShowDialog = DialogResult.OK Then
@@ -2192,6 +2193,7 @@ Public Class OD_Communication
                 lblCell(rowNo, 2).Text = Din16.ResultStr
                 lblCell(rowNo, 4).Text = "0x" + (getDigitalInput(TabControl1.SelectedIndex, myOD(TabControl1.SelectedIndex, rowNo).Value4String) And &HFFFF).ToString("X4")
             End If
+            Din16.Dispose()
 
         End If
 
@@ -2337,6 +2339,7 @@ Public Class OD_Communication
 
 
         End If
+        TS.Dispose()
     End Sub
 
     ''' <summary>
