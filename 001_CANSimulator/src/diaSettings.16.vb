@@ -254,10 +254,14 @@ txtReceiveCANID25_4.Validating, txtReceiveCANID26_4.Validating, txtReceiveCANID2
             For i = 0 To numReceivedCANID_Qty1.Value - 1
                 ' The comparison is numeric after parsing, so "7FF", "7ff" and "07FF" all match
                 ' each other.
-                If CANID = Convert.ToUInt32(txtReceiveCANIDX(i).Text, 16) Then
-                    RxWatchdogCANIDExist = True
-                    Exit For
-                End If
+                ' A row that is empty or not hex cannot be parsed and simply does not match.
+                Try
+                    If CANID = Convert.ToUInt32(txtReceiveCANIDX(i).Text, 16) Then
+                        RxWatchdogCANIDExist = True
+                        Exit For
+                    End If
+                Catch ex As Exception
+                End Try
             Next
 
             If RxWatchdogCANIDExist = False Then
@@ -313,10 +317,13 @@ txtReceiveCANID25_4.Validating, txtReceiveCANID26_4.Validating, txtReceiveCANID2
             ' As for watchdog 1, only the first numReceivedCANID_Qty2.Value rows of the _2 boxes
             ' are searched, and the comparison is numeric.
             For j = 0 To numReceivedCANID_Qty2.Value - 1
-                If CANID = Convert.ToUInt32(txtReceiveCANIDX(j).Text, 16) Then
-                    RxWatchdogCANIDExist = True
-                    Exit For
-                End If
+                Try
+                    If CANID = Convert.ToUInt32(txtReceiveCANIDX(j).Text, 16) Then
+                        RxWatchdogCANIDExist = True
+                        Exit For
+                    End If
+                Catch ex As Exception
+                End Try
             Next
 
             If RxWatchdogCANIDExist = False Then
@@ -367,10 +374,13 @@ txtReceiveCANID25_4.Validating, txtReceiveCANID26_4.Validating, txtReceiveCANID2
             RxWatchdogCANIDExist = False
             ' Only the first numReceivedCANID_Qty3.Value rows of the _3 boxes are searched.
             For j = 0 To numReceivedCANID_Qty3.Value - 1
-                If CANID = Convert.ToUInt32(txtReceiveCANIDX(j).Text, 16) Then
-                    RxWatchdogCANIDExist = True
-                    Exit For
-                End If
+                Try
+                    If CANID = Convert.ToUInt32(txtReceiveCANIDX(j).Text, 16) Then
+                        RxWatchdogCANIDExist = True
+                        Exit For
+                    End If
+                Catch ex As Exception
+                End Try
             Next
 
             If RxWatchdogCANIDExist = False Then
@@ -421,10 +431,13 @@ txtReceiveCANID25_4.Validating, txtReceiveCANID26_4.Validating, txtReceiveCANID2
             RxWatchdogCANIDExist = False
             ' Only the first numReceivedCANID_Qty4.Value rows of the _4 boxes are searched.
             For j = 0 To numReceivedCANID_Qty4.Value - 1
-                If CANID = Convert.ToUInt32(txtReceiveCANIDX(j).Text, 16) Then
-                    RxWatchdogCANIDExist = True
-                    Exit For
-                End If
+                Try
+                    If CANID = Convert.ToUInt32(txtReceiveCANIDX(j).Text, 16) Then
+                        RxWatchdogCANIDExist = True
+                        Exit For
+                    End If
+                Catch ex As Exception
+                End Try
             Next
 
             If RxWatchdogCANIDExist = False Then
