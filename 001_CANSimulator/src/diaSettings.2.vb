@@ -2715,12 +2715,12 @@ Partial Public Class diaSettings
                             Next
                         Next
                         'clear rest of the Back Color
-                        For index As Integer = cmbFaultQty.SelectedIndex To 31
-                            arrTxtFault(index).BackColor = SystemColors.Window
+                        For index As Integer = cmbWarningQty.SelectedIndex To 31
+                            arr2DTC(index).BackColor = SystemColors.Window
                         Next
                     Else
                         For index As Integer = 0 To 31
-                            arrTxtFault(index).BackColor = SystemColors.Window
+                            arr2DTC(index).BackColor = SystemColors.Window
                         Next
                     End If
                     'Finished Checking Warning
