@@ -21,9 +21,9 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync3.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
-        Else
-            ' Unchecking this box clears every sync box and both radios, leaving no sync source
-            ' chosen until another box is checked.
+        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+            ' Unchecking this box while no other sync box is checked clears every sync box and
+            ' both radios, leaving no sync source chosen until another box is checked.
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -48,7 +48,7 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync1.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
-        Else
+        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -77,7 +77,7 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync3.Checked = False
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
-        Else
+        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -107,7 +107,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        Else
+        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -132,7 +132,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        Else
+        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -157,7 +157,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        Else
+        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -182,7 +182,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync3.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        Else
+        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked) Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
