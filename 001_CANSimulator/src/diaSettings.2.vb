@@ -1200,13 +1200,13 @@ Partial Public Class diaSettings
                 'Finished Count Hardware TPDO
             End If
             ' This block and the tab 12 block cannot both run for one SelectedIndex, so the
-            ' running total always starts from zero. Node IDs are compared as trimmed, upper-cased
-            ' text, not as numbers, so "5" and "05" count as different.
+            ' running total always starts from zero. Node IDs are compared as hex numbers, so "5" and
+            ' "05" are the same ID.
             If TabControl1.SelectedIndex = 13 Then
 
                 'Verify Node ID
 
-                If Trim(txtNodeID2.Text).ToUpper() = Trim(txtNodeID1.Text).ToUpper() Then
+                If SameNodeID(txtNodeID2.Text, txtNodeID1.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     Exit Sub
                 End If
@@ -1447,10 +1447,10 @@ Partial Public Class diaSettings
 
             ElseIf TabControl1.SelectedIndex = 14 Then
                 'Verify Node ID
-                If Trim(txtNodeID3.Text).ToUpper() = Trim(txtNodeID1.Text).ToUpper() _
-                Or Trim(txtNodeID3.Text).ToUpper() = Trim(txtNodeID2.Text).ToUpper() Then
-                    ' On tab 14, device 3's Node ID must differ, as trimmed and upper-cased text,
-                    ' from devices 1 and 2. The count below then totals hardware TPDOs across
+                If SameNodeID(txtNodeID3.Text, txtNodeID1.Text) _
+                Or SameNodeID(txtNodeID3.Text, txtNodeID2.Text) Then
+                    ' On tab 14, device 3's Node ID must differ, as a hex number, from devices 1
+                    ' and 2. The count below then totals hardware TPDOs across
                     ' devices 1 to 3.
                     MessageBox.Show("Node ID must be unique")
                     Exit Sub
@@ -1801,10 +1801,10 @@ Partial Public Class diaSettings
             ElseIf TabControl1.SelectedIndex = 15 Then
 
                 'Verify Node ID
-                If Trim(txtNodeID4.Text).ToUpper() = Trim(txtNodeID1.Text).ToUpper() _
-                    Or Trim(txtNodeID4.Text).ToUpper() = Trim(txtNodeID2.Text).ToUpper() _
-                    Or Trim(txtNodeID4.Text).ToUpper() = Trim(txtNodeID3.Text).ToUpper() Then
-                    ' On tab 15, device 4's Node ID must differ, as text, from devices 1 to 3. The
+                If SameNodeID(txtNodeID4.Text, txtNodeID1.Text) _
+                    Or SameNodeID(txtNodeID4.Text, txtNodeID2.Text) _
+                    Or SameNodeID(txtNodeID4.Text, txtNodeID3.Text) Then
+                    ' On tab 15, device 4's Node ID must differ, as a number, from devices 1 to 3. The
                     ' count below totals all four devices.
                     MessageBox.Show("Node ID must be unique")
                     Exit Sub

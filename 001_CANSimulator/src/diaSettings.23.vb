@@ -43,11 +43,11 @@ Partial Public Class diaSettings
             e.Cancel = True
             Exit Sub
         End If
-        ' Each box is compared only with the lower-numbered boxes, by trimmed upper-case text, so
-        ' txtNodeID1 never reports a duplicate.
+        ' Each box is compared only with the lower-numbered boxes, by node ID value, so "5" and
+        ' "05" are the same ID and txtNodeID1 never reports a duplicate.
         Select Case sender.name
             Case "txtNodeID2"
-                If Trim(sender.Text).ToUpper = Trim(txtNodeID1.Text).ToUpper Then
+                If SameNodeID(sender.Text, txtNodeID1.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     sender.backcolor = Color.Yellow
                     sender.selectall()
@@ -56,7 +56,7 @@ Partial Public Class diaSettings
                     Exit Sub
                 End If
             Case "txtNodeID3"
-                If Trim(sender.Text).ToUpper = Trim(txtNodeID1.Text).ToUpper OrElse Trim(sender.Text).ToUpper = Trim(txtNodeID2.Text).ToUpper Then
+                If SameNodeID(sender.Text, txtNodeID1.Text) OrElse SameNodeID(sender.Text, txtNodeID2.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     sender.backcolor = Color.Yellow
                     sender.selectall()
@@ -65,7 +65,7 @@ Partial Public Class diaSettings
                     Exit Sub
                 End If
             Case "txtNodeID4"
-                If Trim(sender.Text).ToUpper = Trim(txtNodeID1.Text).ToUpper OrElse Trim(sender.Text).ToUpper = Trim(txtNodeID2.Text).ToUpper OrElse Trim(sender.Text).ToUpper = Trim(txtNodeID3.Text).ToUpper Then
+                If SameNodeID(sender.Text, txtNodeID1.Text) OrElse SameNodeID(sender.Text, txtNodeID2.Text) OrElse SameNodeID(sender.Text, txtNodeID3.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     sender.backcolor = Color.Yellow
                     sender.selectall()
@@ -78,6 +78,14 @@ Partial Public Class diaSettings
         ' highlight.
         sender.backcolor = SystemColors.Window
     End Sub
+
+    Private Function SameNodeID(ByVal a As String, ByVal b As String) As Boolean
+        Try
+            Return Convert.ToByte(Trim(a), 16) = Convert.ToByte(Trim(b), 16)
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
 #End Region
 
