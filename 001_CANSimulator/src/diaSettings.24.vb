@@ -102,7 +102,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(10) = txtRPDO11_COBID1
                     arrNodeIDCtrl(11) = txtRPDO12_COBID1
                     arrNodeIDCtrl(12) = txtRPDO13_COBID1
-                    arrNodeIDCtrl(13) = txtRPDO15_COBID1
+                    arrNodeIDCtrl(13) = txtRPDO14_COBID1
                     arrNodeIDCtrl(14) = txtRPDO15_COBID1
                     arrNodeIDCtrl(15) = txtRPDO16_COBID1
                     arrNodeIDCtrl(16) = txtTPDO1_COBID1
@@ -118,7 +118,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(26) = txtTPDO11_COBID1
                     arrNodeIDCtrl(27) = txtTPDO12_COBID1
                     arrNodeIDCtrl(28) = txtTPDO13_COBID1
-                    arrNodeIDCtrl(29) = txtTPDO15_COBID1
+                    arrNodeIDCtrl(29) = txtTPDO14_COBID1
                     arrNodeIDCtrl(30) = txtTPDO15_COBID1
                     arrNodeIDCtrl(31) = txtTPDO16_COBID1
                 Case 1
@@ -135,7 +135,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(10) = txtRPDO11_COBID2
                     arrNodeIDCtrl(11) = txtRPDO12_COBID2
                     arrNodeIDCtrl(12) = txtRPDO13_COBID2
-                    arrNodeIDCtrl(13) = txtRPDO15_COBID2
+                    arrNodeIDCtrl(13) = txtRPDO14_COBID2
                     arrNodeIDCtrl(14) = txtRPDO15_COBID2
                     arrNodeIDCtrl(15) = txtRPDO16_COBID2
                     arrNodeIDCtrl(16) = txtTPDO1_COBID2
@@ -151,7 +151,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(26) = txtTPDO11_COBID2
                     arrNodeIDCtrl(27) = txtTPDO12_COBID2
                     arrNodeIDCtrl(28) = txtTPDO13_COBID2
-                    arrNodeIDCtrl(29) = txtTPDO15_COBID2
+                    arrNodeIDCtrl(29) = txtTPDO14_COBID2
                     arrNodeIDCtrl(30) = txtTPDO15_COBID2
                     arrNodeIDCtrl(31) = txtTPDO16_COBID2
                 Case 2
@@ -168,7 +168,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(10) = txtRPDO11_COBID3
                     arrNodeIDCtrl(11) = txtRPDO12_COBID3
                     arrNodeIDCtrl(12) = txtRPDO13_COBID3
-                    arrNodeIDCtrl(13) = txtRPDO15_COBID3
+                    arrNodeIDCtrl(13) = txtRPDO14_COBID3
                     arrNodeIDCtrl(14) = txtRPDO15_COBID3
                     arrNodeIDCtrl(15) = txtRPDO16_COBID3
                     arrNodeIDCtrl(16) = txtTPDO1_COBID3
@@ -184,7 +184,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(26) = txtTPDO11_COBID3
                     arrNodeIDCtrl(27) = txtTPDO12_COBID3
                     arrNodeIDCtrl(28) = txtTPDO13_COBID3
-                    arrNodeIDCtrl(29) = txtTPDO15_COBID3
+                    arrNodeIDCtrl(29) = txtTPDO14_COBID3
                     arrNodeIDCtrl(30) = txtTPDO15_COBID3
                     arrNodeIDCtrl(31) = txtTPDO16_COBID3
                 Case 3
@@ -201,7 +201,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(10) = txtRPDO11_COBID4
                     arrNodeIDCtrl(11) = txtRPDO12_COBID4
                     arrNodeIDCtrl(12) = txtRPDO13_COBID4
-                    arrNodeIDCtrl(13) = txtRPDO15_COBID4
+                    arrNodeIDCtrl(13) = txtRPDO14_COBID4
                     arrNodeIDCtrl(14) = txtRPDO15_COBID4
                     arrNodeIDCtrl(15) = txtRPDO16_COBID4
                     arrNodeIDCtrl(16) = txtTPDO1_COBID4
@@ -217,7 +217,7 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(26) = txtTPDO11_COBID4
                     arrNodeIDCtrl(27) = txtTPDO12_COBID4
                     arrNodeIDCtrl(28) = txtTPDO13_COBID4
-                    arrNodeIDCtrl(29) = txtTPDO15_COBID4
+                    arrNodeIDCtrl(29) = txtTPDO14_COBID4
                     arrNodeIDCtrl(30) = txtTPDO15_COBID4
                     arrNodeIDCtrl(31) = txtTPDO16_COBID4
             End Select ' End of device
@@ -226,8 +226,8 @@ Partial Public Class diaSettings
                 ' Disabled boxes are skipped in every check and keep whatever back color they had.
                 If arrNodeIDCtrl(q).Enabled Then
                     ' This check parses the text as hex, so "0585" and "585" both match. Text that
-                    ' is not hex throws here.
-                    If Convert.ToUInt16(arrNodeIDCtrl(q).Text, 16) = k Then
+                    ' is not hex matches none of these IDs.
+                    If HexValue(arrNodeIDCtrl(q).Text) = k Then
                         MessageBox.Show("PDO COB-ID cannot be TSDO of Device " & (di + 1))
                         arrNodeIDCtrl(q).BackColor = Color.Yellow
                         ' This assumes the tab now showing belongs to device di and that device
@@ -244,7 +244,7 @@ Partial Public Class diaSettings
                         ' Only the first clash is reported. Boxes after it in this device, and all
                         ' later devices, are left unchecked and keep their old colors.
                         Exit Sub
-                    ElseIf Convert.ToUInt16(arrNodeIDCtrl(q).Text, 16) = l Then
+                    ElseIf HexValue(arrNodeIDCtrl(q).Text) = l Then
                         MessageBox.Show("PDO COB-ID cannot be RSDO of Device " & (di + 1))
                         arrNodeIDCtrl(q).BackColor = Color.Yellow
                         TabControl1.SelectedIndex = TabControl1.SelectedIndex + (p - di)
@@ -254,7 +254,7 @@ Partial Public Class diaSettings
                         arrNodeIDCtrl(q).SelectAll()
                         arrNodeIDCtrl(q).Focus()
                         Exit Sub
-                    ElseIf Convert.ToUInt16(arrNodeIDCtrl(q).Text, 16) = o Then
+                    ElseIf HexValue(arrNodeIDCtrl(q).Text) = o Then
                         MessageBox.Show("PDO COB-ID cannot be Heart Beat of Device " & (di + 1))
                         arrNodeIDCtrl(q).BackColor = Color.Yellow
                         TabControl1.SelectedIndex = TabControl1.SelectedIndex + (p - di)
@@ -264,7 +264,7 @@ Partial Public Class diaSettings
                         arrNodeIDCtrl(q).SelectAll()
                         arrNodeIDCtrl(q).Focus()
                         Exit Sub
-                    ElseIf Convert.ToUInt16(arrNodeIDCtrl(q).Text, 16) = j Then
+                    ElseIf HexValue(arrNodeIDCtrl(q).Text) = j Then
                         MessageBox.Show("PDO COB-ID cannot be Emegency of Device " & (di + 1))
                         arrNodeIDCtrl(q).BackColor = Color.Yellow
                         TabControl1.SelectedIndex = TabControl1.SelectedIndex + (p - di)
@@ -288,10 +288,10 @@ Partial Public Class diaSettings
                 For q = 0 To 30
                     For r = q + 1 To 31
                         If arrNodeIDCtrl(q).Enabled AndAlso arrNodeIDCtrl(r).Enabled Then
-                            ' This is a trimmed, case-insensitive string compare, not a numeric
-                            ' one. "205" and "0205" count as different, although the service-ID
-                            ' check above treats them as equal.
-                            If arrNodeIDCtrl(q).Text.ToUpper.Trim = arrNodeIDCtrl(r).Text.ToUpper.Trim Then
+                            ' A trimmed, case-insensitive string compare, or a numeric one when
+                            ' both parse as hex. "205" and "0205" count as equal, as in the
+                            ' service-ID check above.
+                            If arrNodeIDCtrl(q).Text.ToUpper.Trim = arrNodeIDCtrl(r).Text.ToUpper.Trim OrElse (HexValue(arrNodeIDCtrl(q).Text.Trim) >= 0 AndAlso HexValue(arrNodeIDCtrl(q).Text.Trim) = HexValue(arrNodeIDCtrl(r).Text.Trim)) Then
                                 arrNodeIDCtrl(q).BackColor = Color.Yellow
                                 arrNodeIDCtrl(r).BackColor = Color.Yellow
                                 MessageBox.Show("PDO COB-ID must be unique")
@@ -315,7 +315,7 @@ Partial Public Class diaSettings
                 Exit Sub
             End If
             ' Define the rest of the devices to be compared
-            For q = p + 1 To cmbDeviceQty.SelectedIndex - 1
+            For q = p + 1 To cmbDeviceQty.SelectedIndex
                 Select Case q
                     Case 0
                         arrNodeIDParam(0) = txtRPDO1_COBID1
@@ -331,7 +331,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(10) = txtRPDO11_COBID1
                         arrNodeIDParam(11) = txtRPDO12_COBID1
                         arrNodeIDParam(12) = txtRPDO13_COBID1
-                        arrNodeIDParam(13) = txtRPDO15_COBID1
+                        arrNodeIDParam(13) = txtRPDO14_COBID1
                         arrNodeIDParam(14) = txtRPDO15_COBID1
                         arrNodeIDParam(15) = txtRPDO16_COBID1
                         arrNodeIDParam(16) = txtTPDO1_COBID1
@@ -347,7 +347,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(26) = txtTPDO11_COBID1
                         arrNodeIDParam(27) = txtTPDO12_COBID1
                         arrNodeIDParam(28) = txtTPDO13_COBID1
-                        arrNodeIDParam(29) = txtTPDO15_COBID1
+                        arrNodeIDParam(29) = txtTPDO14_COBID1
                         arrNodeIDParam(30) = txtTPDO15_COBID1
                         arrNodeIDParam(31) = txtTPDO16_COBID1
                     Case 1
@@ -364,7 +364,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(10) = txtRPDO11_COBID2
                         arrNodeIDParam(11) = txtRPDO12_COBID2
                         arrNodeIDParam(12) = txtRPDO13_COBID2
-                        arrNodeIDParam(13) = txtRPDO15_COBID2
+                        arrNodeIDParam(13) = txtRPDO14_COBID2
                         arrNodeIDParam(14) = txtRPDO15_COBID2
                         arrNodeIDParam(15) = txtRPDO16_COBID2
                         arrNodeIDParam(16) = txtTPDO1_COBID2
@@ -380,7 +380,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(26) = txtTPDO11_COBID2
                         arrNodeIDParam(27) = txtTPDO12_COBID2
                         arrNodeIDParam(28) = txtTPDO13_COBID2
-                        arrNodeIDParam(29) = txtTPDO15_COBID2
+                        arrNodeIDParam(29) = txtTPDO14_COBID2
                         arrNodeIDParam(30) = txtTPDO15_COBID2
                         arrNodeIDParam(31) = txtTPDO16_COBID2
                     Case 2
@@ -397,7 +397,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(10) = txtRPDO11_COBID3
                         arrNodeIDParam(11) = txtRPDO12_COBID3
                         arrNodeIDParam(12) = txtRPDO13_COBID3
-                        arrNodeIDParam(13) = txtRPDO15_COBID3
+                        arrNodeIDParam(13) = txtRPDO14_COBID3
                         arrNodeIDParam(14) = txtRPDO15_COBID3
                         arrNodeIDParam(15) = txtRPDO16_COBID3
                         arrNodeIDParam(16) = txtTPDO1_COBID3
@@ -413,7 +413,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(26) = txtTPDO11_COBID3
                         arrNodeIDParam(27) = txtTPDO12_COBID3
                         arrNodeIDParam(28) = txtTPDO13_COBID3
-                        arrNodeIDParam(29) = txtTPDO15_COBID3
+                        arrNodeIDParam(29) = txtTPDO14_COBID3
                         arrNodeIDParam(30) = txtTPDO15_COBID3
                         arrNodeIDParam(31) = txtTPDO16_COBID3
                     Case 3
@@ -430,7 +430,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(10) = txtRPDO11_COBID4
                         arrNodeIDParam(11) = txtRPDO12_COBID4
                         arrNodeIDParam(12) = txtRPDO13_COBID4
-                        arrNodeIDParam(13) = txtRPDO15_COBID4
+                        arrNodeIDParam(13) = txtRPDO14_COBID4
                         arrNodeIDParam(14) = txtRPDO15_COBID4
                         arrNodeIDParam(15) = txtRPDO16_COBID4
                         arrNodeIDParam(16) = txtTPDO1_COBID4
@@ -446,7 +446,7 @@ Partial Public Class diaSettings
                         arrNodeIDParam(26) = txtTPDO11_COBID4
                         arrNodeIDParam(27) = txtTPDO12_COBID4
                         arrNodeIDParam(28) = txtTPDO13_COBID4
-                        arrNodeIDParam(29) = txtTPDO15_COBID4
+                        arrNodeIDParam(29) = txtTPDO14_COBID4
                         arrNodeIDParam(30) = txtTPDO15_COBID4
                         arrNodeIDParam(31) = txtTPDO16_COBID4
                 End Select
@@ -457,9 +457,9 @@ Partial Public Class diaSettings
                     arrNodeIDCtrl(r).BackColor = SystemColors.Window
                     For s = 0 To 31
                         If arrNodeIDCtrl(r).Enabled AndAlso arrNodeIDParam(s).Enabled Then
-                            ' Same trimmed, case-insensitive text compare as within a device.
-                            ' Numerically equal IDs written differently are not caught here.
-                            If arrNodeIDCtrl(r).Text.ToUpper.Trim = arrNodeIDParam(s).Text.ToUpper.Trim Then
+                            ' Same text or numeric compare as within a device.
+                            ' Numerically equal IDs written differently are caught here too.
+                            If arrNodeIDCtrl(r).Text.ToUpper.Trim = arrNodeIDParam(s).Text.ToUpper.Trim OrElse (HexValue(arrNodeIDCtrl(r).Text.Trim) >= 0 AndAlso HexValue(arrNodeIDCtrl(r).Text.Trim) = HexValue(arrNodeIDParam(s).Text.Trim)) Then
                                 arrNodeIDParam(s).BackColor = Color.Yellow
                                 MessageBox.Show("PDO COB-ID must be unique")
                                 ' The offset is q - di, so the jump goes to the tab of the other
@@ -483,4 +483,17 @@ Partial Public Class diaSettings
 
         Next
     End Sub
+
+    ' Returns the hex value of text, or -1 when it cannot be read as a 16-bit hex number.
+    Private Function HexValue(text As String) As Integer
+        Try
+            Return Convert.ToUInt16(text, 16)
+        Catch ex As FormatException
+            Return -1
+        Catch ex As OverflowException
+            Return -1
+        Catch ex As ArgumentException
+            Return -1
+        End Try
+    End Function
 End Class
