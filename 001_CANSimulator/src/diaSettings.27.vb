@@ -196,10 +196,10 @@ Partial Public Class diaSettings
             For j = i + 1 To 31
                 If i <= 30 Then
                     If txtArray(i).Enabled = True AndAlso txtArray(j).Enabled = True Then
-                        ' Duplicates are matched on trimmed, case-insensitive text rather than on
-                        ' numeric value. Empty boxes never count as equal, and disabled boxes take
+                        ' Duplicates are matched on trimmed, case-insensitive text or on numeric
+                        ' value. Empty boxes never count as equal, and disabled boxes take
                         ' no part.
-                        If Trim(txtArray(i).Text).ToLower = Trim(txtArray(j).Text).ToLower AndAlso Trim(txtArray(i).Text).ToLower <> "" Then
+                        If (Trim(txtArray(i).Text).ToLower = Trim(txtArray(j).Text).ToLower AndAlso Trim(txtArray(i).Text).ToLower <> "") OrElse SameHex(txtArray(i).Text, txtArray(j).Text) Then
                             MessageBox.Show("PDO COB-ID must be unique")
                             ' Both boxes of the pair turn yellow, and focus goes to the later one,
                             ' j.
@@ -225,10 +225,9 @@ Partial Public Class diaSettings
             txtArray(i).backcolor = System.Drawing.SystemColors.Window
             If txtArray(i).Enabled = True Then
 
-                ' The RSDO identifier is built as text: "6" followed by the node ID padded to two
-                ' digits. Node ID "5" gives "605" and "1F" gives "61F". The pattern equals 0x600
-                ' plus the node ID only when the node ID has one or two hex digits.
-                If Trim(txtArray(i).Text).ToUpper = "6" & IIf(txtNodeID1.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID1.Text.ToUpper.Trim, txtNodeID1.Text.ToUpper.Trim) Then
+                ' The RSDO identifier is 0x600 plus the hex node ID, compared as numbers.
+                ' Node ID "5" gives 0x605 and "1F" gives 0x61F.
+                If IsNodeID(txtArray(i).Text, &H600, txtNodeID1.Text) Then
                     MessageBox.Show("PDO COB-ID cannot be RSDO of Device 1")
                     txtArray(i).BackColor = Color.Yellow
                     txtArray(i).SelectAll()
@@ -239,9 +238,8 @@ Partial Public Class diaSettings
 
                 ' 1408 is 0x580, the base of the server-to-client SDO identifier, so the reserved
                 ' value is 0x580 plus the hex node ID. Node ID "5" gives 0x585 (1413). Both texts
-                ' are parsed as numbers here, unlike the RSDO and heartbeat checks, which compare
-                ' strings.
-                If Convert.ToInt32(txtArray(i).Text, 16) = 1408 + Convert.ToInt32(txtNodeID1.Text, 16) Then
+                ' are parsed as numbers here, as in the RSDO and heartbeat checks.
+                If IsNodeID(txtArray(i).Text, 1408, txtNodeID1.Text) Then
                     MessageBox.Show("PDO COB-ID cannot be TSDO of Device 1")
                     txtArray(i).BackColor = Color.Yellow
                     txtArray(i).SelectAll()
@@ -250,9 +248,9 @@ Partial Public Class diaSettings
                     Exit Sub
                 End If
 
-                ' Heartbeat uses the same text pattern as RSDO with "7" in front, so node ID "5"
-                ' gives "705".
-                If Trim(txtArray(i).Text).ToUpper = "7" & IIf(txtNodeID1.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID1.Text.ToUpper.Trim, txtNodeID1.Text.ToUpper.Trim) Then
+                ' Heartbeat is 0x700 plus the node ID, so node ID "5"
+                ' gives 0x705.
+                If IsNodeID(txtArray(i).Text, &H700, txtNodeID1.Text) Then
                     MessageBox.Show("PDO COB-ID cannot be HeartBeat of Device 1")
                     txtArray(i).BackColor = Color.Yellow
                     txtArray(i).SelectAll()
@@ -263,7 +261,7 @@ Partial Public Class diaSettings
 
                 ' 128 is 0x80, so the emergency identifier is 0x80 plus the node ID. Node ID "5"
                 ' gives 0x85 (133).
-                If Convert.ToInt32(txtArray(i).Text, 16) = 128 + Convert.ToInt32(txtNodeID1.Text, 16) Then
+                If IsNodeID(txtArray(i).Text, 128, txtNodeID1.Text) Then
                     MessageBox.Show("PDO COB-ID cannot be Emergency of Device 1")
                     txtArray(i).BackColor = Color.Yellow
                     txtArray(i).SelectAll()
@@ -272,9 +270,9 @@ Partial Public Class diaSettings
                     Exit Sub
                 End If
 
-                ' SYNC is 0x80 and the time stamp below is 0x100. Both are compared as trimmed
-                ' text.
-                If Trim(txtArray(i).Text).ToUpper = "80" Then
+                ' SYNC is 0x80 and the time stamp below is 0x100. Both are compared as hex
+                ' numbers.
+                If SameHex(txtArray(i).Text, "80") Then
                     MessageBox.Show("PDO COB-ID cannot be SYNC")
                     txtArray(i).BackColor = Color.Yellow
                     txtArray(i).SelectAll()
@@ -283,7 +281,7 @@ Partial Public Class diaSettings
                     Exit Sub
                 End If
 
-                If Trim(txtArray(i).Text).ToUpper = "100" Then
+                If SameHex(txtArray(i).Text, "100") Then
                     MessageBox.Show("PDO COB-ID cannot be Time Stamp")
                     txtArray(i).BackColor = Color.Yellow
                     txtArray(i).SelectAll()
@@ -296,7 +294,7 @@ Partial Public Class diaSettings
                 ' Device 2's identifiers are reserved only when SelectedIndex is at least 1,
                 ' device 3's at 2 and device 4's at 3. Device 1's identifiers are always reserved.
                 If cmbDeviceQty.SelectedIndex > 0 Then
-                    If Trim(txtArray(i).Text).ToUpper = "6" & IIf(txtNodeID2.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID2.Text.ToUpper.Trim, txtNodeID2.Text.ToUpper.Trim) Then
+                    If IsNodeID(txtArray(i).Text, &H600, txtNodeID2.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be RSDO of Device 2")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -305,7 +303,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Convert.ToInt32(txtArray(i).Text, 16) = 1408 + Convert.ToInt32(txtNodeID2.Text, 16) Then
+                    If IsNodeID(txtArray(i).Text, 1408, txtNodeID2.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be TSDO of Device 2")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -314,7 +312,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Trim(txtArray(i).Text).ToUpper = "7" & IIf(txtNodeID2.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID2.Text.ToUpper.Trim, txtNodeID2.Text.ToUpper.Trim) Then
+                    If IsNodeID(txtArray(i).Text, &H700, txtNodeID2.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be HeartBeat of Device 2")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -323,7 +321,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Convert.ToInt32(txtArray(i).Text, 16) = 128 + Convert.ToInt32(txtNodeID2.Text, 16) Then
+                    If IsNodeID(txtArray(i).Text, 128, txtNodeID2.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be Emergency of Device 2")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -334,7 +332,7 @@ Partial Public Class diaSettings
                 End If
 
                 If cmbDeviceQty.SelectedIndex > 1 Then
-                    If Trim(txtArray(i).Text).ToUpper = "6" & IIf(txtNodeID3.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID3.Text.ToUpper.Trim, txtNodeID3.Text.ToUpper.Trim) Then
+                    If IsNodeID(txtArray(i).Text, &H600, txtNodeID3.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be RSDO of Device 3")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -343,7 +341,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Convert.ToInt32(txtArray(i).Text, 16) = 1408 + Convert.ToInt32(txtNodeID3.Text, 16) Then
+                    If IsNodeID(txtArray(i).Text, 1408, txtNodeID3.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be TSDO of Device 3")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -352,7 +350,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Trim(txtArray(i).Text).ToUpper = "7" & IIf(txtNodeID3.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID3.Text.ToUpper.Trim, txtNodeID3.Text.ToUpper.Trim) Then
+                    If IsNodeID(txtArray(i).Text, &H700, txtNodeID3.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be HeartBeat of Device 3")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -361,7 +359,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Convert.ToInt32(txtArray(i).Text, 16) = 128 + Convert.ToInt32(txtNodeID3.Text, 16) Then
+                    If IsNodeID(txtArray(i).Text, 128, txtNodeID3.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be Emergency of Device 3")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -373,7 +371,7 @@ Partial Public Class diaSettings
 
 
                 If cmbDeviceQty.SelectedIndex > 2 Then
-                    If Trim(txtArray(i).Text).ToUpper = "6" & IIf(txtNodeID4.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID4.Text.ToUpper.Trim, txtNodeID4.Text.ToUpper.Trim) Then
+                    If IsNodeID(txtArray(i).Text, &H600, txtNodeID4.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be RSDO of Device 4")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -382,7 +380,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Convert.ToInt32(txtArray(i).Text, 16) = 1408 + Convert.ToInt32(txtNodeID4.Text, 16) Then
+                    If IsNodeID(txtArray(i).Text, 1408, txtNodeID4.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be TSDO of Device 4")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -391,7 +389,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Trim(txtArray(i).Text).ToUpper = "7" & IIf(txtNodeID4.Text.ToUpper.Trim.Length = 1, "0" & txtNodeID4.Text.ToUpper.Trim, txtNodeID4.Text.ToUpper.Trim) Then
+                    If IsNodeID(txtArray(i).Text, &H700, txtNodeID4.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be HeartBeat of Device 4")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -400,7 +398,7 @@ Partial Public Class diaSettings
                         Exit Sub
                     End If
 
-                    If Convert.ToInt32(txtArray(i).Text, 16) = 128 + Convert.ToInt32(txtNodeID4.Text, 16) Then
+                    If IsNodeID(txtArray(i).Text, 128, txtNodeID4.Text) Then
                         MessageBox.Show("PDO COB-ID cannot be Emergency of Device 4")
                         txtArray(i).BackColor = Color.Yellow
                         txtArray(i).SelectAll()
@@ -521,7 +519,7 @@ Partial Public Class diaSettings
                 If txtArray(i).Enabled = True Then
                     For j = 0 To 31
                         ' A match counts only when the box in the previous device is enabled.
-                        If Trim(txtArray(i).Text).ToUpper = Trim(checkArray(j).Text).ToUpper AndAlso checkArray(j).Enabled Then
+                        If (Trim(txtArray(i).Text).ToUpper = Trim(checkArray(j).Text).ToUpper OrElse SameHex(txtArray(i).Text, checkArray(j).Text)) AndAlso checkArray(j).Enabled Then
                             MessageBox.Show("PDO COB-ID cannot be PDO COB-ID of previous Device")
                             txtArray(i).BackColor = Color.Yellow
                             txtArray(i).SelectAll()
@@ -537,5 +535,24 @@ Partial Public Class diaSettings
         ' The sender loses its highlight only after every check has passed.
         sender.backcolor = System.Drawing.SystemColors.Window
     End Sub
+
+    Private Function TryHex(text As String, ByRef value As Integer) As Boolean
+        Try
+            value = Convert.ToInt32(Trim(text), 16)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Private Function SameHex(a As String, b As String) As Boolean
+        Dim x As Integer, y As Integer
+        Return TryHex(a, x) AndAlso TryHex(b, y) AndAlso x = y
+    End Function
+
+    Private Function IsNodeID(text As String, baseID As Integer, nodeText As String) As Boolean
+        Dim value As Integer, node As Integer
+        Return TryHex(text, value) AndAlso TryHex(nodeText, node) AndAlso value = baseID + node
+    End Function
 
 End Class
