@@ -159,6 +159,10 @@ Partial Public Class diaSettings
             tblpCombinedDIN1.Controls.Remove(CombinedDiecreteInput_Byte(1, i, 0))
             tblpCombinedDIN1.Controls.Remove(CombinedDiecreteInput_Byte(2, i, 0))
             tblpCombinedDIN1.Controls.Remove(CombinedDiecreteInput_Byte(3, i, 0))
+            If Not (CombinedDiecreteInput_Byte(0, i, 0) Is Nothing) Then CombinedDiecreteInput_Byte(0, i, 0).Dispose()
+            If Not (CombinedDiecreteInput_Byte(1, i, 0) Is Nothing) Then CombinedDiecreteInput_Byte(1, i, 0).Dispose()
+            If Not (CombinedDiecreteInput_Byte(2, i, 0) Is Nothing) Then CombinedDiecreteInput_Byte(2, i, 0).Dispose()
+            If Not (CombinedDiecreteInput_Byte(3, i, 0) Is Nothing) Then CombinedDiecreteInput_Byte(3, i, 0).Dispose()
             CombinedDiecreteInput_Byte(0, i, 0) = New ComboBox
             CombinedDiecreteInput_Byte(1, i, 0) = New ComboBox
             CombinedDiecreteInput_Byte(2, i, 0) = New ComboBox
@@ -199,6 +203,10 @@ Partial Public Class diaSettings
             tblpCombinedDIN2.Controls.Remove(CombinedDiecreteInput_Byte(1, i, 1))
             tblpCombinedDIN2.Controls.Remove(CombinedDiecreteInput_Byte(2, i, 1))
             tblpCombinedDIN2.Controls.Remove(CombinedDiecreteInput_Byte(3, i, 1))
+            If Not (CombinedDiecreteInput_Byte(0, i, 1) Is Nothing) Then CombinedDiecreteInput_Byte(0, i, 1).Dispose()
+            If Not (CombinedDiecreteInput_Byte(1, i, 1) Is Nothing) Then CombinedDiecreteInput_Byte(1, i, 1).Dispose()
+            If Not (CombinedDiecreteInput_Byte(2, i, 1) Is Nothing) Then CombinedDiecreteInput_Byte(2, i, 1).Dispose()
+            If Not (CombinedDiecreteInput_Byte(3, i, 1) Is Nothing) Then CombinedDiecreteInput_Byte(3, i, 1).Dispose()
             CombinedDiecreteInput_Byte(0, i, 1) = New ComboBox
             CombinedDiecreteInput_Byte(1, i, 1) = New ComboBox
             CombinedDiecreteInput_Byte(2, i, 1) = New ComboBox
@@ -235,6 +243,10 @@ Partial Public Class diaSettings
             tblpCombinedDIN3.Controls.Remove(CombinedDiecreteInput_Byte(1, i, 2))
             tblpCombinedDIN3.Controls.Remove(CombinedDiecreteInput_Byte(2, i, 2))
             tblpCombinedDIN3.Controls.Remove(CombinedDiecreteInput_Byte(3, i, 2))
+            If Not (CombinedDiecreteInput_Byte(0, i, 2) Is Nothing) Then CombinedDiecreteInput_Byte(0, i, 2).Dispose()
+            If Not (CombinedDiecreteInput_Byte(1, i, 2) Is Nothing) Then CombinedDiecreteInput_Byte(1, i, 2).Dispose()
+            If Not (CombinedDiecreteInput_Byte(2, i, 2) Is Nothing) Then CombinedDiecreteInput_Byte(2, i, 2).Dispose()
+            If Not (CombinedDiecreteInput_Byte(3, i, 2) Is Nothing) Then CombinedDiecreteInput_Byte(3, i, 2).Dispose()
             CombinedDiecreteInput_Byte(0, i, 2) = New ComboBox
             CombinedDiecreteInput_Byte(1, i, 2) = New ComboBox
             CombinedDiecreteInput_Byte(2, i, 2) = New ComboBox
@@ -271,6 +283,10 @@ Partial Public Class diaSettings
             tblpCombinedDIN4.Controls.Remove(CombinedDiecreteInput_Byte(1, i, 3))
             tblpCombinedDIN4.Controls.Remove(CombinedDiecreteInput_Byte(2, i, 3))
             tblpCombinedDIN4.Controls.Remove(CombinedDiecreteInput_Byte(3, i, 3))
+            If Not (CombinedDiecreteInput_Byte(0, i, 3) Is Nothing) Then CombinedDiecreteInput_Byte(0, i, 3).Dispose()
+            If Not (CombinedDiecreteInput_Byte(1, i, 3) Is Nothing) Then CombinedDiecreteInput_Byte(1, i, 3).Dispose()
+            If Not (CombinedDiecreteInput_Byte(2, i, 3) Is Nothing) Then CombinedDiecreteInput_Byte(2, i, 3).Dispose()
+            If Not (CombinedDiecreteInput_Byte(3, i, 3) Is Nothing) Then CombinedDiecreteInput_Byte(3, i, 3).Dispose()
             CombinedDiecreteInput_Byte(0, i, 3) = New ComboBox
             CombinedDiecreteInput_Byte(1, i, 3) = New ComboBox
             CombinedDiecreteInput_Byte(2, i, 3) = New ComboBox
