@@ -204,6 +204,7 @@ Partial Public Class diaSettings
             ' points at the new box, the old one can no longer be reached through the array to
             ' remove it, and it would stay in the table.
             tblpSupportedPGN1.Controls.Remove(PGNData(0, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(0, index_pgnqty1, 0))
             ' A new ComboBox rather than a refilled old one. Name, items, selection and handler
             ' are all set on the new object. Nothing from the old box carries over except the
             ' index saved in temp_0.
@@ -250,6 +251,7 @@ Partial Public Class diaSettings
             ' Slot 1 of the row follows the same steps as slot 0. Its name ends in + 1 and it goes
             ' in column 6.
             tblpSupportedPGN1.Controls.Remove(PGNData(1, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(1, index_pgnqty1, 0))
             PGNData(1, index_pgnqty1, 0) = New ComboBox
             With PGNData(1, index_pgnqty1, 0)
                 .Items.Clear()
@@ -268,6 +270,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN1.Controls.Remove(PGNData(2, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(2, index_pgnqty1, 0))
             PGNData(2, index_pgnqty1, 0) = New ComboBox
             With PGNData(2, index_pgnqty1, 0)
                 .Items.Clear()
@@ -286,6 +289,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN1.Controls.Remove(PGNData(3, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(3, index_pgnqty1, 0))
             PGNData(3, index_pgnqty1, 0) = New ComboBox
             With PGNData(3, index_pgnqty1, 0)
                 .Items.Clear()
@@ -304,6 +308,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN1.Controls.Remove(PGNData(4, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(4, index_pgnqty1, 0))
             PGNData(4, index_pgnqty1, 0) = New ComboBox
             With PGNData(4, index_pgnqty1, 0)
                 .Items.Clear()
@@ -322,6 +327,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN1.Controls.Remove(PGNData(5, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(5, index_pgnqty1, 0))
             PGNData(5, index_pgnqty1, 0) = New ComboBox
             With PGNData(5, index_pgnqty1, 0)
                 .Items.Clear()
@@ -340,6 +346,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN1.Controls.Remove(PGNData(6, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(6, index_pgnqty1, 0))
             PGNData(6, index_pgnqty1, 0) = New ComboBox
             With PGNData(6, index_pgnqty1, 0)
                 .Items.Clear()
@@ -358,6 +365,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN1.Controls.Remove(PGNData(7, index_pgnqty1, 0))
+            ReleaseDataBox(PGNData(7, index_pgnqty1, 0))
             PGNData(7, index_pgnqty1, 0) = New ComboBox
             With PGNData(7, index_pgnqty1, 0)
                 .Items.Clear()
@@ -386,6 +394,7 @@ Partial Public Class diaSettings
         ' index 1 in PGNData and DataSelectedIndex_old and restoring from temp_1.
         For index_pgnqty2 As Integer = 0 To numSupportPGNQty2.Value - 1
             tblpSupportedPGN2.Controls.Remove(PGNData(0, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(0, index_pgnqty2, 1))
             PGNData(0, index_pgnqty2, 1) = New ComboBox
             With PGNData(0, index_pgnqty2, 1)
                 .Items.Clear()
@@ -406,6 +415,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN2.Controls.Remove(PGNData(1, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(1, index_pgnqty2, 1))
             PGNData(1, index_pgnqty2, 1) = New ComboBox
             With PGNData(1, index_pgnqty2, 1)
                 .Items.Clear()
@@ -424,6 +434,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN2.Controls.Remove(PGNData(2, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(2, index_pgnqty2, 1))
             PGNData(2, index_pgnqty2, 1) = New ComboBox
             With PGNData(2, index_pgnqty2, 1)
                 .Items.Clear()
@@ -442,6 +453,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN2.Controls.Remove(PGNData(3, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(3, index_pgnqty2, 1))
             PGNData(3, index_pgnqty2, 1) = New ComboBox
             With PGNData(3, index_pgnqty2, 1)
                 .Items.Clear()
@@ -460,6 +472,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN2.Controls.Remove(PGNData(4, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(4, index_pgnqty2, 1))
             PGNData(4, index_pgnqty2, 1) = New ComboBox
             With PGNData(4, index_pgnqty2, 1)
                 .Items.Clear()
@@ -478,6 +491,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN2.Controls.Remove(PGNData(5, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(5, index_pgnqty2, 1))
             PGNData(5, index_pgnqty2, 1) = New ComboBox
             With PGNData(5, index_pgnqty2, 1)
                 .Items.Clear()
@@ -495,6 +509,7 @@ Partial Public Class diaSettings
                 tblpSupportedPGN2.Controls.Add(PGNData(5, index_pgnqty2, 1), 10, index_pgnqty2)
             End With
             tblpSupportedPGN2.Controls.Remove(PGNData(6, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(6, index_pgnqty2, 1))
             PGNData(6, index_pgnqty2, 1) = New ComboBox
             With PGNData(6, index_pgnqty2, 1)
                 .Items.Clear()
@@ -512,6 +527,7 @@ Partial Public Class diaSettings
                 tblpSupportedPGN2.Controls.Add(PGNData(6, index_pgnqty2, 1), 11, index_pgnqty2)
             End With
             tblpSupportedPGN2.Controls.Remove(PGNData(7, index_pgnqty2, 1))
+            ReleaseDataBox(PGNData(7, index_pgnqty2, 1))
             PGNData(7, index_pgnqty2, 1) = New ComboBox
             With PGNData(7, index_pgnqty2, 1)
                 .Items.Clear()
@@ -537,6 +553,7 @@ Partial Public Class diaSettings
         ' Third table: the same rebuild, using third index 2 and restoring from temp_2.
         For index_pgnqty3 As Integer = 0 To numSupportPGNQty3.Value - 1
             tblpSupportedPGN3.Controls.Remove(PGNData(0, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(0, index_pgnqty3, 2))
             PGNData(0, index_pgnqty3, 2) = New ComboBox
             With PGNData(0, index_pgnqty3, 2)
                 .Items.Clear()
@@ -557,6 +574,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN3.Controls.Remove(PGNData(1, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(1, index_pgnqty3, 2))
             PGNData(1, index_pgnqty3, 2) = New ComboBox
             With PGNData(1, index_pgnqty3, 2)
                 .Items.Clear()
@@ -575,6 +593,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN3.Controls.Remove(PGNData(2, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(2, index_pgnqty3, 2))
             PGNData(2, index_pgnqty3, 2) = New ComboBox
             With PGNData(2, index_pgnqty3, 2)
                 .Items.Clear()
@@ -593,6 +612,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN3.Controls.Remove(PGNData(3, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(3, index_pgnqty3, 2))
             PGNData(3, index_pgnqty3, 2) = New ComboBox
             With PGNData(3, index_pgnqty3, 2)
                 .Items.Clear()
@@ -611,6 +631,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN3.Controls.Remove(PGNData(4, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(4, index_pgnqty3, 2))
             PGNData(4, index_pgnqty3, 2) = New ComboBox
             With PGNData(4, index_pgnqty3, 2)
                 .Items.Clear()
@@ -629,6 +650,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN3.Controls.Remove(PGNData(5, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(5, index_pgnqty3, 2))
             PGNData(5, index_pgnqty3, 2) = New ComboBox
             With PGNData(5, index_pgnqty3, 2)
                 .Items.Clear()
@@ -646,6 +668,7 @@ Partial Public Class diaSettings
                 tblpSupportedPGN3.Controls.Add(PGNData(5, index_pgnqty3, 2), 10, index_pgnqty3)
             End With
             tblpSupportedPGN3.Controls.Remove(PGNData(6, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(6, index_pgnqty3, 2))
             PGNData(6, index_pgnqty3, 2) = New ComboBox
             With PGNData(6, index_pgnqty3, 2)
                 .Items.Clear()
@@ -663,6 +686,7 @@ Partial Public Class diaSettings
                 tblpSupportedPGN3.Controls.Add(PGNData(6, index_pgnqty3, 2), 11, index_pgnqty3)
             End With
             tblpSupportedPGN3.Controls.Remove(PGNData(7, index_pgnqty3, 2))
+            ReleaseDataBox(PGNData(7, index_pgnqty3, 2))
             PGNData(7, index_pgnqty3, 2) = New ComboBox
             With PGNData(7, index_pgnqty3, 2)
                 .Items.Clear()
@@ -687,6 +711,7 @@ Partial Public Class diaSettings
         ' Fourth table: the same rebuild, using third index 3 and restoring from temp_3.
         For index_pgnqty4 As Integer = 0 To numSupportPGNQty4.Value - 1
             tblpSupportedPGN4.Controls.Remove(PGNData(0, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(0, index_pgnqty4, 3))
             PGNData(0, index_pgnqty4, 3) = New ComboBox
             With PGNData(0, index_pgnqty4, 3)
                 .Items.Clear()
@@ -706,6 +731,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN4.Controls.Remove(PGNData(1, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(1, index_pgnqty4, 3))
             PGNData(1, index_pgnqty4, 3) = New ComboBox
             With PGNData(1, index_pgnqty4, 3)
                 .Items.Clear()
@@ -724,6 +750,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN4.Controls.Remove(PGNData(2, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(2, index_pgnqty4, 3))
             PGNData(2, index_pgnqty4, 3) = New ComboBox
             With PGNData(2, index_pgnqty4, 3)
                 .Items.Clear()
@@ -742,6 +769,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN4.Controls.Remove(PGNData(3, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(3, index_pgnqty4, 3))
             PGNData(3, index_pgnqty4, 3) = New ComboBox
             With PGNData(3, index_pgnqty4, 3)
                 .Items.Clear()
@@ -760,6 +788,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN4.Controls.Remove(PGNData(4, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(4, index_pgnqty4, 3))
             PGNData(4, index_pgnqty4, 3) = New ComboBox
             With PGNData(4, index_pgnqty4, 3)
                 .Items.Clear()
@@ -778,6 +807,7 @@ Partial Public Class diaSettings
             End With
 
             tblpSupportedPGN4.Controls.Remove(PGNData(5, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(5, index_pgnqty4, 3))
             PGNData(5, index_pgnqty4, 3) = New ComboBox
             With PGNData(5, index_pgnqty4, 3)
                 .Items.Clear()
@@ -795,6 +825,7 @@ Partial Public Class diaSettings
                 tblpSupportedPGN4.Controls.Add(PGNData(5, index_pgnqty4, 3), 10, index_pgnqty4)
             End With
             tblpSupportedPGN4.Controls.Remove(PGNData(6, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(6, index_pgnqty4, 3))
             PGNData(6, index_pgnqty4, 3) = New ComboBox
             With PGNData(6, index_pgnqty4, 3)
                 .Items.Clear()
@@ -812,6 +843,7 @@ Partial Public Class diaSettings
                 tblpSupportedPGN4.Controls.Add(PGNData(6, index_pgnqty4, 3), 11, index_pgnqty4)
             End With
             tblpSupportedPGN4.Controls.Remove(PGNData(7, index_pgnqty4, 3))
+            ReleaseDataBox(PGNData(7, index_pgnqty4, 3))
             PGNData(7, index_pgnqty4, 3) = New ComboBox
             With PGNData(7, index_pgnqty4, 3)
                 .Items.Clear()
@@ -832,6 +864,17 @@ Partial Public Class diaSettings
         ' Ends the layout batch for the fourth table. All four tables now hold new boxes whose
         ' lists match the current analog input names.
         tblpSupportedPGN4.ResumeLayout()
+    End Sub
+
+    ''' <summary>
+    ''' Detaches the data-source handler from a combo box that has been taken out of its table and
+    ''' disposes it, so its window handle is freed. A slot holding Nothing is skipped.
+    ''' </summary>
+    Private Sub ReleaseDataBox(ByVal box As ComboBox)
+        If (box IsNot Nothing) Then
+            RemoveHandler box.SelectedIndexChanged, AddressOf PGNData_SelectedIndexChanged
+            box.Dispose()
+        End If
     End Sub
 
 End Class
