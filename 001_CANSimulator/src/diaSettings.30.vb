@@ -169,6 +169,7 @@ Partial Public Class diaSettings
             PGNTransmitPeriods(i Mod 32, i \ 32).SelectAll()
             MessageBox.Show("Transmit Periods must be 50 to 65535 ms or 0 ms (On request)", "Error Input in broadcast " &
                             "Periods")
+            e.Cancel = True
             Exit Sub
         End Try
         ' Values below 50 other than 0 are flagged. 0 falls through to the normal colour.
@@ -179,6 +180,7 @@ Partial Public Class diaSettings
                 PGNTransmitPeriods(i Mod 32, i \ 32).SelectAll()
                 MessageBox.Show("Transmit Periods must be 50 to 65535 ms or 0 ms (On request)", "Error Input in broadcast " &
                                 "Periods")
+                e.Cancel = True
             Else
                 PGNTransmitPeriods(i Mod 32, i \ 32).BackColor = System.Drawing.SystemColors.Window
             End If
