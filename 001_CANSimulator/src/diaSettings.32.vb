@@ -285,6 +285,20 @@ Partial Public Class diaSettings
                 mytblp.Controls.Remove(PGNData(6, iter, PreIterator))
                 mytblp.Controls.Remove(PGNData(7, iter, PreIterator))
                 mytblp.Controls.Remove(PGNTransmitPeriods(iter, PreIterator))
+                SupportedPGN(iter, PreIterator).Dispose()
+                PGNPriority(iter, PreIterator).Dispose()
+                PGNRes(iter, PreIterator).Dispose()
+                PGNPage(iter, PreIterator).Dispose()
+                PGNDLC(iter, PreIterator).Dispose()
+                PGNData(0, iter, PreIterator).Dispose()
+                PGNData(1, iter, PreIterator).Dispose()
+                PGNData(2, iter, PreIterator).Dispose()
+                PGNData(3, iter, PreIterator).Dispose()
+                PGNData(4, iter, PreIterator).Dispose()
+                PGNData(5, iter, PreIterator).Dispose()
+                PGNData(6, iter, PreIterator).Dispose()
+                PGNData(7, iter, PreIterator).Dispose()
+                PGNTransmitPeriods(iter, PreIterator).Dispose()
             Next
             SupportedPGN_QTY_old(PreIterator) = myNum
         End If
@@ -331,7 +345,7 @@ Partial Public Class diaSettings
                                 ' The two-bit fields never overlap, so the addition acts as an OR.
                                 ' Example: filters 0, 1 and 2 on masks 0, 1 and 0 give 0 + (1 <<
                                 ' 2) + 0 = 4. Sixteen filters fit in 32 bits.
-                                FilterUseMask = FilterUseMask + (mask_index << (2 * iter))
+                                FilterUseMask = FilterUseMask + (CUInt(mask_index) << (2 * iter))
                                 Exit For
                             End If
                         Else
@@ -339,7 +353,7 @@ Partial Public Class diaSettings
                                 Exit For
                             ElseIf (bit_index = (max_mask_index - 1)) Then
                                 MaskFound = True
-                                FilterUseMask = FilterUseMask + (mask_index << (2 * iter))
+                                FilterUseMask = FilterUseMask + (CUInt(mask_index) << (2 * iter))
                                 Exit For
                             End If
                         End If
@@ -365,7 +379,7 @@ Partial Public Class diaSettings
                         End If
 
                     Next
-                    FilterUseMask = FilterUseMask + (jter << (2 * iter))
+                    FilterUseMask = FilterUseMask + (CUInt(jter) << (2 * iter))
                     jter = jter + 1
 
                 End If
@@ -380,7 +394,7 @@ Partial Public Class diaSettings
                 Next
 
                 ' The first filter always gets mask 0, so its field in FilterUseMask stays zero.
-                FilterUseMask = FilterUseMask + (jter << (2 * iter))
+                FilterUseMask = FilterUseMask + (CUInt(jter) << (2 * iter))
                 jter = jter + 1
             End If
         Next
