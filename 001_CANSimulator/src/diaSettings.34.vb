@@ -33,9 +33,9 @@ Partial Public Class diaSettings
             ' is not listed twice.
             Dim addDone As Boolean = False
             Dim sortStart As Integer = 0
-            ' sortEnd starts at the last index and moves down to the first item that sorts after
-            ' the stored port. It is the insert position used after the loop.
-            Dim sortEnd As Integer = cmbComPort.Items.Count - 1
+            ' sortEnd starts one past the last index and moves down to the first item that sorts
+            ' after the stored port. It is the insert position used after the loop.
+            Dim sortEnd As Integer = cmbComPort.Items.Count
             ' The scan stops at the first item greater than the stored port. So the insert keeps
             ' the list in order only if the items are already in ascending string order.
             For aIndex = 0 To cmbComPort.Items.Count - 1
