@@ -41,6 +41,10 @@ Partial Public Class diaSettings
         Else
             WithIndex = WithIndex - 11
             AnalogNoLen = LenOfAnalog(WithIndex)
+            If AnalogNoLen < 1 Then
+                PGNData(ByPos, UByte, PGNNo).SelectedIndex = DataSelectedIndex_old(ByPos, UByte, PGNNo)
+                Exit Sub
+            End If
         End If
         ' The DLC combo's SelectedIndex + 1 is the byte count. For example, ByPos 6 plus a 4-byte
         ' value is 10, which is over 8, so the previous choice is restored.
