@@ -160,17 +160,21 @@ Partial Public Class diaSettings
             Dim text As String = Trim(txtCANBUSBaudRate.Text)
             Dim iBaudRate As UInteger
             ' The suffix scales the number: "250k" gives 250000 and "1M" gives 1000000.
-            If ((text(text.Length - 1) = "k") Or (text(text.Length - 1) = "K")) Then
-                text = text.Substring(0, text.Length - 1)
-                iBaudRate = CType(text, UInteger)
-                iBaudRate = CType(iBaudRate * 1000, UInteger)
-            ElseIf ((text(text.Length - 1) = "m") Or (text(text.Length - 1) = "M")) Then
-                text = text.Substring(0, text.Length - 1)
-                iBaudRate = CType(text, UInteger)
-                iBaudRate = CType(iBaudRate * 1000000, UInteger)
-            Else
-                iBaudRate = text
-            End If
+            Try
+                If ((text(text.Length - 1) = "k") Or (text(text.Length - 1) = "K")) Then
+                    text = text.Substring(0, text.Length - 1)
+                    iBaudRate = CType(text, UInteger)
+                    iBaudRate = CType(iBaudRate * 1000, UInteger)
+                ElseIf ((text(text.Length - 1) = "m") Or (text(text.Length - 1) = "M")) Then
+                    text = text.Substring(0, text.Length - 1)
+                    iBaudRate = CType(text, UInteger)
+                    iBaudRate = CType(iBaudRate * 1000000, UInteger)
+                Else
+                    iBaudRate = text
+                End If
+            Catch ex As OverflowException
+                iBaudRate = 0
+            End Try
 
             If (iBaudRate < 25000) Or (iBaudRate > 1000000) Then
                 MsgBox("CAN bus Baud Rate must be in the range [25k, 1M] ", MsgBoxStyle.Critical, "CAN BUS Baud Rate Setting Error")
@@ -310,6 +314,12 @@ Partial Public Class diaSettings
             ' removed from the last row backwards.
             tblLayoutAnalogInput.RowCount -= (AnaloginputQty_old - cmbAnalogInputQTY.SelectedIndex)
             For i As Integer = AnaloginputQty_old - 1 To cmbAnalogInputQTY.SelectedIndex Step -1
+                RemoveHandler AnalogInputs_name_unit_scale_offse(0, i).Leave, AddressOf AnalogInputNameLeave
+                RemoveHandler AnalogInputs_name_unit_scale_offse(2, i).Validating, AddressOf Scale_Validating
+                RemoveHandler AnalogInputs_name_unit_scale_offse(3, i).Validating, AddressOf Offset_Validating
+                RemoveHandler AnalogInputs_MinMax(0, i).Validating, AddressOf min_Validating
+                RemoveHandler AnalogInputs_MinMax(1, i).Validating, AddressOf Max_Validating
+                RemoveHandler AnalogInputs_Type_Endian(0, i).SelectedIndexChanged, AddressOf Analog_Type_SelectedIndexChanged
                 tblLayoutAnalogInput.Controls.Remove(AnalogInputs_label(i))
                 tblLayoutAnalogInput.Controls.Remove(AnalogInputs_Type_Endian(1, i))
                 tblLayoutAnalogInput.Controls.Remove(AnalogInputs_Type_Endian(0, i))
@@ -321,6 +331,14 @@ Partial Public Class diaSettings
 
                 tblLayoutAnalogInput.Controls.Remove(AnalogInputs_MinMax(0, i))
                 tblLayoutAnalogInput.Controls.Remove(AnalogInputs_MinMax(1, i))
+                AnalogInputs_Type_Endian(1, i).Dispose()
+                AnalogInputs_Type_Endian(0, i).Dispose()
+                AnalogInputs_name_unit_scale_offse(3, i).Dispose()
+                AnalogInputs_name_unit_scale_offse(2, i).Dispose()
+                AnalogInputs_name_unit_scale_offse(1, i).Dispose()
+                AnalogInputs_name_unit_scale_offse(0, i).Dispose()
+                AnalogInputs_MinMax(0, i).Dispose()
+                AnalogInputs_MinMax(1, i).Dispose()
             Next
             AnaloginputQty_old = cmbAnalogInputQTY.SelectedIndex
         End If
@@ -407,6 +425,7 @@ Partial Public Class diaSettings
             AnalogInputs_name_unit_scale_offse(2, i).Focus()
             AnalogInputs_name_unit_scale_offse(2, i).SelectAll()
             MessageBox.Show("Scale must be decimal digit")
+            e.Cancel = True
         Else
             AnalogInputs_name_unit_scale_offse(2, i).BackColor = SystemColors.Window
         End If
@@ -422,6 +441,7 @@ Partial Public Class diaSettings
             AnalogInputs_name_unit_scale_offse(3, i).Focus()
             AnalogInputs_name_unit_scale_offse(3, i).SelectAll()
             MessageBox.Show("Offset must be decimal unsigned integer")
+            e.Cancel = True
         Else
             ' The cases match the unsigned types 4, 5 and 6. The regex has already ruled out signs
             ' and non-digits, so only values too large for the type reach the Catch. For example,
@@ -436,6 +456,7 @@ Partial Public Class diaSettings
                         AnalogInputs_name_unit_scale_offse(3, i).Focus()
                         AnalogInputs_name_unit_scale_offse(3, i).SelectAll()
                         MessageBox.Show("Offset must be decimal unsigned 32 bits integer(max =4294967295)")
+                        e.Cancel = True
                     End Try
                 Case 5
                     Try
@@ -446,6 +467,7 @@ Partial Public Class diaSettings
                         AnalogInputs_name_unit_scale_offse(3, i).Focus()
                         AnalogInputs_name_unit_scale_offse(3, i).SelectAll()
                         MessageBox.Show("Offset must be decimal unsigned 16 bits integer(max =65535)")
+                        e.Cancel = True
                     End Try
                 Case 6
                     Try
@@ -456,6 +478,7 @@ Partial Public Class diaSettings
                         AnalogInputs_name_unit_scale_offse(3, i).Focus()
                         AnalogInputs_name_unit_scale_offse(3, i).SelectAll()
                         MessageBox.Show("Offset must be decimal unsigned 8 bits integer(max =255)")
+                        e.Cancel = True
                     End Try
             End Select
 
