@@ -69,8 +69,8 @@ Partial Public Class diaSettings
             End If
         End If
 
-        ' An empty maximum skips this check, so the minimum can be entered first.
-        If Trim(AnalogInputs_MinMax(1, i).Text) <> "" Then
+        ' An empty or non-numeric maximum skips this check, so the minimum can be entered first.
+        If IsNumeric(AnalogInputs_MinMax(1, i).Text) Then
             If CSng(AnalogInputs_MinMax(0, i).Text) >= CSng(AnalogInputs_MinMax(1, i).Text) Then
                 AnalogInputs_MinMax(0, i).BackColor = Color.Yellow
                 AnalogInputs_MinMax(0, i).Focus()
@@ -144,8 +144,8 @@ Partial Public Class diaSettings
             End If
         End If
 
-        ' An empty minimum skips this check, so either field can be entered first.
-        If Trim(AnalogInputs_MinMax(0, i).Text) <> "" Then
+        ' An empty or non-numeric minimum skips this check, so either field can be entered first.
+        If IsNumeric(AnalogInputs_MinMax(0, i).Text) Then
             If CSng(AnalogInputs_MinMax(1, i).Text) <= CSng(AnalogInputs_MinMax(0, i).Text) Then
                 AnalogInputs_MinMax(1, i).BackColor = Color.Yellow
                 AnalogInputs_MinMax(1, i).Focus()
@@ -212,11 +212,12 @@ Partial Public Class diaSettings
             lblWarning2ErrorRegister.DoubleClick, lblWarning1ErrorRegister.DoubleClick
         ' The label text must be a hexadecimal byte from 00 to FF, or Convert.ToByte throws.
         ' Reading .text on an Object sender is late bound, which needs Option Strict Off.
-        Dim dialog As New diaErrorRegister(Convert.ToByte(CStr(sender.text), 16))
-        If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' The label changes only on OK. It is written as two uppercase hex digits, for example
-            ' 10 becomes "0A", so it parses again on the next double-click.
-            sender.text = diaErrorRegister.ErrorRegister.ToString("X2")
-        End If
+        Using dialog As New diaErrorRegister(Convert.ToByte(CStr(sender.text), 16))
+            If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                ' The label changes only on OK. It is written as two uppercase hex digits, for example
+                ' 10 becomes "0A", so it parses again on the next double-click.
+                sender.text = diaErrorRegister.ErrorRegister.ToString("X2")
+            End If
+        End Using
     End Sub
 End Class
