@@ -96,8 +96,8 @@ Public Class diaTransmissionType4CANOpen
                 numSyncNum.Enabled = False
             End If
 
-            numSyncNum.Value = InitTransmissionValue
             rdoCyclic.Checked = True
+            numSyncNum.Value = InitTransmissionValue
         End If
 
 
