@@ -89,6 +89,8 @@ Public Class frmAnalogInput
             intTiks = (agauge1(iCounter, 0).MaxValue - agauge1(iCounter, 0).MinValue) \ 10
             intTiks = Convert.ToInt64(intTiks / 10 + 0.5)
             intTiks = 10 * intTiks
+            ' A span under 10 rounds to a step of 0, so the step falls back to 1.
+            If intTiks <= 0 Then intTiks = 1
             agauge1(iCounter, 0).ScaleLinesMajorStepValue = intTiks
             agauge1(iCounter, 0).ScaleLinesMinorTicks = 9
             agauge1(iCounter, 0).NeedleColor1 = AGaugeNeedleColor.Yellow
@@ -191,6 +193,7 @@ Public Class frmAnalogInput
             intTiks = (agauge1(iCounter, 1).MaxValue - agauge1(iCounter, 1).MinValue) \ 10
             intTiks = CInt(intTiks / 10 + 0.5)
             intTiks = 10 * intTiks
+            If intTiks <= 0 Then intTiks = 1
             agauge1(iCounter, 1).ScaleLinesMajorStepValue = intTiks
             agauge1(iCounter, 1).ScaleLinesMinorTicks = 9
             agauge1(iCounter, 1).NeedleColor1 = AGaugeNeedleColor.Yellow
@@ -280,6 +283,7 @@ Public Class frmAnalogInput
             intTiks = (agauge1(iCounter, 2).MaxValue - agauge1(iCounter, 2).MinValue) \ 10
             intTiks = CInt(intTiks / 10 + 0.5)
             intTiks = 10 * intTiks
+            If intTiks <= 0 Then intTiks = 1
             agauge1(iCounter, 2).ScaleLinesMajorStepValue = intTiks
             agauge1(iCounter, 2).ScaleLinesMinorTicks = 9
             agauge1(iCounter, 2).NeedleColor1 = AGaugeNeedleColor.Yellow
@@ -368,6 +372,7 @@ Public Class frmAnalogInput
             intTiks = (agauge1(iCounter, 3).MaxValue - agauge1(iCounter, 3).MinValue) \ 10
             intTiks = CInt(intTiks / 10 + 0.5)
             intTiks = 10 * intTiks
+            If intTiks <= 0 Then intTiks = 1
             agauge1(iCounter, 3).ScaleLinesMajorStepValue = intTiks
             agauge1(iCounter, 3).ScaleLinesMinorTicks = 9
             agauge1(iCounter, 3).NeedleColor1 = AGaugeNeedleColor.Yellow
