@@ -690,7 +690,11 @@ Public Class frmMonitorReg
                                     Case 8 'DLC
                                         FixedDataLabelArray(DeviceNo)(ii, it).Text = Convert.ToString(frmPCUtility.MyFixedTraceDataJ1939(DeviceNo)(ii, it))
                                     Case 9 To 16 'D1-D8
-                                        FixedDataLabelArray(DeviceNo)(ii, it).Text = frmPCUtility.MyFixedTraceDataJ1939(DeviceNo)(ii, it).ToString("X2")
+                                        If ii >= 9 + frmPCUtility.MyFixedTraceDataJ1939(DeviceNo)(8, it) Then
+                                            FixedDataLabelArray(DeviceNo)(ii, it).Text = ""
+                                        Else
+                                            FixedDataLabelArray(DeviceNo)(ii, it).Text = frmPCUtility.MyFixedTraceDataJ1939(DeviceNo)(ii, it).ToString("X2")
+                                        End If
                                     Case 17 To 18 'TimeStamp(S)TimeDelta
                                         Dim sngTmp As Single = frmPCUtility.MyFixedTraceDataJ1939(DeviceNo)(ii, it) * 0.000125
                                         FixedDataLabelArray(DeviceNo)(ii, it).Text = (sngTmp).ToString("F4")
@@ -872,7 +876,7 @@ Public Class frmMonitorReg
                                 If (frmPCUtility.MyFixedTraceDataNoProtocol(DeviceNo)(ii, element) And &H40000000) = &H40000000 Then
                                     ' Appends to the text written just above, so the suffix is not
                                     ' doubled across repeated updates.
-                                    setLabelText_ThreadSafe(FixedDataLabelArray(DeviceNo)(ii, element), FixedDataLabelArray(DeviceNo)(ii, element).Text + "x")
+                                    setLabelText_ThreadSafe(FixedDataLabelArray(DeviceNo)(ii, element), getLabelText_ThreadSafe(FixedDataLabelArray(DeviceNo)(ii, element)) + "x")
                                 End If
                             Case 2 'DLC
                                 setLabelText_ThreadSafe(FixedDataLabelArray(DeviceNo)(ii, element), Convert.ToString(frmPCUtility.MyFixedTraceDataNoProtocol(DeviceNo)(ii, element)))
@@ -1094,6 +1098,8 @@ Public Class frmMonitorReg
             ' FixedDataLabelArray are refilled by initialize_me.
             tabMonitor.TabPages(i).Controls.Remove(tblLayoutPanelTitle(i))
             tabMonitor.TabPages(i).Controls.Remove(tblLayoutPanelData(i))
+            If tblLayoutPanelTitle(i) IsNot Nothing Then tblLayoutPanelTitle(i).Dispose()
+            If tblLayoutPanelData(i) IsNot Nothing Then tblLayoutPanelData(i).Dispose()
             tblLayoutPanelTitle(i) = Nothing
             tblLayoutPanelData(i) = Nothing
         Next
