@@ -41,13 +41,17 @@ Partial Public Class frmPCUtility
         ' sent and the first segment is awaited. Each served segment then increments the value
         ' until the last one resets it to 0.
         Static SDOSegmentState() As Byte = {0, 0, 0, 0}
-        ' Data4Tx, Index_4Rx, SubIndex_4Rx and SDOLastTime are single values shared by all
-        ' devices. A segmented upload started on one device overwrites the data and timer of an
-        ' upload still open on another.
+        ' Data4Tx, Index_4Rx, SubIndex_4Rx and SDOLastTime hold the segmented upload of the
+        ' device being handled. Each device's copy is kept in the matching _Dev entry between
+        ' devices and ticks.
         Static Data4Tx() As Byte
         Static Index_4Rx As UInt16
         Static SubIndex_4Rx As Byte
         Static SDOLastTime As DateTime
+        Static Data4Tx_Dev(3)() As Byte
+        Static Index_4Rx_Dev(3) As UInt16
+        Static SubIndex_4Rx_Dev(3) As Byte
+        Static SDOLastTime_Dev(3) As DateTime
         Dim Interval As TimeSpan
         ' Scripts run before any protocol handling, so whatever they change is already visible
         ' when frames are built on this same tick.
@@ -355,7 +359,7 @@ Partial Public Class frmPCUtility
                                         For j_pgn = 0 To ConFigDevice.PGNQty(DeviceIdx) - 1
                                             If iTemp = ConFigDevice.PGN(DeviceIdx, j_pgn) Then
                                                 BeRequested = True
-                                                If (RxJ1939_g(DeviceIdx)(6)(0) And &H80) = 0 Then
+                                                If (RxJ1939_g(DeviceIdx)(6)(1) And &H80) = 0 Then
                                                     Address4Request = &HFF
                                                 Else
                                                     Address4Request = RxJ1939_g(DeviceIdx)(7)(0)
@@ -370,7 +374,7 @@ Partial Public Class frmPCUtility
                                         If BeRequested = False AndAlso Not iTemp = &HFECA Then
                                             TxJ1939_g(DeviceIdx)(29)(0) = &HE800
                                             TxJ1939_g(DeviceIdx)(29)(1) = &HC
-                                            If (RxJ1939_g(DeviceIdx)(6)(0) And &H80) = 0 Then
+                                            If (RxJ1939_g(DeviceIdx)(6)(1) And &H80) = 0 Then
                                                 TxJ1939_g(DeviceIdx)(29)(2) = &HFF
                                             ElseIf (RxJ1939_g(DeviceIdx)(7)(1) And &H80) = 0 Then
                                                 TxJ1939_g(DeviceIdx)(29)(2) = RxJ1939_g(DeviceIdx)(7)(0)
@@ -1275,6 +1279,10 @@ Next_Device_4Message:
                 Next AryFormOD
             End If
             For DeviceIdx = 0 To ConFigDevice.DeviceQty - 1
+                Data4Tx = Data4Tx_Dev(DeviceIdx)
+                Index_4Rx = Index_4Rx_Dev(DeviceIdx)
+                SubIndex_4Rx = SubIndex_4Rx_Dev(DeviceIdx)
+                SDOLastTime = SDOLastTime_Dev(DeviceIdx)
                 '0x0700+Node-ID (0x000 - 0x07f)  bit7 of byte0 set to 1
                 If (RxCANOpen_g(DeviceIdx)(3)(0) And &H80) = 0 Then
                     ' The NMT frame is marked consumed both in the raw receive table and in the
@@ -1604,7 +1612,7 @@ Next_Device_4Message:
                                     Dim Data_Size As Byte
                                     Dim isStringType As Boolean
                                     Dim strTemp As String = ""
-                                    ' Index and subindex are kept in the shared statics so that
+                                    ' Index and subindex are kept in the device's statics so that
                                     ' the segment requests, aborts and timeouts that follow can be
                                     ' matched against them.
                                     Index_4Rx = RxCANOpen_g(DeviceIdx)(0)(3)
@@ -1630,9 +1638,9 @@ Next_Device_4Message:
                                                 Next
                                             Else
                                                 Data4Tx(0) = (DataIn4Byte) And &HFFUI
-                                                If Data_Size >= 2 Then Data4Tx(1) = (DataIn4Byte >> 8) And &HFFUI
-                                                If Data_Size >= 3 Then Data4Tx(2) = (DataIn4Byte >> 16) And &HFFUI
-                                                If Data_Size >= 4 Then Data4Tx(3) = (DataIn4Byte >> 24) And &HFFUI
+                                                If TotalSizeus >= 2 Then Data4Tx(1) = (DataIn4Byte >> 8) And &HFFUI
+                                                If TotalSizeus >= 3 Then Data4Tx(2) = (DataIn4Byte >> 16) And &HFFUI
+                                                If TotalSizeus >= 4 Then Data4Tx(3) = (DataIn4Byte >> 24) And &HFFUI
                                             End If
                                             TxCANOpen_g(DeviceIdx)(1)(2) = &H8
                                             'Response - Initiate SDO Upload Response
@@ -2000,9 +2008,9 @@ Next_Device_4Message:
                                                 Next
                                             Else
                                                 Data4Tx(0) = (DataIn4Byte) And &HFFUI
-                                                If Data_Size >= 2 Then Data4Tx(1) = (DataIn4Byte >> 8) And &HFFUI
-                                                If Data_Size >= 3 Then Data4Tx(2) = (DataIn4Byte >> 16) And &HFFUI
-                                                If Data_Size >= 4 Then Data4Tx(3) = (DataIn4Byte >> 24) And &HFFUI
+                                                If TotalSizeus >= 2 Then Data4Tx(1) = (DataIn4Byte >> 8) And &HFFUI
+                                                If TotalSizeus >= 3 Then Data4Tx(2) = (DataIn4Byte >> 16) And &HFFUI
+                                                If TotalSizeus >= 4 Then Data4Tx(3) = (DataIn4Byte >> 24) And &HFFUI
                                             End If
                                             TxCANOpen_g(DeviceIdx)(1)(2) = &H8
                                             'Response - Initiate SDO Upload Response
@@ -2216,6 +2224,10 @@ Next_Device_4Message:
                         Data(0) = State4J1939OrCANOpen(DeviceIdx)
                         CanCtrl1.SetTxWatchdogV_Sync(HeartBeat_TxWatchdogNo(DeviceIdx), Data)
                 End Select
+                Data4Tx_Dev(DeviceIdx) = Data4Tx
+                Index_4Rx_Dev(DeviceIdx) = Index_4Rx
+                SubIndex_4Rx_Dev(DeviceIdx) = SubIndex_4Rx
+                SDOLastTime_Dev(DeviceIdx) = SDOLastTime
             Next
             ' Software TPDOs are released (bit 7 cleared) or held (bit 7 set) for the transmit
             ' step below. Only devices in OPERATIONAL release any.
