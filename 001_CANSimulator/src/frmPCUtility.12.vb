@@ -433,7 +433,7 @@ Partial Public Class frmPCUtility
             For RTRFrameIndex = 0 To FrameQty - 1
                 If Remote(RTRFrameIndex) Then
                     For RTRDeviceIndex = 0 To ConFigDevice.DeviceQty - 1
-                        For TPDOIndex = 0 To ConFigDevice.TPDOQty(RTRDeviceIndex)
+                        For TPDOIndex = 0 To ConFigDevice.TPDOQty(RTRDeviceIndex) - 1
                             ' A TPDO is flagged only when RTR is enabled for it and its configured
                             ' identifier equals the remote frame's CAN ID.
                             If TPDO_RTR(RTRDeviceIndex, TPDOIndex) AndAlso ConFigDevice.TPDO(RTRDeviceIndex, TPDOIndex) = CANID(RTRFrameIndex) Then
