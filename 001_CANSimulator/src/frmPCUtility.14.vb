@@ -31,7 +31,7 @@ Partial Public Class frmPCUtility
         Dim idx_In_RxCANID As Integer
         For idx_In_RxCANID = 0 To (ConFigDevice.RxCANIDQty(DeviceNo) - 1)
             If (ConFigDevice.Use11BitsCANID) Then 'remove seperated bit 31 if using 11 bit
-                If ((CANID And 0UI) = 0) Then
+                If ((CANID And &H40000000UL) = 0) Then
                     If ((CANID And &H1FFFFFFF) = ConFigDevice.RxCANID(DeviceNo, idx_In_RxCANID)) Then 'ko can quantan bit 31
                         b_IsFounded = True
                         Exit For
