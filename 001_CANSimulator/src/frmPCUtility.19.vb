@@ -249,7 +249,7 @@ Partial Public Class frmPCUtility
                     Next m
                     If Remain <> 0 Then
                         If Remain = 1 Then
-                            TransmitOneFrame_With_Display(i, ArrayMultiFrame_Sending(ArrayMulti_Sending_Idex - 1), ArrayMultiFrameLen_Sending(ArrayMulti_Sending_Idex - 1), ArrayCanFrame_Sending(ArrayMulti_Sending_Idex - 1), True)
+                            TransmitOneFrame_With_Display(i, ArrayMultiFrame_Sending(ArrayMulti_Sending_Idex - 1), ArrayMultiFrameLen_Sending(ArrayMulti_Sending_Idex - 1), ArrayCanFrame_Sending(ArrayMulti_Sending_Idex - 1), False)
                         Else
                             ReDim CanFrameArray(0 To Remain - 1)
                             ReDim CanFrameLen(0 To Remain - 1)
