@@ -85,12 +85,12 @@ Partial Public Class frmPCUtility
                         Case AIN_FLOAT4      '4 byte analog with scale only
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
-                            ' The raw count is the input divided by its configured scale, plus
-                            ' 0.5, converted by CInt. CInt itself rounds to nearest and sends
-                            ' exact halves to the even integer. Example: 37.5 / 0.5 = 75, plus 0.5
-                            ' is 75.5, and CInt makes that 76. A zero scale, or a quotient outside
+                            ' The raw count is the input divided by its configured scale,
+                            ' converted by CInt. CInt itself rounds to nearest and sends
+                            ' exact halves to the even integer. Example: 37.5 / 0.5 = 75, and
+                            ' CInt keeps that 75. A zero scale, or a quotient outside
                             ' the Integer range, makes this conversion throw.
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 ' Assigning a negative Integer to a UInteger raises an overflow.
                                 ' Adding 2^32 in Long arithmetic gives the same 32-bit
@@ -121,7 +121,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -147,7 +147,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -165,13 +165,13 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
                             ' The offset is added after scaling and rounding, so it is counted in
-                            ' raw steps, not input units. Example: 10.125 / 0.25 = 40.5, plus 0.5
-                            ' is 41, and an offset of -40 gives 1. The sign test runs after the
+                            ' raw steps, not input units. Example: 10.25 / 0.25 is 41,
+                            ' and an offset of -40 gives 1. The sign test runs after the
                             ' offset, so an offset can move a count across zero either way.
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
@@ -198,7 +198,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -224,7 +224,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
                             ' Only the low byte of the offset result is sent. Example: a count of
@@ -354,7 +354,7 @@ Partial Public Class frmPCUtility
                         Case AIN_FLOAT4      '4 byte analog with scale only
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -380,7 +380,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -402,7 +402,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -418,7 +418,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -448,7 +448,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -472,7 +472,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -581,7 +581,7 @@ Partial Public Class frmPCUtility
                         Case AIN_FLOAT4      '4 byte analog with scale only
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -606,7 +606,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -628,7 +628,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -644,7 +644,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
                             If AnalogValueInt < 0 Then
@@ -672,7 +672,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
                             If AnalogValueInt < 0 Then
@@ -695,7 +695,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
                             If AnalogValueInt < 0 Then
@@ -797,7 +797,7 @@ Partial Public Class frmPCUtility
                         Case AIN_FLOAT4      '4 byte analog with scale only
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -822,7 +822,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -844,7 +844,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -860,7 +860,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -890,7 +890,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -914,7 +914,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1018,7 +1018,7 @@ Partial Public Class frmPCUtility
                         Case AIN_FLOAT4      '4 byte analog with scale only
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1043,7 +1043,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1065,7 +1065,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1081,7 +1081,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1110,7 +1110,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1134,7 +1134,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1221,7 +1221,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1243,7 +1243,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1266,7 +1266,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1290,7 +1290,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1380,7 +1380,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1403,7 +1403,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1425,7 +1425,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1449,7 +1449,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1538,7 +1538,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             If AnalogValueInt < 0 Then
                                 AnalogValueUINT = CUInt(AnalogValueInt + 4294967296)
                             Else
@@ -1559,7 +1559,7 @@ Partial Public Class frmPCUtility
                             Dim AnalogValueInt As Integer
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr) + 0.5)
+                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
                             If AnalogValueInt < 0 Then
