@@ -1097,7 +1097,7 @@ Public Class OD_Communication
     Friend Shared Function getAnalogRawInput(DeviceNo As Integer, AnalogNo As Integer) As UInteger
         Dim tempSingle As Single
         Dim tempUint32 As UInteger
-        Dim i32 As Int32
+        Dim i32 As Int64
         Dim iTemp As UInteger
         Dim tempByte(3) As Byte
         tempSingle = myParent.AnalogInput_g(DeviceNo, AnalogNo)

@@ -162,10 +162,10 @@ Partial Public Class frmPCUtility
 
                         Case AIN_FLOAT4O
                             '4 byte analog with scale and possible offset
-                            Dim AnalogValueInt As Integer
+                            Dim AnalogValueInt As Long
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
+                            AnalogValueInt = CLng(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -415,10 +415,10 @@ Partial Public Class frmPCUtility
 
                         Case AIN_FLOAT4O
                             '4 byte analog with scale and possible offset
-                            Dim AnalogValueInt As Integer
+                            Dim AnalogValueInt As Long
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
+                            AnalogValueInt = CLng(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -641,10 +641,10 @@ Partial Public Class frmPCUtility
 
                         Case AIN_FLOAT4O
                             '4 byte analog with scale and possible offset
-                            Dim AnalogValueInt As Integer
+                            Dim AnalogValueInt As Long
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
+                            AnalogValueInt = CLng(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
                             If AnalogValueInt < 0 Then
@@ -857,10 +857,10 @@ Partial Public Class frmPCUtility
 
                         Case AIN_FLOAT4O
                             '4 byte analog with scale and possible offset
-                            Dim AnalogValueInt As Integer
+                            Dim AnalogValueInt As Long
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
+                            AnalogValueInt = CLng(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 
@@ -1078,10 +1078,10 @@ Partial Public Class frmPCUtility
 
                         Case AIN_FLOAT4O
                             '4 byte analog with scale and possible offset
-                            Dim AnalogValueInt As Integer
+                            Dim AnalogValueInt As Long
                             Dim AnalogValueUINT As UInteger
                             'Scale
-                            AnalogValueInt = CInt(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
+                            AnalogValueInt = CLng(AnalogInput_g(i, tempaddr) / ConFigDevice.AnalogInputScale(tempaddr))
                             'offset 
                             AnalogValueInt = AnalogValueInt + ConFigDevice.AnalogInputOffset(tempaddr)
 

@@ -43,6 +43,7 @@ Partial Public Class frmPCUtility
         Dim RawBytes(3) As Byte
         Dim RawValueInt32 As Int32
         Dim RawValueUInt32 As UInt32
+        Dim RawValueInt64 As Int64
         Select Case ConFigDevice.AnalogInputType(AnalogNo)
             Case AnalogVarType.Float32
                 ' Float32 sends the IEEE bits of the value as is, with no scale or offset.
@@ -121,12 +122,12 @@ Partial Public Class frmPCUtility
             ' scaled. The offset also applies before the negative check, so a negative result
             ' still wraps as two's complement.
             Case AnalogVarType.U32
-                RawValueInt32 = Math.Floor(AnalogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5)
-                RawValueInt32 = RawValueInt32 + ConFigDevice.AnalogInputOffset(AnalogNo)
-                If RawValueInt32 < 0 Then
-                    RawValueUInt32 = 4294967296 + RawValueInt32
+                RawValueInt64 = Math.Floor(AnalogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5)
+                RawValueInt64 = RawValueInt64 + ConFigDevice.AnalogInputOffset(AnalogNo)
+                If RawValueInt64 < 0 Then
+                    RawValueUInt32 = 4294967296 + RawValueInt64
                 Else
-                    RawValueUInt32 = RawValueInt32
+                    RawValueUInt32 = RawValueInt64
                 End If
                 If ConFigDevice.AnalogInputEndian(AnalogNo) = LittleEndianBigEndian.Byte0_1_2_3 Then
                     RawAnalogInput(AnalogNo)(0) = RawValueUInt32 And &HFF&
@@ -585,12 +586,13 @@ Partial Public Class frmPCUtility
 
         Else
             ' Clicking the checked item disconnects. It closes the port, stops polling and clears
-            ' the port number. CheckedVirtualPortItem still refers to this item, so the next
-            ' selection calls Close again on a port that is already closed.
+            ' the port number. CheckedVirtualPortItem is cleared, so the next selection has no
+            ' item to uncheck.
             sender.checked = False
             VrSerialPort1.Close()
             timExternalApp.Enabled = False
             VirtualPortNumber = 0
+            CheckedVirtualPortItem = Nothing
         End If
     End Sub
 

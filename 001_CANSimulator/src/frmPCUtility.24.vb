@@ -234,7 +234,7 @@ Partial Public Class frmPCUtility
     Private Function getAnalogRawInput(ByVal DeviceNo As Integer, ByVal AnalogNo As Integer) As UInt32
         Dim analogValue As Single
         Dim data() As Byte
-        Dim rawInputInt As Integer
+        Dim rawInputInt As Long
         Dim rawInputIntU32 As UInt32
         ReDim data(3)
 
