@@ -16,6 +16,16 @@ Partial Public Class frmPCUtility
         OD_File_Dialog.Filter = "Object Dictionary(*.od)|*.od"
 
         If OD_File_Dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Dim loaded As New System.Collections.Generic.Queue(Of Object)
+            stream = OD_File_Dialog.OpenFile()
+            formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            Try
+                For n As Integer = 1 To 4 * (20 + 48 + 176 + 48 + 176 + 127)
+                    loaded.Enqueue(formatter.Deserialize(stream))
+                Next
+            Finally
+                stream.Close()
+            End Try
             ReDim varia(10)
             FormArrayLength = 0
             For Each varItem In Me.MdiChildren
@@ -35,27 +45,25 @@ Partial Public Class frmPCUtility
 
 
             FileName4OD = OD_File_Dialog.FileName
-            stream = OD_File_Dialog.OpenFile()
-            formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
             For i As Integer = 0 To 3
                 For j As Integer = 0 To 19
-                    OD4CommunicationProfile(i, j) = formatter.Deserialize(stream)
+                    OD4CommunicationProfile(i, j) = loaded.Dequeue()
                 Next
                 For j As Integer = 0 To 47
-                    OD4RPDOCom(i, j) = formatter.Deserialize(stream)
+                    OD4RPDOCom(i, j) = loaded.Dequeue()
                 Next
                 For j As Integer = 0 To 175
-                    OD4RPDOMapping(i, j) = formatter.Deserialize(stream)
+                    OD4RPDOMapping(i, j) = loaded.Dequeue()
                 Next
                 For j As Integer = 0 To 47
-                    OD4TPDOCom(i, j) = formatter.Deserialize(stream)
+                    OD4TPDOCom(i, j) = loaded.Dequeue()
                 Next
                 For j As Integer = 0 To 175
-                    OD4TPDOMapping(i, j) = formatter.Deserialize(stream)
+                    OD4TPDOMapping(i, j) = loaded.Dequeue()
                 Next
                 For j As Integer = 0 To 126
-                    OD4Mfg(i, j) = formatter.Deserialize(stream)
+                    OD4Mfg(i, j) = loaded.Dequeue()
                 Next
 
                 If ConFigDevice.RPDOQty(i) > 0 Then
@@ -85,7 +93,6 @@ Partial Public Class frmPCUtility
             ConFigDevice.RxCANID4CANOpen(2, 2) = OD4CommunicationProfile(0, 7).Value4Integer
             ConFigDevice.RxCANID4CANOpen(3, 2) = OD4CommunicationProfile(0, 7).Value4Integer
 
-            stream.Close()
             OverWrieOD_By_DeviceConfig()
 
             SetPDOEnabledByTransmitType()
