@@ -52,6 +52,12 @@ Partial Public Class frmPCUtility
                         CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
                         CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
                         CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                    ElseIf (msoLengthTmp + inByte) <= 40 Then             '5Bytes
+                        CanDataByte(byteOffset) += (ByteLen << inByte) And &HFF
+                        CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 4) = (ByteLen >> (32 - inByte)) And &HFF
                     End If
                     ' TotalBitLen counts the bits packed so far, and the next field starts at byte
                     ' TotalBitLen \ 8, bit TotalBitLen Mod 8. A partly used byte still counts
@@ -91,6 +97,12 @@ Partial Public Class frmPCUtility
                         CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
                         CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
                         CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                    ElseIf (msoLengthTmp + inByte) <= 40 Then             '5Bytes
+                        CanDataByte(byteOffset) += (ByteLen << inByte) And &HFF
+                        CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 4) = (ByteLen >> (32 - inByte)) And &HFF
                     End If
                     TotalBitLen += msoLengthTmp
                     byteOffset = TotalBitLen \ 8
@@ -120,6 +132,12 @@ Partial Public Class frmPCUtility
                         CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
                         CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
                         CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                    ElseIf (msoLengthTmp + inByte) <= 40 Then             '5Bytes
+                        CanDataByte(byteOffset) += (ByteLen << inByte) And &HFF
+                        CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 4) = (ByteLen >> (32 - inByte)) And &HFF
                     End If
                     TotalBitLen += msoLengthTmp
                     byteOffset = TotalBitLen \ 8
@@ -168,6 +186,12 @@ Partial Public Class frmPCUtility
                         CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
                         CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
                         CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                    ElseIf (msoLengthTmp + inByte) <= 40 Then             '5Bytes
+                        CanDataByte(byteOffset) += (ByteLen << inByte) And &HFF
+                        CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 4) = (ByteLen >> (32 - inByte)) And &HFF
                     End If
                     TotalBitLen += msoLengthTmp
                     byteOffset = TotalBitLen \ 8
@@ -204,6 +228,12 @@ Partial Public Class frmPCUtility
                         CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
                         CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
                         CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                    ElseIf (msoLengthTmp + inByte) <= 40 Then             '5Bytes
+                        CanDataByte(byteOffset) += (ByteLen << inByte) And &HFF
+                        CanDataByte(byteOffset + 1) = (ByteLen >> (8 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 2) = (ByteLen >> (16 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 3) = (ByteLen >> (24 - inByte)) And &HFF
+                        CanDataByte(byteOffset + 4) = (ByteLen >> (32 - inByte)) And &HFF
                     End If
                     inByte += msoLengthTmp
                     TotalBitLen += msoLengthTmp
@@ -260,7 +290,7 @@ Partial Public Class frmPCUtility
                 ' The quotient is in raw counts. AnalogInputScale must be nonzero, because an
                 ' infinite or out-of-range quotient makes the conversion to Integer throw
                 ' OverflowException.
-                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo)
                 If rawInputInt < 0 Then
                     ' Negative counts are stored as their 32-bit two's complement, e.g. -1 becomes
                     ' &HFFFFFFFF.
@@ -279,7 +309,7 @@ Partial Public Class frmPCUtility
                     getAnalogRawInput = getAnalogRawInput Or ((rawInputIntU32) And &HFF) << 24
                 End If
             Case 2 '16Bit: rawInputInt * Scaling
-                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo)
                 If rawInputInt < 0 Then
                     rawInputIntU32 = 4294967296 + rawInputInt
                 Else
@@ -295,7 +325,7 @@ Partial Public Class frmPCUtility
                     getAnalogRawInput = getAnalogRawInput Or ((rawInputIntU32) And &HFF) << 8
                 End If
             Case 3 '8Bit: rawInputInt * Scaling
-                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo)
                 If rawInputInt < 0 Then
                     rawInputIntU32 = 4294967296 + rawInputInt
                 Else
@@ -305,7 +335,7 @@ Partial Public Class frmPCUtility
                 rawInputIntU32 = rawInputIntU32 And &HFF
                 getAnalogRawInput = (rawInputIntU32) And &HFF
             Case 4 '32Bit: rawInputInt * Scaling+Offset
-                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo)
                 ' The offset is in raw counts and is added after scaling, before the sign wrap. A
                 ' scaled count of 20 with offset -40 is sent as -20, &HFFFFFFEC.
                 rawInputInt += ConFigDevice.AnalogInputOffset(AnalogNo)
@@ -323,7 +353,7 @@ Partial Public Class frmPCUtility
                     getAnalogRawInput = getAnalogRawInput Or ((rawInputIntU32) And &HFF) << 24
                 End If
             Case 5 '16Bit: rawInputInt * Scaling+Offset
-                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo)
                 rawInputInt += ConFigDevice.AnalogInputOffset(AnalogNo)
                 If rawInputInt < 0 Then
                     rawInputIntU32 = 4294967296 + rawInputInt
@@ -338,7 +368,7 @@ Partial Public Class frmPCUtility
                     getAnalogRawInput = getAnalogRawInput Or ((rawInputIntU32) And &HFF) << 8
                 End If
             Case 6 '8Bit: rawInputInt * Scaling + Offset
-                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo) + 0.5
+                rawInputInt = analogValue / ConFigDevice.AnalogInputScale(AnalogNo)
                 rawInputInt += ConFigDevice.AnalogInputOffset(AnalogNo)
                 If rawInputInt < 0 Then
                     rawInputIntU32 = 4294967296 + rawInputInt
