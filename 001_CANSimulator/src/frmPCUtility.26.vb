@@ -87,20 +87,20 @@ Partial Public Class frmPCUtility
             If Index >= &H1000 And Index <= &H1001 Then
                 If subIndex = 0 Then
                     isReadable = True
-                    ReadResult = OD4CommunicationProfile(DeviceNo, subIndex).Value4Integer
+                    ReadResult = OD4CommunicationProfile(DeviceNo, Index - &H1000).Value4Integer
                     ' Type codes 0, 1 and 4 answer 1 byte, 2 and 5 answer 2 bytes, and 3, 6 and 7
                     ' answer 4 bytes. The same table is repeated in every branch below.
-                    If OD4CommunicationProfile(DeviceNo, subIndex).Type = 0 Or OD4CommunicationProfile(DeviceNo, subIndex).Type = 1 _
-                        Or OD4CommunicationProfile(DeviceNo, subIndex).Type = 4 Then
+                    If OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 0 Or OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 1 _
+                        Or OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 4 Then
 
                         ByteQTY = 1
-                    ElseIf OD4CommunicationProfile(DeviceNo, subIndex).Type = 2 _
-                        Or OD4CommunicationProfile(DeviceNo, subIndex).Type = 5 Then
+                    ElseIf OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 2 _
+                        Or OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 5 Then
 
                         ByteQTY = 2
-                    ElseIf OD4CommunicationProfile(DeviceNo, subIndex).Type = 3 _
-                        Or OD4CommunicationProfile(DeviceNo, subIndex).Type = 6 _
-                        Or OD4CommunicationProfile(DeviceNo, subIndex).Type = 7 Then
+                    ElseIf OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 3 _
+                        Or OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 6 _
+                        Or OD4CommunicationProfile(DeviceNo, Index - &H1000).Type = 7 Then
                         ByteQTY = 4
                     End If
                 End If
@@ -456,6 +456,14 @@ Partial Public Class frmPCUtility
                 If SearchPosInStack < TopOfFaultWarningStack(DeviceNo) - 1 Then
                     For i1 As Integer = SearchPosInStack + 1 To TopOfFaultWarningStack(DeviceNo) - 1
                         FaultWarningStack(DeviceNo, i1 - 1) = FaultWarningStack(DeviceNo, i1)
+                        Dim movedCode As Byte = FaultWarningStack(DeviceNo, i1 - 1)
+                        If (movedCode And &H80) = 0 Then
+                            If FaultPosInStack(DeviceNo, movedCode) = i1 Then
+                                FaultPosInStack(DeviceNo, movedCode) = i1 - 1
+                            End If
+                        ElseIf WarningPosInStack(DeviceNo, movedCode And PRE_OPERATION_CANOPEN) = i1 Then
+                            WarningPosInStack(DeviceNo, movedCode And PRE_OPERATION_CANOPEN) = i1 - 1
+                        End If
                     Next
                 End If
                 TopOfFaultWarningStack(DeviceNo) = TopOfFaultWarningStack(DeviceNo) - 1
