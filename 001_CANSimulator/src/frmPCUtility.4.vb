@@ -54,18 +54,19 @@ Partial Public Class frmPCUtility
 
         'Read default configuration from File
         Try
-            Dim mstream As New FileStream(ConfigfileName, FileMode.Open, FileAccess.Read)
-            Dim mf As New BinaryFormatter
-            ConFigDevice = CType(mf.Deserialize(mstream), ConFigDeviceStru)
+            Using mstream As New FileStream(ConfigfileName, FileMode.Open, FileAccess.Read)
+                Dim mf As New BinaryFormatter
+                ConFigDevice = CType(mf.Deserialize(mstream), ConFigDeviceStru)
 
-            If ConFigDevice.FaultRegister Is Nothing Then
-                ReDim ConFigDevice.FaultRegister(31)
-            End If
+                If ConFigDevice.FaultRegister Is Nothing Then
+                    ReDim ConFigDevice.FaultRegister(31)
+                End If
 
-            If ConFigDevice.WarningRegister Is Nothing Then
-                ReDim ConFigDevice.WarningRegister(31)
-            End If
-            mstream.Close()
+                If ConFigDevice.WarningRegister Is Nothing Then
+                    ReDim ConFigDevice.WarningRegister(31)
+                End If
+                mstream.Close()
+            End Using
 
         Catch ex As Exception
             ConFigDevice.DeviceComPort = "COM1"
@@ -309,47 +310,48 @@ Partial Public Class frmPCUtility
         If ConFigDevice.Protocol = 2 Then
             'Read default CANOpen OD  from File
             Try
-                Dim mstream As New FileStream(ODFileName, FileMode.Open, FileAccess.Read)
-                Dim mf As New BinaryFormatter
-                Dim i, j, k As Integer
-                For i = 0 To MAX_DEVICE_QTY - 1
-                    For j = 0 To MAX_Communication_OD_ID - 1
-                        OD4CommunicationProfile(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
-                    Next
-                    For j = 0 To MAX_RPDO_Com_ID * 3 - 1
-                        OD4RPDOCom(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
-                    Next
-                    For j = 0 To (MAX_RPDO_MAP_ID) * 11 - 1
-                        OD4RPDOMapping(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
-                    Next
+                Using mstream As New FileStream(ODFileName, FileMode.Open, FileAccess.Read)
+                    Dim mf As New BinaryFormatter
+                    Dim i, j, k As Integer
+                    For i = 0 To MAX_DEVICE_QTY - 1
+                        For j = 0 To MAX_Communication_OD_ID - 1
+                            OD4CommunicationProfile(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
+                        Next
+                        For j = 0 To MAX_RPDO_Com_ID * 3 - 1
+                            OD4RPDOCom(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
+                        Next
+                        For j = 0 To (MAX_RPDO_MAP_ID) * 11 - 1
+                            OD4RPDOMapping(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
+                        Next
 
-                    For j = 0 To MAX_TPDO_Com_ID * 3 - 1
-                        OD4TPDOCom(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
-                    Next
-                    For j = 0 To (MAX_TPDO_MAP_ID) * 11 - 1
-                        OD4TPDOMapping(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
-                    Next
+                        For j = 0 To MAX_TPDO_Com_ID * 3 - 1
+                            OD4TPDOCom(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
+                        Next
+                        For j = 0 To (MAX_TPDO_MAP_ID) * 11 - 1
+                            OD4TPDOMapping(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
+                        Next
 
-                    For j = 0 To MAX_Manufacturer_OD_ID - 1
-                        OD4Mfg(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
+                        For j = 0 To MAX_Manufacturer_OD_ID - 1
+                            OD4Mfg(i, j) = CType(mf.Deserialize(mstream), OD_Item_Struct)
+                        Next
+
+                        'RPDO Sync Enable
+                        For k = 0 To ConFigDevice.RPDOQty(i) - 1
+                            If OD4RPDOCom(i, 3 * k + 2).Value4Integer <= 240 Then
+                                RPDO_Sync(i, k) = True
+                                RPDO_SyncQty(i, k) = OD4RPDOCom(i, 3 * k + 2).Value4Integer
+                            Else
+                                RPDO_Sync(i, k) = False
+                                RPDO_SyncQty(i, k) = 0
+                            End If
+
+                        Next
+
                     Next
-
-                    'RPDO Sync Enable
-                    For k = 0 To ConFigDevice.RPDOQty(i) - 1
-                        If OD4RPDOCom(i, 3 * k + 2).Value4Integer <= 240 Then
-                            RPDO_Sync(i, k) = True
-                            RPDO_SyncQty(i, k) = OD4RPDOCom(i, 3 * k + 2).Value4Integer
-                        Else
-                            RPDO_Sync(i, k) = False
-                            RPDO_SyncQty(i, k) = 0
-                        End If
-
-                    Next
-
-                Next
-                CANOpen_SyncID = OD4CommunicationProfile(0, 7).Value4Integer
-                TPDO_Sync = IIf(OD4TPDOCom(0, 2).Value4Integer < 253, True, False)
-                mstream.Close()
+                    CANOpen_SyncID = OD4CommunicationProfile(0, 7).Value4Integer
+                    TPDO_Sync = IIf(OD4TPDOCom(0, 2).Value4Integer < 253, True, False)
+                    mstream.Close()
+                End Using
             Catch ex As Exception
                 SetDefaultOD()
             End Try
