@@ -342,7 +342,10 @@ Partial Public Class frmPCUtility
             FileName4StateMachine = dlg.FileName
             '' Save All State-Machine for this instance 
             ProjectNShape.Repository.SaveChanges()
-            StoreScriptTag_toFile(ProjectNShape.Name + ".scr")
+            If Not StoreScriptTag_toFile(ProjectNShape.Name + ".scr") Then
+                MsgBox("Cannot write " & ProjectNShape.Name & ".scr", MsgBoxStyle.Critical, "Save Script File")
+                Return
+            End If
 
             'at this there may not be any state machine file in disk yet, so we can not overwrite/delete 
             'the old .scr file. Not like file should not be able to use FileCopy() when source file exists 
@@ -362,7 +365,10 @@ Partial Public Class frmPCUtility
         Else
             '' Save All State-Machine for this instance 
             ProjectNShape.Repository.SaveChanges()
-            StoreScriptTag_toFile(ProjectNShape.Name + ".scr")
+            If Not StoreScriptTag_toFile(ProjectNShape.Name + ".scr") Then
+                MsgBox("Cannot write " & ProjectNShape.Name & ".scr", MsgBoxStyle.Critical, "Save Script File")
+                Return
+            End If
 
             'Do not overwrite the original script file. Else the original information be destroied.
             '' Save All State-Machine for this instance

@@ -119,16 +119,19 @@ Partial Public Class frmPCUtility
                 ' SaveChanges writes the working project file. The copies below then place it and
                 ' its script beside the chosen file.
                 ProjectNShape.Repository.SaveChanges()
-                StoreScriptTag_toFile(ProjectNShape.Name & ".scr")
-                EntireStateMachine_Modified = False
+                If StoreScriptTag_toFile(ProjectNShape.Name & ".scr") Then
+                    EntireStateMachine_Modified = False
+                Else
+                    MsgBox("Cannot write " & ProjectNShape.Name & ".scr", MsgBoxStyle.Critical, "Save Script File")
+                End If
 
                 If FileName4StateMachine Is Nothing Then
                     Return
                 Else
                     ' Cutting the last 5 characters strips ".nspj", e.g. "motor.nspj" gives
                     ' "motor" and "motor.scr". If the working project already has that name,
-                    ' nothing needs copying.
-                    If ProjectNShape.Name.Equals(FileName4StateMachine.Substring(0, FileName4StateMachine.Length - 5)) Then
+                    ' nothing needs copying, nor when the script could not be written.
+                    If ProjectNShape.Name.Equals(FileName4StateMachine.Substring(0, FileName4StateMachine.Length - 5)) OrElse EntireStateMachine_Modified Then
                     Else
                         My.Computer.FileSystem.CopyFile(ProjectNShape.Name & XmlStore1.FileExtension,
                                                     FileName4StateMachine, True)
@@ -165,16 +168,16 @@ Partial Public Class frmPCUtility
         LayoutMdi(MdiLayout.TileVertical)
     End Sub
 
-    Private Sub StoreScriptTag_toFile(filename As String)
+    Private Function StoreScriptTag_toFile(filename As String) As Boolean
         ''********************************************************************************
         Dim fs As FileStream
         Dim sw As StreamWriter
-        ' If the file cannot be created, nothing is written and no message is shown.
+        ' If the file cannot be created, nothing is written and False is returned.
         Try
             fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             sw = New StreamWriter(fs)
         Catch ex As Exception
-            Return
+            Return False
         End Try
 
 
@@ -212,21 +215,28 @@ Partial Public Class frmPCUtility
                                 ' must keep that form.
                                 sw.WriteLine(MyEntity.Id.ToString) ''the key of the section
                                 Dim stringTag As String
-                                stringTag = frmDevice(DevNo).DisplayNshape.Diagram.Shapes.ElementAt(i).Tag
+                                stringTag = frmDevice(DevNo).DisplayNshape.Diagram.Shapes.ElementAt(i).Tag.ToString
+                                ' WriteLine adds the line break, so one trailing CRLF, or the LF that
+                                ' the editor ends a script with, is not written twice.
+                                If stringTag.EndsWith(vbCrLf) Then
+                                    stringTag = stringTag.Substring(0, stringTag.Length - 2)
+                                ElseIf stringTag.EndsWith(vbLf) Then
+                                    stringTag = stringTag.Substring(0, stringTag.Length - 1)
+                                End If
                                 If frmDevice(DevNo).DisplayNshape.Diagram.Shapes.ElementAt(i).Tag.ToString.Length >= 3 Then
                                     ' A "***" prefix marks the initial state. It is written as the
                                     ' "******" marker with the prefix stripped, and reloading puts
                                     ' the prefix back.
                                     If frmDevice(DevNo).DisplayNshape.Diagram.Shapes.ElementAt(i).Tag.ToString.Substring(0, 3).Equals("***") Then
                                         sw.WriteLine("******") ''the body is following behind the key
-                                        sw.WriteLine(frmDevice(DevNo).DisplayNshape.Diagram.Shapes.ElementAt(i).Tag.ToString.Substring(3))
+                                        sw.WriteLine(stringTag.Substring(3))
                                     Else
                                         sw.WriteLine("****")
-                                        sw.WriteLine(frmDevice(DevNo).DisplayNshape.Diagram.Shapes.ElementAt(i).Tag.ToString)
+                                        sw.WriteLine(stringTag)
                                     End If
                                 Else
                                     sw.WriteLine("****")
-                                    sw.WriteLine(frmDevice(DevNo).DisplayNshape.Diagram.Shapes.ElementAt(i).Tag.ToString)
+                                    sw.WriteLine(stringTag)
                                 End If
 
                             End If
@@ -241,7 +251,8 @@ Partial Public Class frmPCUtility
         Next DevNo
         sw.Close()
         fs.Close()
-    End Sub
+        Return True
+    End Function
 
     Private Sub resumeScriptTag_frmFile(filename As String)
         ''********************************************************************************
