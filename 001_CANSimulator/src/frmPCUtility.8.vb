@@ -399,6 +399,7 @@ Partial Public Class frmPCUtility
                                                       DIArray, Fault, Warning, Activate, Passed, StateNo, Debug, DebugSng)
 
                             DisplayDebug(False)
+                            putLocal2Global(i, CANID, J1939ID, CANOpencommand, CANOpenData, Data, J1939Data, AIArray, DIArray, Fault, Warning, Activate)
 
                             setTransmitFlag4Tx(i, ActivateState(i))
                         End If
