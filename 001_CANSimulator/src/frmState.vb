@@ -71,6 +71,7 @@ Public Class frmState
                 End If
             End If
         End If
+        DiaScript.Dispose()
 
     End Sub
 
@@ -209,7 +210,11 @@ Public Class frmState
                     ' Reset Tag starting shape
                     ' *** was used to denote the starting shape.
                     If Not NewShape.Tag Is Nothing Then
-                        NewShape.Tag = NewShape.Tag.ToString.Substring(3)
+                        If NewShape.Tag.ToString.Length > 3 Then
+                            NewShape.Tag = NewShape.Tag.ToString.Substring(3)
+                        Else
+                            NewShape.Tag = ""
+                        End If
                     End If
                 End If
             Next
