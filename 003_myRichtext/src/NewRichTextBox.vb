@@ -75,10 +75,12 @@ Public Class NewRichTextBox
         Dim words As New System.Text.StringBuilder
         Dim buf As String
         Dim sel As Integer
+        Dim selLen As Integer
 
         'obtain start of the current line
         start = Me.RichTextBox1.GetFirstCharIndexFromLine(row)
         sel = Me.RichTextBox1.SelectionStart
+        selLen = Me.RichTextBox1.SelectionLength
         Me.RichTextBox1.SelectionStart = start
 
         'obtain end of the current line
@@ -94,7 +96,8 @@ Public Class NewRichTextBox
         buf = Me.RichTextBox1.Text.Substring(start, ([end] - start) + 1)
         ' The row is cut out and rebuilt piece by piece through SelectedText at the caret, each
         ' piece taking the SelectionColor set just before it.
-        Me.RichTextBox1.Text = Me.RichTextBox1.Text.Remove(start, ([end] - start) + 1)
+        Me.RichTextBox1.Select(start, ([end] - start) + 1)
+        Me.RichTextBox1.SelectedText = ""
         Me.RichTextBox1.SelectionStart = start
 
         For i = start To [end]
@@ -115,6 +118,7 @@ Public Class NewRichTextBox
                 Me.RichTextBox1.SelectedText = buf.Substring(next_i)
                 Me.RichTextBox1.SelectionColor = Color.Black
                 Me.RichTextBox1.SelectionStart = sel 'restore cursor position
+                Me.RichTextBox1.SelectionLength = selLen
                 Exit Sub
             End If
             If buf(next_i) = vbTab OrElse buf(next_i) = " "c OrElse buf(next_i) = "("c OrElse buf(next_i) = "="c OrElse buf(next_i) = "+"c OrElse buf(next_i) = "-"c OrElse buf(next_i) = "*"c OrElse buf(next_i) = "/"c OrElse buf(next_i) = "<"c OrElse buf(next_i) = ">"c OrElse buf(next_i) = ")"c OrElse buf(next_i) = vbLf Then 'check if its a space or return
@@ -175,6 +179,7 @@ out:
                     If i = [end] Then
                         Me.RichTextBox1.SelectedText = words.ToString
                         Me.RichTextBox1.SelectionStart = sel 'restore cursor position
+                        Me.RichTextBox1.SelectionLength = selLen
                         Exit Sub
                     End If
                 End If
@@ -196,6 +201,7 @@ out:
             End If
         Next i
         Me.RichTextBox1.SelectionStart = sel 'reset cursor position
+        Me.RichTextBox1.SelectionLength = selLen
     End Sub
 
     ''' <summary>
@@ -213,6 +219,7 @@ out:
         Dim word_str As String
         Dim i As Integer
         Dim j As Integer
+        Dim addedLf As Boolean = False
 
         ' Empty text needs no coloring, and the last-character check below needs at least one
         ' character.
@@ -223,6 +230,7 @@ out:
         'text could end without \n so it asures that
         If text.Chars(text.Length - 1) <> vbLf Then
             text += vbLf
+            addedLf = True
         End If
 
         Me.RichTextBox1.SelectionStart = 0
@@ -354,6 +362,11 @@ out2:
             End If
         Next i
 
+        If addedLf Then
+            Me.RichTextBox1.Select(text.Length - 1, 1)
+            Me.RichTextBox1.SelectedText = ""
+        End If
+
     End Sub
 
     Private Sub lstHint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lstHint.Click
@@ -434,13 +447,16 @@ out2:
                 ' otherwise only the current row is refreshed below.
                 If _1stime = Me.RichTextBox1.GetFirstCharIndexFromLine(newline) Then
                     Me.RefreshSyntaxColor()
+                    Me.RichTextBox1.SelectionStart = _1stime
                 End If
 
             ElseIf e.KeyCode = Keys.Enter Then
                 comment = False
                 Me.RichTextBox1.SelectionColor = Color.Black
                 ' Enter splits a line, so the whole text is recolored instead of one row.
+                _1stime = Me.RichTextBox1.SelectionStart
                 Me.RefreshSyntaxColor()
+                Me.RichTextBox1.SelectionStart = _1stime
                 Exit Sub
             End If
         End If

@@ -14,7 +14,7 @@ Public Class NewRichTextBoxTests
                  editor.ReservedWords = {"If", "Then"}
                  editor.Tex = "if (txcanframe=x) then txcanframeX ' if then" & vbLf & "then"
                  editor.RefreshSyntaxColor()
-                 Assert.Equal("If (TxCANFrame=x) Then txcanframeX ' if then" & vbLf & "Then" & vbLf, editor.Tex)
+                 Assert.Equal("If (TxCANFrame=x) Then txcanframeX ' if then" & vbLf & "Then", editor.Tex)
                  form.Close()
              End Sub)
     End Sub
