@@ -1206,7 +1206,7 @@ Partial Public Class diaSettings
 
                 'Verify Node ID
 
-                If SameNodeID(txtNodeID2.Text, txtNodeID1.Text) Then
+                If SameHex(txtNodeID2.Text, txtNodeID1.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     Exit Sub
                 End If
@@ -1447,8 +1447,8 @@ Partial Public Class diaSettings
 
             ElseIf TabControl1.SelectedIndex = 14 Then
                 'Verify Node ID
-                If SameNodeID(txtNodeID3.Text, txtNodeID1.Text) _
-                Or SameNodeID(txtNodeID3.Text, txtNodeID2.Text) Then
+                If SameHex(txtNodeID3.Text, txtNodeID1.Text) _
+                Or SameHex(txtNodeID3.Text, txtNodeID2.Text) Then
                     ' On tab 14, device 3's Node ID must differ, as a hex number, from devices 1
                     ' and 2. The count below then totals hardware TPDOs across
                     ' devices 1 to 3.
@@ -1801,9 +1801,9 @@ Partial Public Class diaSettings
             ElseIf TabControl1.SelectedIndex = 15 Then
 
                 'Verify Node ID
-                If SameNodeID(txtNodeID4.Text, txtNodeID1.Text) _
-                    Or SameNodeID(txtNodeID4.Text, txtNodeID2.Text) _
-                    Or SameNodeID(txtNodeID4.Text, txtNodeID3.Text) Then
+                If SameHex(txtNodeID4.Text, txtNodeID1.Text) _
+                    Or SameHex(txtNodeID4.Text, txtNodeID2.Text) _
+                    Or SameHex(txtNodeID4.Text, txtNodeID3.Text) Then
                     ' On tab 15, device 4's Node ID must differ, as a number, from devices 1 to 3. The
                     ' count below totals all four devices.
                     MessageBox.Show("Node ID must be unique")

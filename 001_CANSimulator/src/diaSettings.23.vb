@@ -47,7 +47,7 @@ Partial Public Class diaSettings
         ' "05" are the same ID and txtNodeID1 never reports a duplicate.
         Select Case sender.name
             Case "txtNodeID2"
-                If SameNodeID(sender.Text, txtNodeID1.Text) Then
+                If SameHex(sender.Text, txtNodeID1.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     sender.backcolor = Color.Yellow
                     sender.selectall()
@@ -56,7 +56,7 @@ Partial Public Class diaSettings
                     Exit Sub
                 End If
             Case "txtNodeID3"
-                If SameNodeID(sender.Text, txtNodeID1.Text) OrElse SameNodeID(sender.Text, txtNodeID2.Text) Then
+                If SameHex(sender.Text, txtNodeID1.Text) OrElse SameHex(sender.Text, txtNodeID2.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     sender.backcolor = Color.Yellow
                     sender.selectall()
@@ -65,7 +65,7 @@ Partial Public Class diaSettings
                     Exit Sub
                 End If
             Case "txtNodeID4"
-                If SameNodeID(sender.Text, txtNodeID1.Text) OrElse SameNodeID(sender.Text, txtNodeID2.Text) OrElse SameNodeID(sender.Text, txtNodeID3.Text) Then
+                If SameHex(sender.Text, txtNodeID1.Text) OrElse SameHex(sender.Text, txtNodeID2.Text) OrElse SameHex(sender.Text, txtNodeID3.Text) Then
                     MessageBox.Show("Node ID must be unique")
                     sender.backcolor = Color.Yellow
                     sender.selectall()
@@ -78,14 +78,6 @@ Partial Public Class diaSettings
         ' highlight.
         sender.backcolor = SystemColors.Window
     End Sub
-
-    Private Function SameNodeID(ByVal a As String, ByVal b As String) As Boolean
-        Try
-            Return Convert.ToByte(Trim(a), 16) = Convert.ToByte(Trim(b), 16)
-        Catch ex As Exception
-            Return False
-        End Try
-    End Function
 
 #End Region
 

@@ -291,7 +291,7 @@ Partial Public Class diaSettings
                             ' A trimmed, case-insensitive string compare, or a numeric one when
                             ' both parse as hex. "205" and "0205" count as equal, as in the
                             ' service-ID check above.
-                            If arrNodeIDCtrl(q).Text.ToUpper.Trim = arrNodeIDCtrl(r).Text.ToUpper.Trim OrElse (HexValue(arrNodeIDCtrl(q).Text.Trim) >= 0 AndAlso HexValue(arrNodeIDCtrl(q).Text.Trim) = HexValue(arrNodeIDCtrl(r).Text.Trim)) Then
+                            If arrNodeIDCtrl(q).Text.ToUpper.Trim = arrNodeIDCtrl(r).Text.ToUpper.Trim OrElse SameHex(arrNodeIDCtrl(q).Text, arrNodeIDCtrl(r).Text) Then
                                 arrNodeIDCtrl(q).BackColor = Color.Yellow
                                 arrNodeIDCtrl(r).BackColor = Color.Yellow
                                 MessageBox.Show("PDO COB-ID must be unique")
@@ -459,7 +459,7 @@ Partial Public Class diaSettings
                         If arrNodeIDCtrl(r).Enabled AndAlso arrNodeIDParam(s).Enabled Then
                             ' Same text or numeric compare as within a device.
                             ' Numerically equal IDs written differently are caught here too.
-                            If arrNodeIDCtrl(r).Text.ToUpper.Trim = arrNodeIDParam(s).Text.ToUpper.Trim OrElse (HexValue(arrNodeIDCtrl(r).Text.Trim) >= 0 AndAlso HexValue(arrNodeIDCtrl(r).Text.Trim) = HexValue(arrNodeIDParam(s).Text.Trim)) Then
+                            If arrNodeIDCtrl(r).Text.ToUpper.Trim = arrNodeIDParam(s).Text.ToUpper.Trim OrElse SameHex(arrNodeIDCtrl(r).Text, arrNodeIDParam(s).Text) Then
                                 arrNodeIDParam(s).BackColor = Color.Yellow
                                 MessageBox.Show("PDO COB-ID must be unique")
                                 ' The offset is q - di, so the jump goes to the tab of the other
