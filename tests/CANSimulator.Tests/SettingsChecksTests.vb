@@ -19,6 +19,10 @@ Public Class SettingsChecksTests
                 dia.numReceivedCANID_Qty1.Value = 1
                 dia.txtReceiveCANID1_1.Text = "123"
                 dia.chkRxWatchdogEnable1.Checked = True
+                dia.chkUseRxWatchdogAsSync1.Checked = True
+                dia.chkUseTxWatchdogAsSync1.Checked = True ' another sync box takes over from the first
+                Assert.True(dia.chkUseTxWatchdogAsSync1.Checked AndAlso dia.rdoTxWatchdogSyncEnable.Checked AndAlso Not dia.chkUseRxWatchdogAsSync1.Checked)
+                dia.chkUseTxWatchdogAsSync1.Checked = False
                 Leave(dia.txtRxWatchdogCANID1, "124")
                 Assert.Contains("Rx Watchdog CAN ID must belong to ""Rx CAN ID 1""", Messages)
                 dia.OK_Button.PerformClick()
@@ -52,6 +56,7 @@ Public Class SettingsChecksTests
                 dia.OK_Button.PerformClick()
                 Assert.False(Leave(dia.txtNodeID2, "7f"))
                 Assert.Contains("Node ID must be unique", Messages)
+                Assert.False(Leave(dia.txtNodeID2, "07F")) ' the same id with a leading zero
                 Messages.Clear()
                 dia.OK_Button.PerformClick()
                 Assert.Equal({"Node ID must be unique"}, Messages)

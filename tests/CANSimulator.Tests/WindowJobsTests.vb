@@ -65,6 +65,9 @@ Public Class WindowJobsTests
                      DoubleClick(box)
                      Assert.Equal("0x0C", box.Text)
                      Assert.Equal(12UI, main.OD4RPDOCom(0, 2).Value4Integer)
+                     Using tpdo As New diaTransmissionType4CANOpen(False, 5, True) ' a TPDO keeps the count it has
+                         Assert.Equal(5D, tpdo.numSyncNum.Value)
+                     End Using
                  End Sub)
         Finally
             CloseProgram(main)
