@@ -533,7 +533,7 @@ Partial Public Class frmPCUtility
 
         Next
 
-        ' Debug and DebugSng (frmPCUtility.12.vb) hold 32 entries each.
+        ' Debug and DebugSng (frmPCUtility.FieldsMenusReceive.vb) hold 32 entries each.
         For i = 0 To 31
             DebugToExternalApp.Debug(i) = Debug(i)
             DebugToExternalApp.DebugSng(i) = DebugSng(i)
