@@ -1097,7 +1097,7 @@ Public Class OD_Communication
     Friend Shared Function getAnalogRawInput(DeviceNo As Integer, AnalogNo As Integer) As UInteger
         Dim tempSingle As Single
         Dim tempUint32 As UInteger
-        Dim i32 As Int64
+        Dim rawCount As Int64
         Dim iTemp As UInteger
         Dim tempByte(3) As Byte
         tempSingle = myParent.AnalogInput_g(DeviceNo, AnalogNo)
@@ -1129,14 +1129,14 @@ Public Class OD_Communication
             Case 1
                 ' The value is divided by the scale and rounded. With scale 0.1, an input of 12.34
                 ' gives 123.4, stored as 123.
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
+                rawCount = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
 
-                If i32 < 0 Then
+                If rawCount < 0 Then
                     ' A negative value becomes its 32-bit two's complement by adding 2^32, so -5
                     ' gives 0xFFFFFFFB.
-                    iTemp = CUInt(CLng(&H100000000) + i32)
+                    iTemp = CUInt(CLng(&H100000000) + rawCount)
                 Else
-                    iTemp = CUInt(i32)
+                    iTemp = CUInt(rawCount)
                 End If
 
                 If myParent.ConFigDevice.AnalogInputEndian(AnalogNo) = 0 Then
@@ -1150,12 +1150,12 @@ Public Class OD_Communication
                 End If
 
             Case 2
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
+                rawCount = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
 
-                If i32 < 0 Then
-                    iTemp = CUInt(CLng(&H100000000) + i32)
+                If rawCount < 0 Then
+                    iTemp = CUInt(CLng(&H100000000) + rawCount)
                 Else
-                    iTemp = CUInt(i32)
+                    iTemp = CUInt(rawCount)
                 End If
 
                 ' Only the low 16 bits are kept, so -1 becomes 0xFFFF. Big-endian output swaps the
@@ -1169,12 +1169,12 @@ Public Class OD_Communication
                 End If
 
             Case 3
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
+                rawCount = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
 
-                If i32 < 0 Then
-                    iTemp = CUInt(CLng(&H100000000) + i32)
+                If rawCount < 0 Then
+                    iTemp = CUInt(CLng(&H100000000) + rawCount)
                 Else
-                    iTemp = CUInt(i32)
+                    iTemp = CUInt(rawCount)
                 End If
 
                 ' Only the low byte is kept, so byte order does not apply.
@@ -1182,15 +1182,15 @@ Public Class OD_Communication
                 tempUint32 = iTemp And &HFF
 
             Case 4
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
+                rawCount = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
                 ' The offset is added after scaling and rounding, so it is in raw counts. 12.34 at
                 ' scale 0.1 with offset 1000 gives 123 + 1000 = 1123.
-                i32 = i32 + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
+                rawCount = rawCount + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
 
-                If i32 < 0 Then
-                    iTemp = CUInt(CLng(&H100000000) + i32)
+                If rawCount < 0 Then
+                    iTemp = CUInt(CLng(&H100000000) + rawCount)
                 Else
-                    iTemp = CUInt(i32)
+                    iTemp = CUInt(rawCount)
                 End If
 
                 If myParent.ConFigDevice.AnalogInputEndian(AnalogNo) = 0 Then
@@ -1203,13 +1203,13 @@ Public Class OD_Communication
                 End If
 
             Case 5
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
-                i32 = i32 + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
+                rawCount = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
+                rawCount = rawCount + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
 
-                If i32 < 0 Then
-                    iTemp = CUInt(CLng(&H100000000) + i32)
+                If rawCount < 0 Then
+                    iTemp = CUInt(CLng(&H100000000) + rawCount)
                 Else
-                    iTemp = CUInt(i32)
+                    iTemp = CUInt(rawCount)
                 End If
 
                 ' This is the 16-bit handling of kind 2, with the offset already added.
@@ -1222,13 +1222,13 @@ Public Class OD_Communication
                 End If
 
             Case 6
-                i32 = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
-                i32 = i32 + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
+                rawCount = tempSingle / myParent.ConFigDevice.AnalogInputScale(AnalogNo)
+                rawCount = rawCount + myParent.ConFigDevice.AnalogInputOffset(AnalogNo)
 
-                If i32 < 0 Then
-                    iTemp = CUInt(CLng(&H100000000) + i32)
+                If rawCount < 0 Then
+                    iTemp = CUInt(CLng(&H100000000) + rawCount)
                 Else
-                    iTemp = CUInt(i32)
+                    iTemp = CUInt(rawCount)
                 End If
 
                 ' This is the single byte of kind 3, with the offset already added.
