@@ -457,7 +457,7 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync3.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             ' Unchecking this box while no other sync box is checked clears every sync box and
             ' both radios, leaving no sync source chosen until another box is checked.
             rdoRxWatchdogSyncEnable.Checked = False

@@ -21,7 +21,7 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync3.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             ' Unchecking this box while no other sync box is checked clears every sync box and
             ' both radios, leaving no sync source chosen until another box is checked.
             rdoRxWatchdogSyncEnable.Checked = False
@@ -48,7 +48,7 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync1.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -77,7 +77,7 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync3.Checked = False
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -107,7 +107,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -132,7 +132,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -157,7 +157,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync4.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -182,7 +182,7 @@ Partial Public Class diaSettings
             chkUseRxWatchdogAsSync3.Checked = False
             chkUseTxWatchdogAsSync3.Checked = False
             chkUseRxWatchdogAsSync4.Checked = False
-        ElseIf Not (chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked) Then
+        ElseIf Not AnySyncBoxChecked() Then
             rdoRxWatchdogSyncEnable.Checked = False
             rdoTxWatchdogSyncEnable.Checked = False
             chkUseRxWatchdogAsSync1.Checked = False
@@ -195,6 +195,15 @@ Partial Public Class diaSettings
             chkUseTxWatchdogAsSync4.Checked = False
         End If
     End Sub
+
+    ''' <summary>
+    ''' True while any of the eight watchdog-as-sync boxes is checked. A handler reaching its
+    ''' unchecked branch has already cleared its own box, so only the others count.
+    ''' </summary>
+    Private Function AnySyncBoxChecked() As Boolean
+        Return chkUseRxWatchdogAsSync1.Checked OrElse chkUseTxWatchdogAsSync1.Checked OrElse chkUseRxWatchdogAsSync2.Checked OrElse chkUseTxWatchdogAsSync2.Checked OrElse
+            chkUseRxWatchdogAsSync3.Checked OrElse chkUseTxWatchdogAsSync3.Checked OrElse chkUseRxWatchdogAsSync4.Checked OrElse chkUseTxWatchdogAsSync4.Checked
+    End Function
 
     ''' <summary>
     ''' Runs when the device count changes, and only for protocol index 0. It keeps exactly one of
