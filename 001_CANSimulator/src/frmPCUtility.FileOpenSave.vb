@@ -80,7 +80,7 @@ Partial Public Class frmPCUtility
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             FileName4DeviceConfig = dlg.FileName
             fs = dlg.OpenFile()
-            reader = New BinaryFormatter
+            reader = New BinaryFormatter With {.Binder = New StoredStructureBinder(GetType(ConFigDeviceStru))}
             ConFigDevice = CType(reader.Deserialize(fs), ConFigDeviceStru)
             If ConFigDevice.Protocol = 0 Then
                 ObjectDictionaryToolStripMenuItem.Visible = False

@@ -55,7 +55,7 @@ Partial Public Class frmPCUtility
         'Read default configuration from File
         Try
             Using mstream As New FileStream(ConfigfileName, FileMode.Open, FileAccess.Read)
-                Dim mf As New BinaryFormatter
+                Dim mf As New BinaryFormatter With {.Binder = New StoredStructureBinder(GetType(ConFigDeviceStru))}
                 ConFigDevice = CType(mf.Deserialize(mstream), ConFigDeviceStru)
 
                 If ConFigDevice.FaultRegister Is Nothing Then
@@ -311,7 +311,7 @@ Partial Public Class frmPCUtility
             'Read default CANOpen OD  from File
             Try
                 Using mstream As New FileStream(ODFileName, FileMode.Open, FileAccess.Read)
-                    Dim mf As New BinaryFormatter
+                    Dim mf As New BinaryFormatter With {.Binder = New StoredStructureBinder(GetType(OD_Item_Struct))}
                     Dim i, j, k As Integer
                     For i = 0 To MAX_DEVICE_QTY - 1
                         For j = 0 To MAX_Communication_OD_ID - 1

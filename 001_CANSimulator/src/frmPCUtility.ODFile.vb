@@ -18,7 +18,7 @@ Partial Public Class frmPCUtility
         If OD_File_Dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim loaded As New System.Collections.Generic.Queue(Of Object)
             stream = OD_File_Dialog.OpenFile()
-            formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New StoredStructureBinder(GetType(OD_Item_Struct))}
             Try
                 For n As Integer = 1 To 4 * (20 + 48 + 176 + 48 + 176 + 127)
                     loaded.Enqueue(formatter.Deserialize(stream))
