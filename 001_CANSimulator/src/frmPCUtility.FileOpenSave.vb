@@ -509,6 +509,9 @@ Partial Public Class frmPCUtility
                             End If
                         Next
                         RxCANFrame_g(DeviceNo)(Index_inConfigRx)(1) = RxCANFrame_g(DeviceNo)(Index_inConfigRx)(1) - &H8
+                    ElseIf MsgQty >= 8 Then
+                        ' The 64 data words hold eight message IDs: a ninth is not stored or counted.
+                        RxCANFrame_g(DeviceNo)(Index_inConfigRx)(1) = RxCANFrame_g(DeviceNo)(Index_inConfigRx)(1) - &H8
                     Else
                         For Power2ms = 0 To 7 Step 1
                             If Power2ms <= DLC - 1 Then

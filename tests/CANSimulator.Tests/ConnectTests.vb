@@ -89,6 +89,7 @@ Public Class ConnectTests
     ''' Device 1 under CAN Bus: Action (frame 0x378, the default Rx id, data 11), arc to a Delay of
     ''' 600 ms, arc to a Verify that passes on data 22, arc to a last Action. The looped-back 11
     ''' keeps the Verify; a frame 378x 22 (29-bit ids by default) from another ECU lets it pass.
+    ''' Then, with data byte 1 as message ID, nine IDs arrive at once and all nine are traced.
     ''' </summary>
     <Fact>
     Public Sub ConnectRunsActionDelayAndVerifyAlongTheirArcs()
@@ -130,6 +131,16 @@ Public Class ConnectTests
             Assert.True(at(2), "data 11 does not pass the Verify")
             Inject("378x 22")
             Assert.True(Until(Function() at(3), 1500), "data 22 passes the Verify")
+
+            ' With data byte 1 used as message ID, nine IDs at once: eight fit the script's frame,
+            ' the ninth is left out of it but still reaches Monitor CAN's trace (rows 1: id, 3: byte 1).
+            OnUI(Sub() main.ConFigDevice.Rx_Data1_UsedAs_MessageID(0, 0) = True)
+            Inject(String.Join(vbLf, Enumerable.Range(1, 9).Select(Function(n) "378x " & n & " 0")))
+            Pump(500)
+            Assert.True(OnUI(Function()
+                                 Dim trace = frmPCUtility.MyFixedTraceDataNoProtocol(0)
+                                 Return Enumerable.Range(0, trace.GetLength(1)).Any(Function(c) trace(3, c) = 9 AndAlso (trace(1, c) And &H1FFFFFFFUI) = &H378UI)
+                             End Function), "the ninth message ID is traced")
         Finally
             OnUI(Sub() If menu.Text <> "Connect" Then menu.PerformClick())
             CloseProgram(main)
