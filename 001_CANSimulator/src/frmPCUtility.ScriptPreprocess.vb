@@ -416,7 +416,7 @@ Partial Public Class frmPCUtility
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         End If
                                     Else
-                                        If (Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text)) Then
+                                        If Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text) OrElse InStr(TxCANIDString, vbLf, CompareMethod.Text) = 0 Then
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         Else
                                             Start1 = InStr(TxCANIDString, vbLf, CompareMethod.Text)
@@ -520,7 +520,7 @@ Partial Public Class frmPCUtility
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         End If
                                     Else
-                                        If Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text) Then
+                                        If Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text) OrElse InStr(TxCANIDString, vbLf, CompareMethod.Text) = 0 Then
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         Else
                                             Start1 = InStr(TxCANIDString, vbLf, CompareMethod.Text)
@@ -1294,7 +1294,7 @@ Partial Public Class frmPCUtility
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         End If
                                     Else
-                                        If (Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text)) Then
+                                        If Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text) OrElse InStr(TxCANIDString, vbLf, CompareMethod.Text) = 0 Then
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         Else
                                             Start1 = InStr(TxCANIDString, vbLf, CompareMethod.Text)
@@ -1348,7 +1348,7 @@ Partial Public Class frmPCUtility
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         End If
                                     Else
-                                        If (Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text)) Then
+                                        If Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text) OrElse InStr(TxCANIDString, vbLf, CompareMethod.Text) = 0 Then
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         Else
                                             Start1 = InStr(TxCANIDString, vbLf, CompareMethod.Text)
@@ -1453,7 +1453,7 @@ Partial Public Class frmPCUtility
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         End If
                                     Else
-                                        If (Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text)) Then
+                                        If Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text) OrElse InStr(TxCANIDString, vbLf, CompareMethod.Text) = 0 Then
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         Else
                                             Start1 = InStr(TxCANIDString, vbLf, CompareMethod.Text)
@@ -1503,7 +1503,7 @@ Partial Public Class frmPCUtility
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         End If
                                     Else
-                                        If (Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text)) Then
+                                        If Start1 < InStr(TxCANIDString, vbLf, CompareMethod.Text) OrElse InStr(TxCANIDString, vbLf, CompareMethod.Text) = 0 Then
                                             TxCANIDString = TxCANIDString.Substring(0, Start1 - 1)
                                         Else
                                             Start1 = InStr(TxCANIDString, vbLf, CompareMethod.Text)

@@ -79,6 +79,17 @@ Public Class ConnectTests
             Assert.False(ctrl.IsOpen, "Disconnect closes the box")
             Assert.False(main.DeviceComPort_Is_open)
             Assert.DoesNotContain("PC communication broken", Messages)
+
+            ' The same frame from one line of statements joined by ':', with no line feed at its end.
+            SyncLock received
+                received.Clear()
+            End SyncLock
+            OnUI(Sub()
+                     state.Tag = "***TxCANFrame(0)(0) = 291 : TxCANFrame(0)(1) = 2 : TxCANFrame(0)(2) = &H55"
+                     menu.PerformClick()
+                 End Sub)
+            Assert.Equal("Disonnect", OnUI(Function() menu.Text))
+            Assert.True(Until(Function() Got(received, &H123UI), 1500), "the one-line script's frame comes back")
         Finally
             OnUI(Sub() If menu.Text <> "Connect" Then menu.PerformClick())
             CloseProgram(main)
