@@ -569,12 +569,18 @@ Public Class BiModbusRTU_M
                 TXD_buffer(2 * quantity + 7) = tempCRC And &HFFUS
                 TXD_buffer(2 * quantity + 8) = (tempCRC >> 8) And &HFFUS
 
-                ' If the first write throws, the port is reopened and the write retried once.
+                ' If the first write throws, the port is reopened and the write retried once. If
+                ' that fails too, the lock is released before the exception goes on.
                 Try
                     MyBase.Write(TXD_buffer, 0, 2 * quantity + 9)
                 Catch ex
-                    Open()
-                    MyBase.Write(TXD_buffer, 0, 2 * quantity + 9)
+                    Try
+                        Open()
+                        MyBase.Write(TXD_buffer, 0, 2 * quantity + 9)
+                    Catch
+                        LockTXD = False
+                        Throw
+                    End Try
                 End Try
 
                 State_Standard = 1
@@ -1043,6 +1049,10 @@ Public Class BiModbusRTU_M
                 TXD_buffer(6) = tempCRC And &HFFUS
                 TXD_buffer(7) = (tempCRC >> 8) And &HFFUS
 
+                If Not IsOpen Then
+                    LockTXD = False
+                    Return Result.NEGATIVE_ACKNOWLEDGE
+                End If
                 MyBase.DiscardInBuffer()
 
                 MyBase.Write(TXD_buffer, 0, 8)

@@ -102,6 +102,15 @@ Public Class CANCtrlTests
         Assert.False(c.CANtransmit_Sync(&H123UI, 1, {1}))
     End Sub
 
+    <Fact>
+    Public Sub ReadOnAClosedPortIsRefusedAndLeavesTheNextExchangeFree()
+        Dim master As New Global.BiModbusRTU_M.BiModbusRTU_M()
+        Dim regs(3) As Short
+        For attempt As Integer = 1 To 2
+            Assert.Equal(Global.BiModbusRTU_M.Result.NEGATIVE_ACKNOWLEDGE, master.ReadUserDefinedRegisters(13, 0, 4, regs))
+        Next
+    End Sub
+
     ' FC13 read of 4 registers by a BiModbusRTU_M; the slave played here answers with the given
     ' replies, their CRC filled in (spoilt when badCrc).
     Private Shared Function ReadAgainst(regs As Short(), badCrc As Boolean, ParamArray replies As Byte()()) As Global.BiModbusRTU_M.Result
