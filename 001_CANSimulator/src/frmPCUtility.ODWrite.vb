@@ -293,11 +293,11 @@ Partial Public Class frmPCUtility
 
                 OD4RPDOCom(DeviceNo, (Index - &H1400) * 3 + subIndex).Value4Integer = WriteValue
 
-                ' Bit 31 clear sets the enabled flag False, and bit 31 set sets it True.
+                ' Bit 31 clear enables the RPDO and bit 31 set disables it, as for a TPDO.
                 If (WriteValue And &H80000000) = 0 Then
-                    RPDO_Enabled_By_TransmitType(DeviceNo, Index - &H1400) = False
-                Else
                     RPDO_Enabled_By_TransmitType(DeviceNo, Index - &H1400) = True
+                Else
+                    RPDO_Enabled_By_TransmitType(DeviceNo, Index - &H1400) = False
                 End If
 
                 For Each ChildForm As Form In Me.MdiChildren
@@ -446,8 +446,8 @@ Partial Public Class frmPCUtility
                             TxCANOpen_g(DeviceNo)(Index - &H1800 + 3)(1) = ConFigDevice.TPDO(DeviceNo, Index - &H1800) And &HC07F
                         End If
 
-                        ' Bit 31 set disables and bit 31 clear enables, the reverse of the RPDO
-                        ' flag's sense. It changes only when the COB-ID value changed.
+                        ' Bit 31 set disables and bit 31 clear enables, as for an RPDO. It
+                        ' changes only when the COB-ID value changed.
                         If (WriteValue And &H80000000) Then
                             TPDO_Enabled_By_TransmitType(DeviceNo, Index - &H1800) = False
                         Else

@@ -74,6 +74,26 @@ Public Class WindowJobsTests
         End Try
     End Sub
 
+    ''' <summary>An SDO write to a read-only RPDO COB-ID may change bit 31 alone: set, the RPDO is off; clear, on.</summary>
+    <Fact>
+    Public Sub ReadOnlyRPDOCobIdTakesBit31AndItSwitchesTheRPDO()
+        Dim main = StartWith(2, 1)
+        Try
+            OnUI(Sub()
+                     Dim write = GetType(frmPCUtility).GetMethod("isODWriteable", BindingFlags.NonPublic Or BindingFlags.Instance)
+                     Dim enabled = CType(GetType(frmPCUtility).GetField("RPDO_Enabled_By_TransmitType", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), Boolean(,))
+                     main.OD4RPDOCom(0, 1).RO = True
+                     Dim cobId As UInteger = main.OD4RPDOCom(0, 1).Value4Integer And &H7FFUI
+                     For Each valid In {False, True}
+                         Assert.True(CBool(write.Invoke(main, New Object() {0, &H1400, 1, If(valid, cobId, cobId Or &H80000000UI), False})))
+                         Assert.Equal(valid, enabled(0, 0))
+                     Next
+                 End Sub)
+        Finally
+            CloseProgram(main)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DinMappingDialogsWriteTheirBitsHighToLow()
         Dim main = StartWith(2, 4)
